@@ -1,0 +1,768 @@
+Partial Class FRM__STW3
+    Inherits SytaVan.FRM__CHIL
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso Not (components Is Nothing) Then components.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    Public WithEvents lbDescPerc As SytaVan.NTSLabel
+    Public WithEvents ckConsentiMod As SytaVan.NTSCheckBox
+    Public WithEvents ckConvPdf As SytaVan.NTSCheckBox
+    Public WithEvents fmPost As SytaVan.NTSGroupBox
+    Public WithEvents ckAltriRuoli As SytaVan.NTSCheckBox
+    Public WithEvents ckPostSoloRuolo As SytaVan.NTSCheckBox
+    Public WithEvents edPostRuolo As SytaVan.NTSTextBoxStr
+    Public WithEvents lbPostRuolo As SytaVan.NTSLabel
+    Public WithEvents cmdFont As SytaVan.NTSButton
+    Public WithEvents cmdColore As SytaVan.NTSButton
+    Public WithEvents edTestoPost As SytaVan.NTSRichTextBox
+    Public WithEvents ckModificaPost As SytaVan.NTSCheckBox
+    Public WithEvents lbTestoPost As SytaVan.NTSLabel
+    Public WithEvents ckPubblicaPost As SytaVan.NTSCheckBox
+    Public WithEvents cdSelectColor As SytaVan.NTSColorDialog = New SytaVan.NTSColorDialog()
+    Public WithEvents fdSelectFont As SytaVan.NTSFontDialog = New SytaVan.NTSFontDialog()
+    Public WithEvents ckPec As SytaVan.NTSCheckBox
+    Public WithEvents ckDaReferente As SytaVan.NTSCheckBox
+    Public WithEvents cbInviaA As SytaVan.NTSComboBox
+    Public WithEvents edInviaA As SytaVan.NTSTextBoxStr
+    Public WithEvents edDtelab As SytaVan.NTSTextBoxData
+    Public WithEvents lbDtelab As SytaVan.NTSLabel
+    Public WithEvents fmWord As SytaVan.NTSGroupBox
+    Public WithEvents fmSend As SytaVan.NTSGroupBox
+    Public WithEvents cmdProcedi As SytaVan.NTSButton
+    Public WithEvents cmdAnnulla As SytaVan.NTSButton
+    Public WithEvents edModello As SytaVan.NTSTextBoxStr
+    Public WithEvents lbModello As SytaVan.NTSLabel
+    Public WithEvents edFileout As SytaVan.NTSTextBoxStr
+    Public WithEvents ckModifWordAfter As SytaVan.NTSCheckBox
+    Public WithEvents ckSend As SytaVan.NTSCheckBox
+    Public WithEvents cbSendTipo As SytaVan.NTSComboBox
+    Public WithEvents edOggettoInvio As SytaVan.NTSTextBoxStr
+    Public WithEvents lbOggettoInvio As SytaVan.NTSLabel
+    Public WithEvents ckRicConferm As SytaVan.NTSCheckBox
+    Public WithEvents pnMain As SytaVan.NTSPanel
+    Public WithEvents OpenFileDialog1 As SytaVan.NTSOpenFileDialog = New SytaVan.NTSOpenFileDialog()
+    Public WithEvents lbStatus As SytaVan.NTSLabel
+    Public WithEvents cbTipofile As SytaVan.NTSComboBox
+    Public WithEvents ckAncheAgenti As SytaVan.NTSCheckBox
+    Public WithEvents FolderBrowserDialog1 As SytaVan.NTSFolderBrowserDialog = New SytaVan.NTSFolderBrowserDialog()
+    'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
+    'Può essere modificata in Progettazione Windows Form.  
+    'Non modificarla nell'editor del codice.
+    Public Overridable Sub InitializeComponent()
+        Me.edDtelab = New SytaVan.NTSTextBoxData()
+        Me.lbDtelab = New SytaVan.NTSLabel()
+        Me.fmWord = New SytaVan.NTSGroupBox()
+        Me.lbDescPerc = New SytaVan.NTSLabel()
+        Me.cbTipofile = New SytaVan.NTSComboBox()
+        Me.ckModifWordAfter = New SytaVan.NTSCheckBox()
+        Me.edFileout = New SytaVan.NTSTextBoxStr()
+        Me.edModello = New SytaVan.NTSTextBoxStr()
+        Me.lbModello = New SytaVan.NTSLabel()
+        Me.fmSend = New SytaVan.NTSGroupBox()
+        Me.cbInviaA = New SytaVan.NTSComboBox()
+        Me.edInviaA = New SytaVan.NTSTextBoxStr()
+        Me.ckDaReferente = New SytaVan.NTSCheckBox()
+        Me.ckPec = New SytaVan.NTSCheckBox()
+        Me.ckConvPdf = New SytaVan.NTSCheckBox()
+        Me.ckConsentiMod = New SytaVan.NTSCheckBox()
+        Me.ckAncheAgenti = New SytaVan.NTSCheckBox()
+        Me.ckRicConferm = New SytaVan.NTSCheckBox()
+        Me.edOggettoInvio = New SytaVan.NTSTextBoxStr()
+        Me.lbOggettoInvio = New SytaVan.NTSLabel()
+        Me.cbSendTipo = New SytaVan.NTSComboBox()
+        Me.ckSend = New SytaVan.NTSCheckBox()
+        Me.cmdProcedi = New SytaVan.NTSButton()
+        Me.cmdAnnulla = New SytaVan.NTSButton()
+        Me.pnMain = New SytaVan.NTSPanel()
+        Me.fmPost = New SytaVan.NTSGroupBox()
+        Me.ckAltriRuoli = New SytaVan.NTSCheckBox()
+        Me.ckPostSoloRuolo = New SytaVan.NTSCheckBox()
+        Me.edPostRuolo = New SytaVan.NTSTextBoxStr()
+        Me.lbPostRuolo = New SytaVan.NTSLabel()
+        Me.cmdFont = New SytaVan.NTSButton()
+        Me.cmdColore = New SytaVan.NTSButton()
+        Me.edTestoPost = New SytaVan.NTSRichTextBox()
+        Me.ckModificaPost = New SytaVan.NTSCheckBox()
+        Me.lbTestoPost = New SytaVan.NTSLabel()
+        Me.ckPubblicaPost = New SytaVan.NTSCheckBox()
+        Me.lbStatus = New SytaVan.NTSLabel()
+        Me.cdSelectColor = New SytaVan.NTSColorDialog()
+        Me.fdSelectFont = New SytaVan.NTSFontDialog()
+        CType(Me.dttSmartArt, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edDtelab.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fmWord, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.fmWord.SuspendLayout()
+        CType(Me.cbTipofile.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckModifWordAfter.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edFileout.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edModello.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fmSend, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.fmSend.SuspendLayout()
+        CType(Me.cbInviaA.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edInviaA.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckDaReferente.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckPec.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckConvPdf.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckConsentiMod.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckAncheAgenti.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckRicConferm.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edOggettoInvio.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cbSendTipo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckSend.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pnMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnMain.SuspendLayout()
+        CType(Me.fmPost, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.fmPost.SuspendLayout()
+        CType(Me.ckAltriRuoli.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckPostSoloRuolo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.edPostRuolo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckModificaPost.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckPubblicaPost.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'frmPopup
+        '
+        Me.frmPopup.Appearance.BackColor = System.Drawing.SystemColors.Info
+        Me.frmPopup.Appearance.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.frmPopup.Appearance.Options.UseBackColor = True
+        Me.frmPopup.Appearance.Options.UseImage = True
+        '
+        'frmAuto
+        '
+        Me.frmAuto.Appearance.BackColor = System.Drawing.Color.Black
+        Me.frmAuto.Appearance.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.frmAuto.Appearance.Options.UseBackColor = True
+        Me.frmAuto.Appearance.Options.UseImage = True
+        '
+        'edDtelab
+        '
+        Me.edDtelab.Cursor = System.Windows.Forms.Cursors.Default
+        Me.edDtelab.EditValue = "01/01/1900"
+        Me.edDtelab.Location = New System.Drawing.Point(419, 2)
+        Me.edDtelab.Name = "edDtelab"
+        Me.edDtelab.NTSDbField = ""
+        Me.edDtelab.NTSForzaVisZoom = False
+        Me.edDtelab.NTSOldValue = ""
+        Me.edDtelab.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edDtelab.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edDtelab.Properties.AutoHeight = False
+        Me.edDtelab.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edDtelab.Properties.MaxLength = 65536
+        Me.edDtelab.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edDtelab.Size = New System.Drawing.Size(90, 20)
+        Me.edDtelab.TabIndex = 0
+        '
+        'lbDtelab
+        '
+        Me.lbDtelab.AutoSize = True
+        Me.lbDtelab.BackColor = System.Drawing.Color.Transparent
+        Me.lbDtelab.Location = New System.Drawing.Point(319, 5)
+        Me.lbDtelab.Name = "lbDtelab"
+        Me.lbDtelab.NTSDbField = ""
+        Me.lbDtelab.Size = New System.Drawing.Size(94, 13)
+        Me.lbDtelab.TabIndex = 1
+        Me.lbDtelab.Text = "Data elaborazione"
+        Me.lbDtelab.Tooltip = ""
+        Me.lbDtelab.UseMnemonic = False
+        '
+        'fmWord
+        '
+        Me.fmWord.AllowDrop = True
+        Me.fmWord.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.fmWord.Appearance.Options.UseBackColor = True
+        Me.fmWord.Controls.Add(Me.lbDescPerc)
+        Me.fmWord.Controls.Add(Me.cbTipofile)
+        Me.fmWord.Controls.Add(Me.ckModifWordAfter)
+        Me.fmWord.Controls.Add(Me.edFileout)
+        Me.fmWord.Controls.Add(Me.edModello)
+        Me.fmWord.Controls.Add(Me.lbModello)
+        Me.fmWord.Cursor = System.Windows.Forms.Cursors.Default
+        Me.fmWord.Location = New System.Drawing.Point(3, 3)
+        Me.fmWord.Name = "fmWord"
+        Me.fmWord.Size = New System.Drawing.Size(513, 120)
+        Me.fmWord.TabIndex = 2
+        Me.fmWord.Text = "Opzioni Word"
+        '
+        'lbDescPerc
+        '
+        Me.lbDescPerc.AutoSize = True
+        Me.lbDescPerc.BackColor = System.Drawing.Color.Transparent
+        Me.lbDescPerc.Location = New System.Drawing.Point(6, 43)
+        Me.lbDescPerc.Name = "lbDescPerc"
+        Me.lbDescPerc.NTSDbField = ""
+        Me.lbDescPerc.Size = New System.Drawing.Size(104, 13)
+        Me.lbDescPerc.TabIndex = 135
+        Me.lbDescPerc.Text = "Inserire un percorso"
+        Me.lbDescPerc.Tooltip = ""
+        Me.lbDescPerc.UseMnemonic = False
+        '
+        'cbTipofile
+        '
+        Me.cbTipofile.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cbTipofile.DataSource = Nothing
+        Me.cbTipofile.DisplayMember = ""
+        Me.cbTipofile.Location = New System.Drawing.Point(5, 59)
+        Me.cbTipofile.Name = "cbTipofile"
+        Me.cbTipofile.NTSDbField = ""
+        Me.cbTipofile.Properties.AutoHeight = False
+        Me.cbTipofile.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cbTipofile.Properties.DropDownRows = 30
+        Me.cbTipofile.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.cbTipofile.SelectedValue = ""
+        Me.cbTipofile.Size = New System.Drawing.Size(173, 20)
+        Me.cbTipofile.TabIndex = 131
+        Me.cbTipofile.ValueMember = ""
+        '
+        'ckModifWordAfter
+        '
+        Me.ckModifWordAfter.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckModifWordAfter.EditValue = True
+        Me.ckModifWordAfter.Location = New System.Drawing.Point(5, 94)
+        Me.ckModifWordAfter.Name = "ckModifWordAfter"
+        Me.ckModifWordAfter.NTSCheckValue = "S"
+        Me.ckModifWordAfter.NTSUnCheckValue = "N"
+        Me.ckModifWordAfter.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckModifWordAfter.Properties.Appearance.Options.UseBackColor = True
+        Me.ckModifWordAfter.Properties.AutoHeight = False
+        Me.ckModifWordAfter.Properties.Caption = "C&onsenti di apportare modifiche al documento di Word creato"
+        Me.ckModifWordAfter.Size = New System.Drawing.Size(326, 19)
+        Me.ckModifWordAfter.TabIndex = 130
+        '
+        'edFileout
+        '
+        Me.edFileout.Cursor = System.Windows.Forms.Cursors.Default
+        Me.edFileout.EditValue = ""
+        Me.edFileout.Location = New System.Drawing.Point(184, 59)
+        Me.edFileout.Name = "edFileout"
+        Me.edFileout.NTSDbField = ""
+        Me.edFileout.NTSForzaVisZoom = False
+        Me.edFileout.NTSOldValue = ""
+        Me.edFileout.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edFileout.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edFileout.Properties.AutoHeight = False
+        Me.edFileout.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edFileout.Properties.MaxLength = 65536
+        Me.edFileout.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edFileout.Size = New System.Drawing.Size(319, 20)
+        Me.edFileout.TabIndex = 3
+        '
+        'edModello
+        '
+        Me.edModello.Cursor = System.Windows.Forms.Cursors.Default
+        Me.edModello.EditValue = ""
+        Me.edModello.Location = New System.Drawing.Point(184, 26)
+        Me.edModello.Name = "edModello"
+        Me.edModello.NTSDbField = ""
+        Me.edModello.NTSForzaVisZoom = False
+        Me.edModello.NTSOldValue = ""
+        Me.edModello.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edModello.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edModello.Properties.AutoHeight = False
+        Me.edModello.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edModello.Properties.MaxLength = 65536
+        Me.edModello.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edModello.Size = New System.Drawing.Size(319, 20)
+        Me.edModello.TabIndex = 1
+        '
+        'lbModello
+        '
+        Me.lbModello.AutoSize = True
+        Me.lbModello.BackColor = System.Drawing.Color.Transparent
+        Me.lbModello.Location = New System.Drawing.Point(5, 29)
+        Me.lbModello.Name = "lbModello"
+        Me.lbModello.NTSDbField = ""
+        Me.lbModello.Size = New System.Drawing.Size(166, 13)
+        Me.lbModello.TabIndex = 0
+        Me.lbModello.Text = "Modello da utilizzare (*.dot/dotx)"
+        Me.lbModello.Tooltip = ""
+        Me.lbModello.UseMnemonic = False
+        '
+        'fmSend
+        '
+        Me.fmSend.AllowDrop = True
+        Me.fmSend.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.fmSend.Appearance.Options.UseBackColor = True
+        Me.fmSend.Controls.Add(Me.cbInviaA)
+        Me.fmSend.Controls.Add(Me.edInviaA)
+        Me.fmSend.Controls.Add(Me.ckDaReferente)
+        Me.fmSend.Controls.Add(Me.ckPec)
+        Me.fmSend.Controls.Add(Me.ckConvPdf)
+        Me.fmSend.Controls.Add(Me.ckConsentiMod)
+        Me.fmSend.Controls.Add(Me.ckAncheAgenti)
+        Me.fmSend.Controls.Add(Me.ckRicConferm)
+        Me.fmSend.Controls.Add(Me.edOggettoInvio)
+        Me.fmSend.Controls.Add(Me.lbOggettoInvio)
+        Me.fmSend.Controls.Add(Me.cbSendTipo)
+        Me.fmSend.Controls.Add(Me.ckSend)
+        Me.fmSend.Cursor = System.Windows.Forms.Cursors.Default
+        Me.fmSend.Location = New System.Drawing.Point(3, 127)
+        Me.fmSend.Name = "fmSend"
+        Me.fmSend.Size = New System.Drawing.Size(513, 155)
+        Me.fmSend.TabIndex = 3
+        Me.fmSend.Text = "Invio automatico"
+        '
+        'cbInviaA
+        '
+        Me.cbInviaA.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cbInviaA.DataSource = Nothing
+        Me.cbInviaA.DisplayMember = ""
+        Me.cbInviaA.Location = New System.Drawing.Point(5, 129)
+        Me.cbInviaA.Name = "cbInviaA"
+        Me.cbInviaA.NTSDbField = ""
+        Me.cbInviaA.Properties.AutoHeight = False
+        Me.cbInviaA.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cbInviaA.Properties.DropDownRows = 30
+        Me.cbInviaA.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.cbInviaA.SelectedValue = ""
+        Me.cbInviaA.Size = New System.Drawing.Size(96, 20)
+        Me.cbInviaA.TabIndex = 159
+        Me.cbInviaA.ValueMember = ""
+        '
+        'edInviaA
+        '
+        Me.edInviaA.EditValue = ""
+        Me.edInviaA.Location = New System.Drawing.Point(104, 129)
+        Me.edInviaA.Name = "edInviaA"
+        Me.edInviaA.NTSDbField = ""
+        Me.edInviaA.NTSForzaVisZoom = False
+        Me.edInviaA.NTSOldValue = ""
+        Me.edInviaA.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edInviaA.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edInviaA.Properties.AutoHeight = False
+        Me.edInviaA.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edInviaA.Properties.MaxLength = 65536
+        Me.edInviaA.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edInviaA.Size = New System.Drawing.Size(399, 20)
+        Me.edInviaA.TabIndex = 158
+        '
+        'ckDaReferente
+        '
+        Me.ckDaReferente.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckDaReferente.Location = New System.Drawing.Point(268, 108)
+        Me.ckDaReferente.Name = "ckDaReferente"
+        Me.ckDaReferente.NTSCheckValue = "S"
+        Me.ckDaReferente.NTSUnCheckValue = "N"
+        Me.ckDaReferente.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckDaReferente.Properties.Appearance.Options.UseBackColor = True
+        Me.ckDaReferente.Properties.AutoHeight = False
+        Me.ckDaReferente.Properties.Caption = "Se indicato spedisci solo al referente dell'ord."
+        Me.ckDaReferente.Size = New System.Drawing.Size(236, 19)
+        Me.ckDaReferente.TabIndex = 156
+        '
+        'ckPec
+        '
+        Me.ckPec.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckPec.Enabled = False
+        Me.ckPec.Location = New System.Drawing.Point(182, 1)
+        Me.ckPec.Name = "ckPec"
+        Me.ckPec.NTSCheckValue = "S"
+        Me.ckPec.NTSUnCheckValue = "N"
+        Me.ckPec.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckPec.Properties.Appearance.Options.UseBackColor = True
+        Me.ckPec.Properties.AutoHeight = False
+        Me.ckPec.Properties.Caption = "Invia tramite PEC: "
+        Me.ckPec.Size = New System.Drawing.Size(321, 19)
+        Me.ckPec.TabIndex = 154
+        Me.ckPec.Visible = False
+        '
+        'ckConvPdf
+        '
+        Me.ckConvPdf.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckConvPdf.Location = New System.Drawing.Point(5, 90)
+        Me.ckConvPdf.Name = "ckConvPdf"
+        Me.ckConvPdf.NTSCheckValue = "S"
+        Me.ckConvPdf.NTSUnCheckValue = "N"
+        Me.ckConvPdf.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckConvPdf.Properties.Appearance.Options.UseBackColor = True
+        Me.ckConvPdf.Properties.AutoHeight = False
+        Me.ckConvPdf.Properties.Caption = "E-mail: Converti allegati Doc/Docx/Odt in PDF (Da office 2007)"
+        Me.ckConvPdf.Size = New System.Drawing.Size(324, 19)
+        Me.ckConvPdf.TabIndex = 146
+        '
+        'ckConsentiMod
+        '
+        Me.ckConsentiMod.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckConsentiMod.Location = New System.Drawing.Point(268, 72)
+        Me.ckConsentiMod.Name = "ckConsentiMod"
+        Me.ckConsentiMod.NTSCheckValue = "S"
+        Me.ckConsentiMod.NTSUnCheckValue = "N"
+        Me.ckConsentiMod.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckConsentiMod.Properties.Appearance.Options.UseBackColor = True
+        Me.ckConsentiMod.Properties.AutoHeight = False
+        Me.ckConsentiMod.Properties.Caption = "Consenti di modificare la mail prima del invio"
+        Me.ckConsentiMod.Size = New System.Drawing.Size(235, 19)
+        Me.ckConsentiMod.TabIndex = 145
+        '
+        'ckAncheAgenti
+        '
+        Me.ckAncheAgenti.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckAncheAgenti.Location = New System.Drawing.Point(5, 108)
+        Me.ckAncheAgenti.Name = "ckAncheAgenti"
+        Me.ckAncheAgenti.NTSCheckValue = "S"
+        Me.ckAncheAgenti.NTSUnCheckValue = "N"
+        Me.ckAncheAgenti.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckAncheAgenti.Properties.Appearance.Options.UseBackColor = True
+        Me.ckAncheAgenti.Properties.AutoHeight = False
+        Me.ckAncheAgenti.Properties.Caption = "In&via anche agli agenti per conoscenza"
+        Me.ckAncheAgenti.Size = New System.Drawing.Size(262, 19)
+        Me.ckAncheAgenti.TabIndex = 139
+        '
+        'ckRicConferm
+        '
+        Me.ckRicConferm.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckRicConferm.Location = New System.Drawing.Point(5, 72)
+        Me.ckRicConferm.Name = "ckRicConferm"
+        Me.ckRicConferm.NTSCheckValue = "S"
+        Me.ckRicConferm.NTSUnCheckValue = "N"
+        Me.ckRicConferm.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckRicConferm.Properties.Appearance.Options.UseBackColor = True
+        Me.ckRicConferm.Properties.AutoHeight = False
+        Me.ckRicConferm.Properties.Caption = "Richi&edi notifica lettura (solo per ‘E-mail Internet’)"
+        Me.ckRicConferm.Size = New System.Drawing.Size(261, 19)
+        Me.ckRicConferm.TabIndex = 136
+        '
+        'edOggettoInvio
+        '
+        Me.edOggettoInvio.Cursor = System.Windows.Forms.Cursors.Default
+        Me.edOggettoInvio.EditValue = ""
+        Me.edOggettoInvio.Location = New System.Drawing.Point(184, 46)
+        Me.edOggettoInvio.Name = "edOggettoInvio"
+        Me.edOggettoInvio.NTSDbField = ""
+        Me.edOggettoInvio.NTSForzaVisZoom = False
+        Me.edOggettoInvio.NTSOldValue = ""
+        Me.edOggettoInvio.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edOggettoInvio.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edOggettoInvio.Properties.AutoHeight = False
+        Me.edOggettoInvio.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edOggettoInvio.Properties.MaxLength = 65536
+        Me.edOggettoInvio.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edOggettoInvio.Size = New System.Drawing.Size(319, 20)
+        Me.edOggettoInvio.TabIndex = 135
+        '
+        'lbOggettoInvio
+        '
+        Me.lbOggettoInvio.AutoSize = True
+        Me.lbOggettoInvio.BackColor = System.Drawing.Color.Transparent
+        Me.lbOggettoInvio.Location = New System.Drawing.Point(5, 49)
+        Me.lbOggettoInvio.Name = "lbOggettoInvio"
+        Me.lbOggettoInvio.NTSDbField = ""
+        Me.lbOggettoInvio.Size = New System.Drawing.Size(72, 13)
+        Me.lbOggettoInvio.TabIndex = 134
+        Me.lbOggettoInvio.Text = "Oggetto invio"
+        Me.lbOggettoInvio.Tooltip = ""
+        Me.lbOggettoInvio.UseMnemonic = False
+        '
+        'cbSendTipo
+        '
+        Me.cbSendTipo.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cbSendTipo.DataSource = Nothing
+        Me.cbSendTipo.DisplayMember = ""
+        Me.cbSendTipo.Location = New System.Drawing.Point(184, 23)
+        Me.cbSendTipo.Name = "cbSendTipo"
+        Me.cbSendTipo.NTSDbField = ""
+        Me.cbSendTipo.Properties.AutoHeight = False
+        Me.cbSendTipo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cbSendTipo.Properties.DropDownRows = 30
+        Me.cbSendTipo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.cbSendTipo.SelectedValue = ""
+        Me.cbSendTipo.Size = New System.Drawing.Size(319, 20)
+        Me.cbSendTipo.TabIndex = 133
+        Me.cbSendTipo.ValueMember = ""
+        '
+        'ckSend
+        '
+        Me.ckSend.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckSend.Location = New System.Drawing.Point(5, 23)
+        Me.ckSend.Name = "ckSend"
+        Me.ckSend.NTSCheckValue = "S"
+        Me.ckSend.NTSUnCheckValue = "N"
+        Me.ckSend.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckSend.Properties.Appearance.Options.UseBackColor = True
+        Me.ckSend.Properties.AutoHeight = False
+        Me.ckSend.Properties.Caption = "&Invia automaticamente tramite"
+        Me.ckSend.Size = New System.Drawing.Size(185, 19)
+        Me.ckSend.TabIndex = 131
+        '
+        'cmdProcedi
+        '
+        Me.cmdProcedi.ImagePath = ""
+        Me.cmdProcedi.ImageText = ""
+        Me.cmdProcedi.Location = New System.Drawing.Point(532, 28)
+        Me.cmdProcedi.Name = "cmdProcedi"
+        Me.cmdProcedi.NTSContextMenu = Nothing
+        Me.cmdProcedi.Size = New System.Drawing.Size(85, 24)
+        Me.cmdProcedi.TabIndex = 5
+        Me.cmdProcedi.Text = "&Procedi"
+        '
+        'cmdAnnulla
+        '
+        Me.cmdAnnulla.ImagePath = ""
+        Me.cmdAnnulla.ImageText = ""
+        Me.cmdAnnulla.Location = New System.Drawing.Point(532, 57)
+        Me.cmdAnnulla.Name = "cmdAnnulla"
+        Me.cmdAnnulla.NTSContextMenu = Nothing
+        Me.cmdAnnulla.Size = New System.Drawing.Size(85, 24)
+        Me.cmdAnnulla.TabIndex = 6
+        Me.cmdAnnulla.Text = "&Annulla"
+        '
+        'pnMain
+        '
+        Me.pnMain.AllowDrop = True
+        Me.pnMain.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.pnMain.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.pnMain.Appearance.Options.UseBackColor = True
+        Me.pnMain.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.pnMain.Controls.Add(Me.fmPost)
+        Me.pnMain.Controls.Add(Me.fmWord)
+        Me.pnMain.Controls.Add(Me.fmSend)
+        Me.pnMain.Cursor = System.Windows.Forms.Cursors.Default
+        Me.pnMain.Location = New System.Drawing.Point(3, 28)
+        Me.pnMain.Name = "pnMain"
+        Me.pnMain.NTSActiveTrasparency = True
+        Me.pnMain.Size = New System.Drawing.Size(523, 406)
+        Me.pnMain.TabIndex = 7
+        Me.pnMain.Text = "NtsPanel1"
+        '
+        'fmPost
+        '
+        Me.fmPost.AllowDrop = True
+        Me.fmPost.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.fmPost.Appearance.Options.UseBackColor = True
+        Me.fmPost.Controls.Add(Me.ckAltriRuoli)
+        Me.fmPost.Controls.Add(Me.ckPostSoloRuolo)
+        Me.fmPost.Controls.Add(Me.edPostRuolo)
+        Me.fmPost.Controls.Add(Me.lbPostRuolo)
+        Me.fmPost.Controls.Add(Me.cmdFont)
+        Me.fmPost.Controls.Add(Me.cmdColore)
+        Me.fmPost.Controls.Add(Me.edTestoPost)
+        Me.fmPost.Controls.Add(Me.ckModificaPost)
+        Me.fmPost.Controls.Add(Me.lbTestoPost)
+        Me.fmPost.Controls.Add(Me.ckPubblicaPost)
+        Me.fmPost.Cursor = System.Windows.Forms.Cursors.Default
+        Me.fmPost.Location = New System.Drawing.Point(3, 286)
+        Me.fmPost.Name = "fmPost"
+        Me.fmPost.Size = New System.Drawing.Size(513, 116)
+        Me.fmPost.TabIndex = 144
+        '
+        'ckAltriRuoli
+        '
+        Me.ckAltriRuoli.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckAltriRuoli.Enabled = False
+        Me.ckAltriRuoli.Location = New System.Drawing.Point(5, 96)
+        Me.ckAltriRuoli.Name = "ckAltriRuoli"
+        Me.ckAltriRuoli.NTSCheckValue = "S"
+        Me.ckAltriRuoli.NTSUnCheckValue = "N"
+        Me.ckAltriRuoli.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckAltriRuoli.Properties.Appearance.Options.UseBackColor = True
+        Me.ckAltriRuoli.Properties.AutoHeight = False
+        Me.ckAltriRuoli.Properties.Caption = "Se manca il ruolo selezionato invia a tutti agli altri"
+        Me.ckAltriRuoli.Size = New System.Drawing.Size(263, 19)
+        Me.ckAltriRuoli.TabIndex = 155
+        '
+        'ckPostSoloRuolo
+        '
+        Me.ckPostSoloRuolo.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckPostSoloRuolo.Location = New System.Drawing.Point(5, 75)
+        Me.ckPostSoloRuolo.Name = "ckPostSoloRuolo"
+        Me.ckPostSoloRuolo.NTSCheckValue = "S"
+        Me.ckPostSoloRuolo.NTSUnCheckValue = "N"
+        Me.ckPostSoloRuolo.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckPostSoloRuolo.Properties.Appearance.Options.UseBackColor = True
+        Me.ckPostSoloRuolo.Properties.AutoHeight = False
+        Me.ckPostSoloRuolo.Properties.Caption = "Solo al ruolo"
+        Me.ckPostSoloRuolo.Size = New System.Drawing.Size(82, 19)
+        Me.ckPostSoloRuolo.TabIndex = 154
+        '
+        'edPostRuolo
+        '
+        Me.edPostRuolo.Cursor = System.Windows.Forms.Cursors.Default
+        Me.edPostRuolo.EditValue = ""
+        Me.edPostRuolo.Enabled = False
+        Me.edPostRuolo.Location = New System.Drawing.Point(104, 75)
+        Me.edPostRuolo.Name = "edPostRuolo"
+        Me.edPostRuolo.NTSDbField = ""
+        Me.edPostRuolo.NTSForzaVisZoom = False
+        Me.edPostRuolo.NTSOldValue = ""
+        Me.edPostRuolo.Properties.Appearance.BackColor = System.Drawing.Color.White
+        Me.edPostRuolo.Properties.Appearance.Options.UseBackColor = True
+        Me.edPostRuolo.Properties.Appearance.Options.UseTextOptions = True
+        Me.edPostRuolo.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.edPostRuolo.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.edPostRuolo.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.edPostRuolo.Properties.AutoHeight = False
+        Me.edPostRuolo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.edPostRuolo.Properties.MaxLength = 65536
+        Me.edPostRuolo.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.edPostRuolo.Size = New System.Drawing.Size(109, 20)
+        Me.edPostRuolo.TabIndex = 153
+        '
+        'lbPostRuolo
+        '
+        Me.lbPostRuolo.BackColor = System.Drawing.Color.Transparent
+        Me.lbPostRuolo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lbPostRuolo.Location = New System.Drawing.Point(219, 75)
+        Me.lbPostRuolo.Name = "lbPostRuolo"
+        Me.lbPostRuolo.NTSDbField = ""
+        Me.lbPostRuolo.Size = New System.Drawing.Size(284, 20)
+        Me.lbPostRuolo.TabIndex = 152
+        Me.lbPostRuolo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lbPostRuolo.Tooltip = ""
+        Me.lbPostRuolo.UseMnemonic = False
+        '
+        'cmdFont
+        '
+        Me.cmdFont.AllowDrop = True
+        Me.cmdFont.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.cmdFont.ImageAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.cmdFont.ImagePath = ""
+        Me.cmdFont.ImageText = ""
+        Me.cmdFont.Location = New System.Drawing.Point(100, 20)
+        Me.cmdFont.Name = "cmdFont"
+        Me.cmdFont.NTSContextMenu = Nothing
+        Me.cmdFont.Size = New System.Drawing.Size(79, 26)
+        Me.cmdFont.TabIndex = 150
+        Me.cmdFont.Text = "Cambia font"
+        '
+        'cmdColore
+        '
+        Me.cmdColore.AllowDrop = True
+        Me.cmdColore.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.cmdColore.ImagePath = ""
+        Me.cmdColore.ImageText = ""
+        Me.cmdColore.Location = New System.Drawing.Point(100, 46)
+        Me.cmdColore.Name = "cmdColore"
+        Me.cmdColore.NTSContextMenu = Nothing
+        Me.cmdColore.Size = New System.Drawing.Size(79, 26)
+        Me.cmdColore.TabIndex = 149
+        Me.cmdColore.Text = "Cambia colore"
+        '
+        'edTestoPost
+        '
+        Me.edTestoPost.AcceptsTab = True
+        Me.edTestoPost.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.edTestoPost.HideSelection = False
+        Me.edTestoPost.Location = New System.Drawing.Point(184, 21)
+        Me.edTestoPost.Name = "edTestoPost"
+        Me.edTestoPost.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
+        Me.edTestoPost.Size = New System.Drawing.Size(319, 51)
+        Me.edTestoPost.TabIndex = 148
+        Me.edTestoPost.Text = ""
+        '
+        'ckModificaPost
+        '
+        Me.ckModificaPost.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckModificaPost.Location = New System.Drawing.Point(287, 96)
+        Me.ckModificaPost.Name = "ckModificaPost"
+        Me.ckModificaPost.NTSCheckValue = "S"
+        Me.ckModificaPost.NTSUnCheckValue = "N"
+        Me.ckModificaPost.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckModificaPost.Properties.Appearance.Options.UseBackColor = True
+        Me.ckModificaPost.Properties.Appearance.Options.UseTextOptions = True
+        Me.ckModificaPost.Properties.Appearance.TextOptions.WordWrap = DevExpress.Utils.WordWrap.Wrap
+        Me.ckModificaPost.Properties.AutoHeight = False
+        Me.ckModificaPost.Properties.Caption = "Modifica il post prima della pubblicazione"
+        Me.ckModificaPost.Size = New System.Drawing.Size(216, 19)
+        Me.ckModificaPost.TabIndex = 147
+        '
+        'lbTestoPost
+        '
+        Me.lbTestoPost.AutoSize = True
+        Me.lbTestoPost.BackColor = System.Drawing.Color.Transparent
+        Me.lbTestoPost.Location = New System.Drawing.Point(5, 23)
+        Me.lbTestoPost.Name = "lbTestoPost"
+        Me.lbTestoPost.NTSDbField = ""
+        Me.lbTestoPost.Size = New System.Drawing.Size(58, 13)
+        Me.lbTestoPost.TabIndex = 145
+        Me.lbTestoPost.Text = "Testo Post"
+        Me.lbTestoPost.Tooltip = ""
+        Me.lbTestoPost.UseMnemonic = False
+        '
+        'ckPubblicaPost
+        '
+        Me.ckPubblicaPost.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ckPubblicaPost.Location = New System.Drawing.Point(2, 1)
+        Me.ckPubblicaPost.Name = "ckPubblicaPost"
+        Me.ckPubblicaPost.NTSCheckValue = "S"
+        Me.ckPubblicaPost.NTSUnCheckValue = "N"
+        Me.ckPubblicaPost.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.ckPubblicaPost.Properties.Appearance.Options.UseBackColor = True
+        Me.ckPubblicaPost.Properties.Appearance.Options.UseTextOptions = True
+        Me.ckPubblicaPost.Properties.Appearance.TextOptions.WordWrap = DevExpress.Utils.WordWrap.Wrap
+        Me.ckPubblicaPost.Properties.AutoHeight = False
+        Me.ckPubblicaPost.Properties.Caption = "Pubblica in un nuovo post"
+        Me.ckPubblicaPost.Size = New System.Drawing.Size(152, 19)
+        Me.ckPubblicaPost.TabIndex = 144
+        '
+        'lbStatus
+        '
+        Me.lbStatus.AutoSize = True
+        Me.lbStatus.BackColor = System.Drawing.Color.Transparent
+        Me.lbStatus.Location = New System.Drawing.Point(8, 437)
+        Me.lbStatus.Name = "lbStatus"
+        Me.lbStatus.NTSDbField = ""
+        Me.lbStatus.Size = New System.Drawing.Size(46, 13)
+        Me.lbStatus.TabIndex = 8
+        Me.lbStatus.Text = "lbStatus"
+        Me.lbStatus.Tooltip = ""
+        Me.lbStatus.UseMnemonic = False
+        '
+        'FRM__STW3
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.ClientSize = New System.Drawing.Size(629, 455)
+        Me.Controls.Add(Me.lbStatus)
+        Me.Controls.Add(Me.pnMain)
+        Me.Controls.Add(Me.cmdAnnulla)
+        Me.Controls.Add(Me.cmdProcedi)
+        Me.Controls.Add(Me.lbDtelab)
+        Me.Controls.Add(Me.edDtelab)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "FRM__STW3"
+        Me.Text = "STAMPA SU MICROSOFT WORD"
+        CType(Me.dttSmartArt, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edDtelab.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fmWord, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.fmWord.ResumeLayout(False)
+        Me.fmWord.PerformLayout()
+        CType(Me.cbTipofile.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckModifWordAfter.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edFileout.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edModello.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fmSend, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.fmSend.ResumeLayout(False)
+        Me.fmSend.PerformLayout()
+        CType(Me.cbInviaA.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edInviaA.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckDaReferente.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckPec.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckConvPdf.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckConsentiMod.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckAncheAgenti.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckRicConferm.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edOggettoInvio.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cbSendTipo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckSend.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pnMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnMain.ResumeLayout(False)
+        CType(Me.fmPost, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.fmPost.ResumeLayout(False)
+        Me.fmPost.PerformLayout()
+        CType(Me.ckAltriRuoli.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckPostSoloRuolo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.edPostRuolo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckModificaPost.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckPubblicaPost.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class
