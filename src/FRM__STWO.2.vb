@@ -31,7 +31,7 @@ Partial Public Class FRM__STWO
     Dim oEnt As Object = Nothing
     ' On failure the method returns before oCleStwo is assigned, so callers must not use the form
     ' after a False result.
-    If Not SOLNONEXIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STWO", "BE__STWO", oEnt, strMsg, False, "", "") Then
+    If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STWO", "BE__STWO", oEnt, strMsg, False, "", "") Then
       oApp.MsgBoxErr(oApp.Tr(Me, 128963551691027286L, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strMsg & "|"))
       Return False
     End If
@@ -41,7 +41,7 @@ Partial Public Class FRM__STWO
     ' The handler is attached before Init, so events raised during Init already reach the form.
     AddHandler oCleStwo.RemoteEvent, AddressOf GestisciEventiEntity
 
-    If Not oCleStwo.Init(oApp, SOLNONEXScript, bRemoting, strRemoteServer, strRemotePort) Then Return False
+    If Not oCleStwo.Init(oApp, NTSScript, bRemoting, strRemoteServer, strRemotePort) Then Return False
 
     Return True
   End Function
@@ -92,42 +92,42 @@ Partial Public Class FRM__STWO
       cbInviaA.ValueMember = "cod"
       cbInviaA.DisplayMember = "val"
 
-      ckModifWordAfter.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963551845250971L, "Consenti di apportare modifiche al documento di Word creato"), "S", "N")
-      ckConvPdf.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 129821738826231134L, "E-mail: Converti allegati Doc/Docx/Odt in PDF"), "S", "N")
-      cbTipofile.SOLNONEXSetParam(oApp.Tr(Me, 128963552000412186L, "Tipo di file da generare"))
-      edFileout.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552039632191L, "File da creare"), 256)
-      edModello.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552069633151L, "Modello di word da utilizzare"), 256)
-      ckAncheAgenti.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552105415546L, "Invia anche agli agenti per conoscenza"), "S", "N")
-      ckRicConferm.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552208075081L, "Ricevi messaggio di conferma spedizione dal sistema"), "S", "N")
-      edOggettoInvio.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552242607436L, "Oggetto invio automatico"), 500)
-      cbSendTipo.SOLNONEXSetParam(oApp.Tr(Me, 128963552281827441L, "Tipo di invio automatico"))
-      ckSend.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552306828241L, "Invia automaticamente tramite"), "S", "N")
-      edStrProt.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552352142191L, "Serie protocollo"), 10)
-      edProtCost.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552387455821L, "Numero protocollo costante"), 10, False)
+      ckModifWordAfter.NTSSetParam(oMenu, oApp.Tr(Me, 128963551845250971L, "Consenti di apportare modifiche al documento di Word creato"), "S", "N")
+      ckConvPdf.NTSSetParam(oMenu, oApp.Tr(Me, 129821738826231134L, "E-mail: Converti allegati Doc/Docx/Odt in PDF"), "S", "N")
+      cbTipofile.NTSSetParam(oApp.Tr(Me, 128963552000412186L, "Tipo di file da generare"))
+      edFileout.NTSSetParam(oMenu, oApp.Tr(Me, 128963552039632191L, "File da creare"), 256)
+      edModello.NTSSetParam(oMenu, oApp.Tr(Me, 128963552069633151L, "Modello di word da utilizzare"), 256)
+      ckAncheAgenti.NTSSetParam(oMenu, oApp.Tr(Me, 128963552105415546L, "Invia anche agli agenti per conoscenza"), "S", "N")
+      ckRicConferm.NTSSetParam(oMenu, oApp.Tr(Me, 128963552208075081L, "Ricevi messaggio di conferma spedizione dal sistema"), "S", "N")
+      edOggettoInvio.NTSSetParam(oMenu, oApp.Tr(Me, 128963552242607436L, "Oggetto invio automatico"), 500)
+      cbSendTipo.NTSSetParam(oApp.Tr(Me, 128963552281827441L, "Tipo di invio automatico"))
+      ckSend.NTSSetParam(oMenu, oApp.Tr(Me, 128963552306828241L, "Invia automaticamente tramite"), "S", "N")
+      edStrProt.NTSSetParam(oMenu, oApp.Tr(Me, 128963552352142191L, "Serie protocollo"), 10)
+      edProtCost.NTSSetParam(oMenu, oApp.Tr(Me, 128963552387455821L, "Numero protocollo costante"), 10, False)
       ' Accepts 0 to 999999999 with 9 digits and no decimals. The same range applies to the
       ' reminder number.
-      edProtProg.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552414331681L, "Numero protocollo progressivo iniziale"), "0", 9, 0D, 999999999D)
-      opProtProgr.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552440113756L, "Progressivo da"), "S")
-      opProtCostante.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552544179586L, "Costante"), "N")
+      edProtProg.NTSSetParam(oMenu, oApp.Tr(Me, 128963552414331681L, "Numero protocollo progressivo iniziale"), "0", 9, 0D, 999999999D)
+      opProtProgr.NTSSetParam(oMenu, oApp.Tr(Me, 128963552440113756L, "Progressivo da"), "S")
+      opProtCostante.NTSSetParam(oMenu, oApp.Tr(Me, 128963552544179586L, "Costante"), "N")
       ' The interest percentage is limited to 0 to 100.
-      edPerc.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552604650271L, "Percentuale interessi"), oApp.FormatSconti, 6, 0D, 100D)
-      ckCalcInt.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552641370196L, "Calcola interessi fino al "), "S", "N")
-      edDataCalc.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552678558886L, "Data per calcolo interessi"), False)
-      ckIncrSollec.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552705903511L, "Incrementa il numero di solleciti"), "S", "N")
-      ckSolosollecito.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552736529491L, "Stampa solo sollecito num."), "S", "N")
-      edSolosollec.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552764186626L, "Numero sollecito"), "0", 9, 0D, 999999999D)
-      edDtelab.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128963552793718821L, "Data elaborazione"), False)
-      edTipmodel.SOLNONEXSetParamTabe(oMenu, oApp.Tr(Me, 128963552818563366L, "Tipo modello"), 287)
-      ckConsentiMod.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 129007656772009761L, "Consenti di modificare o integrare la mail prima del invio"), "S", "N")
-      edCodruolo.SOLNONEXSetParamTabe(oMenu, oApp.Tr(Me, 128963544701634301L, "Ruolo aziendale"), 249, True)
+      edPerc.NTSSetParam(oMenu, oApp.Tr(Me, 128963552604650271L, "Percentuale interessi"), oApp.FormatSconti, 6, 0D, 100D)
+      ckCalcInt.NTSSetParam(oMenu, oApp.Tr(Me, 128963552641370196L, "Calcola interessi fino al "), "S", "N")
+      edDataCalc.NTSSetParam(oMenu, oApp.Tr(Me, 128963552678558886L, "Data per calcolo interessi"), False)
+      ckIncrSollec.NTSSetParam(oMenu, oApp.Tr(Me, 128963552705903511L, "Incrementa il numero di solleciti"), "S", "N")
+      ckSolosollecito.NTSSetParam(oMenu, oApp.Tr(Me, 128963552736529491L, "Stampa solo sollecito num."), "S", "N")
+      edSolosollec.NTSSetParam(oMenu, oApp.Tr(Me, 128963552764186626L, "Numero sollecito"), "0", 9, 0D, 999999999D)
+      edDtelab.NTSSetParam(oMenu, oApp.Tr(Me, 128963552793718821L, "Data elaborazione"), False)
+      edTipmodel.NTSSetParamTabe(oMenu, oApp.Tr(Me, 128963552818563366L, "Tipo modello"), 287)
+      ckConsentiMod.NTSSetParam(oMenu, oApp.Tr(Me, 129007656772009761L, "Consenti di modificare o integrare la mail prima del invio"), "S", "N")
+      edCodruolo.NTSSetParamTabe(oMenu, oApp.Tr(Me, 128963544701634301L, "Ruolo aziendale"), 249, True)
 
-      cbInviaA.SOLNONEXSetParam(oApp.Tr(Me, 130494741907192661L, "Invia A"))
-      edInviaA.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 130494741907202668L, "Invia A"), 0)
+      cbInviaA.NTSSetParam(oApp.Tr(Me, 130494741907192661L, "Invia A"))
+      edInviaA.NTSSetParam(oMenu, oApp.Tr(Me, 130494741907202668L, "Invia A"), 0)
 
-      edModello.SOLNONEXForzaVisZoom = True
-      edFileout.SOLNONEXForzaVisZoom = True
+      edModello.NTSForzaVisZoom = True
+      edFileout.NTSForzaVisZoom = True
 
-      SOLNONEXScriptExec("InitControls", Me, Nothing)
+      NTSScriptExec("InitControls", Me, Nothing)
 
 
     Catch ex As Exception
@@ -304,7 +304,7 @@ Partial Public Class FRM__STWO
   Public Overridable Sub Zoom()
     Dim oControl As Control = Nothing
     Try
-      oControl = SOLNONEXFindControlFocused(Me)
+      oControl = NTSFindControlFocused(Me)
       If oControl.Name = edModello.Name Then
         OpenFileDialog1.InitialDirectory = oCleStwo.GetPathModello(edModello.Text)
         OpenFileDialog1.FileName = edModello.Text
@@ -334,7 +334,7 @@ Partial Public Class FRM__STWO
           End If
         End If
       Else
-        Me.SOLNONEXCallStandardZoom()
+        Me.NTSCallStandardZoom()
       End If
       ' Focus returns to the control that started the zoom.
       oControl.Focus()

@@ -1,0 +1,198 @@
+''' <summary>
+''' Base entity of the "print to Word" programs: folders and file names, the company database, the
+''' events to the window, and the merge of the records into a Word template.
+''' </summary>
+Public Class CLE__WORD
+    Public Event RemoteEvent(ByVal sender As Object, ByRef e As NTSEventArgs)
+
+    Public oApp As CLE__APP
+    Public oScript As Object
+    Public oCleComm As Object
+    Public strDittaCorrente As String = ""
+    Public strPrgParent As String = ""
+    Public strTipork As String = " "
+    Public strQuery As String = ""
+    Public strSelectEx As String = ""
+    Public strPathFile As String = ""
+    Public strNomeFile As String = ""
+    Public strPathModelli As String = ""
+    Public strPathDocumenti As String = ""
+    Public strWordVersion As String = ""
+    Public strPec As String = ""
+    Public bUsaPec As Boolean
+    Public strTipoInviaA As String = ""
+    Public strInviaA As String = ""
+    Public dtrDitta As DataRow
+    Public dttWmai As New DataTable
+    Public dttPubblica As New DataTable
+
+    Public Overridable Function Init(ByRef App As CLE__APP, ByRef Script As Object, ByVal bRemoting As Boolean, ByVal strRemoteServer As String, ByVal strRemotePort As String) As Boolean
+        oApp = App
+        oScript = Script
+        Return True
+    End Function
+
+    ''' <summary>The calling program; it decides the type of the documents (strTipork).</summary>
+    Public Property PrgParent As String
+        Get
+            Return strPrgParent
+        End Get
+        Set(value As String)
+            strPrgParent = value
+            If value = "BNCGSTSC" Then strTipork = "S"
+        End Set
+    End Property
+
+    Public Sub ThrowRemoteEvent(ByVal strEvento As String)
+        Dim e As New NTSEventArgs(strEvento, "")
+        RaiseEvent RemoteEvent(Me, e)
+    End Sub
+
+    '-------------------------------------------------------------------------------------------
+    ' Company database
+    '-------------------------------------------------------------------------------------------
+    ''' <summary>Runs a query, its values as parameters @p0, @p1, ...</summary>
+    Public Function Leggi(ByVal strSql As String, ByVal ParamArray aValori() As Object) As DataTable
+        Using cmd As IDbCommand = oApp.Db.Connection.CreateCommand()
+            cmd.CommandText = strSql
+            For i As Integer = 0 To aValori.Length - 1
+                Dim oPar As IDbDataParameter = cmd.CreateParameter()
+                oPar.ParameterName = "@p" & i
+                oPar.Value = If(aValori(i), DBNull.Value)
+                cmd.Parameters.Add(oPar)
+            Next
+            Dim dtt As New DataTable
+            Using rdr As IDataReader = cmd.ExecuteReader()
+                dtt.Load(rdr)
+            End Using
+            Return dtt
+        End Using
+    End Function
+
+    ''' <summary>True when the company exists; its data is kept for the documents.</summary>
+    Public Function LeggiDatiDitta(ByVal strDitta As String) As Boolean
+        Dim dtt As DataTable = Leggi("SELECT * FROM tabditt WHERE codditt = @p0", strDitta)
+        If dtt.Rows.Count = 0 Then Return False
+        strDittaCorrente = strDitta
+        dtrDitta = dtt.Rows(0)
+        Return True
+    End Function
+
+    ''' <summary>The description of a code in a table; False with the reason when the code is not there (an empty code is accepted).</summary>
+    Public Function ValidaCodice(ByVal strSql As String, ByVal oCodice As Object, ByVal strTabella As String, ByRef strDescr As String, ByRef strErr As String) As Boolean
+        strDescr = ""
+        If CLN__STD.NTSCStr(oCodice).Trim = "" OrElse CLN__STD.NTSCStr(oCodice) = "0" Then Return True
+        Dim dtt As DataTable = Leggi(strSql, oCodice)
+        If dtt.Rows.Count = 0 Then
+            strErr = oApp.Tr(Me, 0, strTabella & " |" & CLN__STD.NTSCStr(oCodice) & "| inesistente")
+            Return False
+        End If
+        strDescr = CLN__STD.NTSCStr(dtt.Rows(0)(0))
+        Return True
+    End Function
+
+    Public Function edCodruolo_Validated(ByVal strCodruolo As String, ByRef strDescr As String, ByRef strErr As String) As Boolean
+        Return ValidaCodice("SELECT tb_desruaz FROM tabruaz WHERE tb_codruaz = @p0", strCodruolo, "Ruolo aziendale", strDescr, strErr)
+    End Function
+
+    ''' <summary>The e-mail address of a user of the program.</summary>
+    Public Function GetEmailOperatFromUser(ByVal strUser As String, ByRef strEmail As String) As Boolean
+        Dim dtt As DataTable = Leggi("SELECT op_email FROM opnome WHERE opnome = @p0", strUser)
+        If dtt.Rows.Count = 0 Then Return False
+        strEmail = CLN__STD.NTSCStr(dtt.Rows(0)(0))
+        Return True
+    End Function
+
+    '-------------------------------------------------------------------------------------------
+    ' Folders and file names
+    '-------------------------------------------------------------------------------------------
+    ''' <summary>The settings' program name: the calling program's.</summary>
+    Public Function LeggiNomeProgr() As String
+        Return strPrgParent
+    End Function
+
+    ''' <summary>The template and output folders of the company, from the settings (default: Modelli and Documenti in the working folder).</summary>
+    Public Sub LeggiPercorsi()
+        strPathModelli = Cartella(oApp.GetSettingBusDitt(strDittaCorrente, "BN__STWO", "OPZIONI", ".", "PathModelli", Path.Combine(oApp.NetDir, "Modelli")))
+        strPathDocumenti = Cartella(oApp.GetSettingBusDitt(strDittaCorrente, "BN__STWO", "OPZIONI", ".", "PathDocumenti", Path.Combine(oApp.NetDir, "Documenti")))
+    End Sub
+
+    ''' <summary>A path as this system writes it (the windows write "\").</summary>
+    Public Shared Function Percorso(ByVal strPath As String) As String
+        Return strPath.Trim.Replace("\"c, Path.DirectorySeparatorChar)
+    End Function
+
+    ''' <summary>The folder, created when missing, with the separator at its end.</summary>
+    Public Shared Function Cartella(ByVal strPath As String) As String
+        strPath = Percorso(strPath).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(strPath)
+        Return strPath
+    End Function
+
+    Public Function GetPathModello(ByVal strModello As String) As String
+        Dim strDir As String = Path.GetDirectoryName(Percorso(strModello))
+        Return If(String.IsNullOrEmpty(strDir), strPathModelli, strDir)
+    End Function
+
+    Public Function GetPathDaGenerare(ByVal strModello As String) As String
+        Return strPathDocumenti
+    End Function
+
+    Public Function GetNomeDaFile(ByVal strFile As String) As String
+        Return Path.GetFileNameWithoutExtension(Percorso(strFile))
+    End Function
+
+    ''' <summary>The extension of the documents made on the template.</summary>
+    Public Function RitornaExt(ByVal strModello As String) As String
+        Select Case Path.GetExtension(Percorso(strModello)).ToLower
+            Case ".dotx", ".docx" : Return ".docx"
+            Case ".ott", ".odt" : Return ".odt"
+            Case Else : Return ".doc"
+        End Select
+    End Function
+
+    Public Sub GetWordVersion()
+        Dim oWord As Object = CreateObject("Word.Application")
+        strWordVersion = oWord.Version
+        oWord.Quit()
+    End Sub
+
+    '-------------------------------------------------------------------------------------------
+    ' Merge
+    '-------------------------------------------------------------------------------------------
+    ''' <summary>A value as it is written in the document.</summary>
+    Public Shared Function ValoreWord(ByVal oVal As Object) As String
+        If TypeOf oVal Is Date Then Return CDate(oVal).ToShortDateString
+        If TypeOf oVal Is Decimal OrElse TypeOf oVal Is Double Then Return CDec(oVal).ToString("#,##0.00")
+        Return CLN__STD.NTSCStr(oVal).Replace(ControlChars.Tab, " ").Replace(vbCr, " ").Replace(vbLf, " ")
+    End Function
+
+    ''' <summary>
+    ''' Merges the records into the template through Word, one section per record, and saves the
+    ''' document as strFile; with bModifica Word stays open on it for editing.
+    ''' </summary>
+    Public Sub CreaDocumento(ByVal aRecord As IEnumerable(Of DataRow), ByVal strModello As String, ByVal strFile As String, ByVal bModifica As Boolean)
+        Dim aRighe As List(Of DataRow) = aRecord.ToList
+        Dim dtt As DataTable = aRighe(0).Table
+        Dim strDati As String = Path.GetTempFileName()
+        Dim sb As New Text.StringBuilder
+        sb.AppendLine(String.Join(ControlChars.Tab, dtt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
+        For Each dtr As DataRow In aRighe
+            sb.AppendLine(String.Join(ControlChars.Tab, dtr.ItemArray.Select(Function(o) ValoreWord(o))))
+        Next
+        File.WriteAllText(strDati, sb.ToString)
+        Dim oWord As Object = CreateObject("Word.Application")
+        Dim oDoc As Object = oWord.Documents.Add(Percorso(strModello))
+        oDoc.MailMerge.OpenDataSource(strDati)
+        oDoc.MailMerge.Execute()
+        oDoc.Close()
+        Directory.CreateDirectory(Path.GetDirectoryName(Percorso(strFile)))
+        oWord.ActiveDocument.SaveAs(Percorso(strFile))
+        File.Delete(strDati)
+        If bModifica Then
+            oWord.Visible = True
+        Else
+            oWord.Quit()
+        End If
+    End Sub
+End Class

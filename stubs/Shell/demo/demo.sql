@@ -1,0 +1,15 @@
+-- Demo rows of the company PROVA (stand-in data for the README's start commands).
+INSERT INTO tabditt VALUES ('PROVA', 'Prova S.r.l.', 'Via Roma 1', '20100', 'Milano', 'MI', '01234567890');
+
+INSERT INTO anagra VALUES ('PROVA', 1001, 'Rossi Mario S.p.A.', 'Via Verdi 10', '10100', 'Torino', 'TO', 'amministrazione@rossi.example', '011555111');
+INSERT INTO anagra VALUES ('PROVA', 1002, 'Bianchi & C. S.n.c.', 'Corso Italia 5', '16100', 'Genova', 'GE', '', '010555222');
+
+INSERT INTO scaden VALUES ('PROVA', 1, 1001, 2026, 101, 101, '2026-01-15', '2026-02-28', 1200.50, 0);
+INSERT INTO scaden VALUES ('PROVA', 2, 1001, 2026, 102, 102, '2026-02-10', '2026-03-31', 830.00, 1);
+INSERT INTO scaden VALUES ('PROVA', 3, 1002, 2026, 103, 103, '2026-03-01', '2026-04-30', 455.20, 0);
+
+INSERT INTO tabruaz VALUES ('AMM', 'Amministrazione');
+INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
+INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
+
+INSERT INTO opnome VALUES ('admin', 'admin@prova.example');

@@ -1,0 +1,95 @@
+''' <summary>Payment reminders (BN__STWO): FRM__STWO and FRM__STWO_F as the shell opens them for BNCGSTSC.</summary>
+Public Class StwoTests
+    Const QUERY As String = "SELECT * FROM scaden WHERE codditt = 'PROVA'"
+
+    Private Shared Function Procedi(ByVal amb As Ambiente, ByVal strForm As String, ByVal strTipo As String, ByVal strOut As String) As Object
+        Dim frm As Object = amb.Apri(strForm, Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
+        frm.edModello.Text = Path.Combine(amb.Modelli, "sollecito.dot")
+        frm.cbTipofile.SelectedValue = strTipo
+        frm.edFileout.Text = strOut
+        frm.edDtelab.Text = "10/12/2026"
+        frm.cmdProcedi.PerformClick()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub UnicoFileConTutteLeScadenze()
+        Using amb As New Ambiente
+            Dim strOut As String = Path.Combine(amb.Dir, "out", "solleciti.doc")
+            Procedi(amb, "FRM__STWO", "U", strOut)
+            Dim strDoc As String = File.ReadAllText(strOut)
+            Assert.Equal(3, strDoc.Split(ChrW(12)).Length)
+            Assert.Contains("partita 101/2026", strDoc)
+            Assert.Contains("partita 103/2026", strDoc)
+            Assert.Contains("Spett.le Bianchi & C. S.n.c.", strDoc)
+            Assert.Contains("Milano, 10/12/2026", strDoc)
+            Assert.DoesNotContain("«", strDoc)
+            Assert.Contains("Elaborazione completata", amb.Log)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnFilePerContoConLeSoleSueScadenze()
+        Using amb As New Ambiente
+            Dim strOut As String = Path.Combine(amb.Dir, "out") & "\"
+            Procedi(amb, "FRM__STWO_F", "M", strOut)
+            Dim aFile() As String = Directory.GetFiles(Path.Combine(amb.Dir, "out")).OrderBy(Function(f) f).ToArray
+            Assert.Equal({"sollecito_1001.doc", "sollecito_1002.doc"}, aFile.Select(Function(f) Path.GetFileName(f)).ToArray)
+            Dim strRossi As String = File.ReadAllText(aFile(0))
+            Assert.Equal(2, strRossi.Split(ChrW(12)).Length)
+            Assert.Contains("partita 102/2026", strRossi)
+            Assert.DoesNotContain("Bianchi", strRossi)
+            Assert.Contains("partita 103/2026", File.ReadAllText(aFile(1)))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData(Nothing, "")>
+    <InlineData("XXX", " (Codice ditta XXX non valido)")>
+    <InlineData("PROVA", " (Query per la selezione dei record)")>
+    Public Sub LoadSenzaParametriValidiChiude(ByVal strDitta As String, ByVal strErr As String)
+        Using amb As New Ambiente
+            Dim oPar As SytaVan.CLE__CLDP = If(strDitta Is Nothing, Nothing, Ambiente.Par(strDitta, "BNCGSTSC", ""))
+            Dim frm As Form = amb.Apri("FRM__STWO", oPar)
+            Assert.Contains("Il programma di stampa su Word è stato chiamato senza passaggio delle informazioni necessarie per essere utilizzato" & strErr, amb.Log)
+            Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RuoloETipoModelloNotiEIgnoti()
+        Using amb As New Ambiente
+            Dim frm As Object = amb.Apri("FRM__STWO", Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
+            frm.edCodruolo.Text = "amm"
+            frm.edCodRuolo_Validated(Nothing, EventArgs.Empty)
+            Assert.Equal("Amministrazione", frm.lbDesruolo.Text)
+            frm.edCodruolo.Text = "XYZ"
+            frm.edCodRuolo_Validated(Nothing, EventArgs.Empty)
+            Assert.Equal("", frm.edCodruolo.Text)
+            Assert.Contains("Ruolo aziendale XYZ inesistente", amb.Log)
+
+            frm.edTipmodel.Text = "1"
+            frm.edTipmodelp_Validated(Nothing, EventArgs.Empty)
+            Assert.Equal("Solleciti di pagamento", frm.lbTipmodel.Text)
+            frm.edTipmodel.Text = "9"
+            frm.edTipmodelp_Validated(Nothing, EventArgs.Empty)
+            Assert.Equal("0", frm.edTipmodel.Text)
+            Assert.Contains("Tipo modello 9 inesistente", amb.Log)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UltimoModelloDellaDittaTornaAllaRiapertura()
+        Using amb As New Ambiente
+            Dim strModello As String = Path.Combine(amb.Modelli, "sollecito.dot")
+            Dim frm As Object = amb.Apri("FRM__STWO", Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
+            frm.edModello.Text = strModello
+            frm.ckConvPdf.Checked = True
+            frm.cmdProcedi.PerformClick()
+            frm.Close()
+            frm = amb.Apri("FRM__STWO", Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
+            Assert.Equal(strModello, frm.edModello.Text)
+            Assert.True(frm.ckConvPdf.Checked)
+        End Using
+    End Sub
+End Class
