@@ -66,7 +66,8 @@ Public Class CLN__STD
     ''' </summary>
     Public Shared Function NTSIstanziaDll(ByVal strServerDir As String, ByVal strNetDir As String, ByVal strDllChiamante As String,
                                           ByVal strEntity As String, ByRef oEntity As Object, ByRef strErr As String,
-                                          ByVal bRemoting As Boolean, ByVal strServer As String, ByVal strPort As String) As Boolean
+                                          Optional ByVal bRemoting As Boolean = False, Optional ByVal strServer As String = "", Optional ByVal strPort As String = "",
+                                          Optional ByVal NTSSuFileEseguibile As Boolean = True) As Boolean
         Dim strTipo As String = "SytaVan.CLE" & strEntity.Substring(2)
         For Each oAss As Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies()
             Dim tEnt As Type = oAss.GetType(strTipo)
@@ -128,8 +129,18 @@ Public Class NTSEventArgs
     End Sub
 End Class
 
-''' <summary>Basic types shared by the data layer: none of them is used by the child programs here.</summary>
+''' <summary>Basic types shared by the shell and the child programs.</summary>
 Public Module CLDBASICTY
+    ''' <summary>Table numbers of the zooms (NTSSetParamTabe), see CLE__MENU.Tabelle.</summary>
+    Public Class enumTables
+        Public Const AngrafClieFor As Integer = 3
+    End Class
+
+    Public Class NTSTableNum
+        Public Const CLIENTI As Integer = 3
+        Public Const COMMESSE As Integer = 290
+        Public Const TIPO_COMMESSA As Integer = 291
+    End Class
 End Module
 
 ''' <summary>The constants shared by the shell and the child programs.</summary>

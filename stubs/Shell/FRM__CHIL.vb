@@ -44,7 +44,7 @@ Public Class FRM__CHIL
         End Get
     End Property
 
-    Public Function NTSScriptExec(ByVal strEvento As String, ByVal oSender As Object, ByVal oParam As Object) As Object
+    Public Function NTSScriptExec(ByVal strEvento As String, ByVal oSender As Object, Optional ByVal oParam As Object = Nothing) As Object
         Return Nothing
     End Function
 
@@ -75,6 +75,11 @@ Public Class FRM__CHIL
         Loop
         Return ctrl
     End Function
+
+    ''' <summary>Validates the control that has the focus, as leaving it would.</summary>
+    Public Sub ValidaLastControl()
+        ValidateChildren()
+    End Sub
 
     ''' <summary>F5 on a field with a table: the zoom of that table, and the chosen code goes back.</summary>
     Public Sub NTSCallStandardZoom()

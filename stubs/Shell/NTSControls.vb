@@ -44,9 +44,20 @@ Public Class NTSTextBox
         If bMaiuscolo Then CharacterCasing = CharacterCasing.Upper
     End Sub
 
+    ''' <summary>Raised after validation when the value differs from the one the field had on entering.</summary>
+    Public Event ValidatedAndChanged As EventHandler
+
     Protected Overrides Sub OnEnter(e As EventArgs)
         NTSOldValue = Text
         MyBase.OnEnter(e)
+    End Sub
+
+    Protected Overrides Sub OnValidated(e As EventArgs)
+        MyBase.OnValidated(e)
+        If Text <> NTSOldValue Then
+            NTSOldValue = Text
+            RaiseEvent ValidatedAndChanged(Me, e)
+        End If
     End Sub
 
     ''' <summary>Refuses what the field's parameters do not allow: the message, then the old value.</summary>
