@@ -54,27 +54,24 @@ Partial Public Class CLE__STWO
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bncgstsc(True, bSolosollecito, nSolosollec)
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessuna scadenza da elaborare")
             dtt.Columns.Add("dataelab", GetType(String), CLN__STD.CStrSQL(strDtelab))
+            NuovaElaborazione()
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & CLN__STD.NTSCStr(dtr("sc_conto")))
             Next
             If strTipofile = "U" Then
                 CreaDocumento(dtt.Rows.Cast(Of DataRow), strModello, strFileout, bModifWordAfter)
+                DocumentoCreato(Percorso(strFileout), "")
             Else
                 Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
                 For Each grp In dtt.Rows.Cast(Of DataRow).GroupBy(Function(r) CLN__STD.NTSCStr(r("sc_conto")))
-                    CreaDocumento(grp, strModello, Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello), False)
+                    Dim strFile As String = Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello)
+                    CreaDocumento(grp, strModello, strFile, False)
+                    DocumentoCreato(strFile, grp.Key)
                 Next
             End If
-            Return True
+            Return ConcludiElaborazione(bSend, strSendTipo, strOggetto, bRicConferm, bAncheAgenti, bConsentiMod, bConvPdf, strCodruolo, strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)
         End Try
-    End Function
-
-    ''' <summary>Shows the reason of a failed run, gives it back in strMsg, and returns False.</summary>
-    Public Function Errore(ByRef strMsg As String, ByVal strErr As String) As Boolean
-        strMsg = oApp.Tr(Me, 0, strErr)
-        oApp.MsgBoxErr(strMsg)
-        Return False
     End Function
 End Class

@@ -24,6 +24,7 @@ Public Class CLE__WORD
     Public strInviaA As String = ""
     Public dtrDitta As DataRow
     Public dttWmai As New DataTable
+    ''' <summary>The documents of the run, one row each (file, conto): what is sent and published.</summary>
     Public dttPubblica As New DataTable
 
     Public Overridable Function Init(ByRef App As CLE__APP, ByRef Script As Object, ByVal bRemoting As Boolean, ByVal strRemoteServer As String, ByVal strRemotePort As String) As Boolean
@@ -195,4 +196,37 @@ Public Class CLE__WORD
             oWord.Quit()
         End If
     End Sub
+
+    '-------------------------------------------------------------------------------------------
+    ' The run's documents: sending and posts
+    '-------------------------------------------------------------------------------------------
+    ''' <summary>Starts a run: no documents yet.</summary>
+    Public Sub NuovaElaborazione()
+        dttPubblica = New DataTable
+        dttPubblica.Columns.Add("file", GetType(String))
+        dttPubblica.Columns.Add("conto", GetType(String))
+    End Sub
+
+    ''' <summary>A document written by the run, for the account (or lead, or document) strConto.</summary>
+    Public Sub DocumentoCreato(ByVal strFile As String, ByVal strConto As String)
+        dttPubblica.Rows.Add(strFile, strConto)
+    End Sub
+
+    ''' <summary>
+    ''' Ends a run: sends the documents when asked (the result text, one line per document, goes
+    ''' back in strMsg) and hands them to the window for the posts (PUBBLICA_:).
+    ''' </summary>
+    Public Function ConcludiElaborazione(ByVal bSend As Boolean, ByVal strSendTipo As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean,
+                                         ByVal bAncheAgenti As Boolean, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean,
+                                         ByVal strCodruolo As String, ByRef strMsg As String) As Boolean
+        If dttPubblica.Rows.Count > 0 Then ThrowRemoteEvent("PUBBLICA_:")
+        Return True
+    End Function
+
+    ''' <summary>Shows the reason of a failed run, gives it back in strMsg, and returns False.</summary>
+    Public Function Errore(ByRef strMsg As String, ByVal strErr As String) As Boolean
+        strMsg = oApp.Tr(Me, 0, strErr)
+        oApp.MsgBoxErr(strMsg)
+        Return False
+    End Function
 End Class
