@@ -21,3 +21,6 @@ CREATE TABLE opnome (opnome TEXT PRIMARY KEY, op_email TEXT);
 
 -- Settings of the programs (ditta '' holds the general value)
 CREATE TABLE settings (ditta TEXT, prog TEXT, sezione TEXT, sottosez TEXT, chiave TEXT, valore TEXT);
+
+-- Template presets per template type and reminder number (payment reminders, file type P)
+CREATE TABLE tabtmodsol (tb_codtmod INTEGER, tb_numsoll INTEGER, tb_modello TEXT, PRIMARY KEY (tb_codtmod, tb_numsoll));

@@ -2,14 +2,25 @@
 Public Class StwoTests
     Const QUERY As String = "SELECT * FROM scaden WHERE codditt = 'PROVA'"
 
-    Private Shared Function Procedi(ByVal amb As Ambiente, ByVal strForm As String, ByVal strTipo As String, ByVal strOut As String) As Object
+    ''' <summary>Opens the window, sets the options (Imposta, after the file type), then Procedi.</summary>
+    Private Shared Function Procedi(ByVal amb As Ambiente, ByVal strForm As String, ByVal strTipo As String, ByVal strOut As String,
+                                    Optional ByVal Imposta As Action(Of Object) = Nothing) As Object
         Dim frm As Object = amb.Apri(strForm, Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
         frm.edModello.Text = Path.Combine(amb.Modelli, "sollecito.dot")
         frm.cbTipofile.SelectedValue = strTipo
         frm.edFileout.Text = strOut
         frm.edDtelab.Text = "10/12/2026"
+        If Imposta IsNot Nothing Then Imposta(frm)
         frm.cmdProcedi.PerformClick()
         Return frm
+    End Function
+
+    Private Shared Function Cartella(ByVal amb As Ambiente) As String
+        Return Path.Combine(amb.Dir, "out") & "\"
+    End Function
+
+    Private Shared Function Documento(ByVal amb As Ambiente, ByVal strNome As String) As String
+        Return File.ReadAllText(Path.Combine(amb.Dir, "out", strNome))
     End Function
 
     <Fact>
@@ -90,6 +101,74 @@ Public Class StwoTests
             frm = amb.Apri("FRM__STWO", Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
             Assert.Equal(strModello, frm.edModello.Text)
             Assert.True(frm.ckConvPdf.Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PreimpostazioneDelTipoModelloPerIlNumeroDiSollecito()
+        Using amb As New Ambiente
+            Dim SolloSollecito = Function(n As String) New Action(Of Object)(Sub(frm)
+                                                                                 frm.ckSolosollecito.Checked = True
+                                                                                 frm.edSolosollec.Text = n
+                                                                                 frm.cbTipofile.SelectedValue = "P"
+                                                                                 frm.edTipmodel.Text = "1"
+                                                                                 frm.edFileout.Text = Cartella(amb)
+                                                                             End Sub)
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb), SolloSollecito("1"))
+            Assert.Equal({"sollecito_1001.doc"}, Directory.GetFiles(Path.Combine(amb.Dir, "out")).Select(Function(f) Path.GetFileName(f)).ToArray)
+            Dim strDoc As String = Documento(amb, "sollecito_1001.doc")
+            Assert.Contains("secondo sollecito", strDoc)
+            Assert.Contains("partita 102/2026", strDoc)
+            Assert.DoesNotContain("partita 101/2026", strDoc)
+
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb), SolloSollecito("3"))
+            Assert.Contains("Nessun modello preimpostato per il tipo modello 1 e il sollecito n. 3", amb.Log)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InteressiDiMoraETotaleDelConto()
+        Using amb As New Ambiente
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb), Sub(frm)
+                                                               frm.ckCalcInt.Checked = True
+                                                               frm.edDataCalc.Text = "2026-12-10"
+                                                               frm.edPerc.Text = "10"
+                                                           End Sub)
+            Dim strDoc As String = Documento(amb, "sollecito_1001.doc")
+            ' 1200.50 due on 28/02/2026: 285 days at 10% a year; 830.00 due on 31/03/2026: 254 days.
+            Assert.Contains("di euro 1,200.50, interessi di mora euro 93.74.", strDoc)
+            Assert.Contains("di euro 830.00, interessi di mora euro 57.76.", strDoc)
+            Assert.Contains("Totale dovuto: euro 2,182.00.", strDoc)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContatoreSollecitiSoloPerLeScadenzeStampate()
+        Using amb As New Ambiente
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb), Sub(frm)
+                                                               frm.ckSolosollecito.Checked = True
+                                                               frm.edSolosollec.Text = "0"
+                                                               frm.ckIncrSollec.Checked = True
+                                                           End Sub)
+            Dim dtt As DataTable = amb.Menu.App.Db.Leggi("SELECT sc_numsoll FROM scaden ORDER BY sc_id")
+            Assert.Equal({1L, 1L, 1L}, dtt.Rows.Cast(Of DataRow).Select(Function(r) CLng(r("sc_numsoll"))).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProtocolloProgressivoPerDocumentoECostante()
+        Using amb As New Ambiente
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb), Sub(frm)
+                                                               frm.opProtProgr.Checked = True
+                                                               frm.edProtProg.Text = "7"
+                                                               frm.edStrProt.Text = "A"
+                                                           End Sub)
+            Assert.Contains("Prot. 7/A", Documento(amb, "sollecito_1001.doc"))
+            Assert.Contains("Prot. 8/A", Documento(amb, "sollecito_1002.doc"))
+
+            Procedi(amb, "FRM__STWO", "M", Cartella(amb))
+            Assert.Contains("Prot. 1" & vbLf, Documento(amb, "sollecito_1001.doc"))
+            Assert.Contains("Prot. 1" & vbLf, Documento(amb, "sollecito_1002.doc"))
         End Using
     End Sub
 End Class

@@ -13,3 +13,5 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+INSERT INTO tabtmodsol VALUES (1, 0, 'sollecito.dot');
+INSERT INTO tabtmodsol VALUES (1, 1, 'sollecito2.dot');
