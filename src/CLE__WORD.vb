@@ -219,8 +219,112 @@ Public Class CLE__WORD
     Public Function ConcludiElaborazione(ByVal bSend As Boolean, ByVal strSendTipo As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean,
                                          ByVal bAncheAgenti As Boolean, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean,
                                          ByVal strCodruolo As String, ByRef strMsg As String) As Boolean
+        If bSend Then InviaDocumenti(strSendTipo, strOggetto, bRicConferm, bAncheAgenti, bConsentiMod, bConvPdf, strCodruolo, strMsg)
         If dttPubblica.Rows.Count > 0 Then ThrowRemoteEvent("PUBBLICA_:")
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Sends each document of the run to its account by the channel strSendTipo (" " the account's
+    ''' own, "S" e-mail, "X" "N" "Z" "H" fax); with bConsentiMod the e-mails are not sent but handed
+    ''' to the e-mail window (dttWmai, APRIWMAI_:). The result, one line per document, in strMsg.
+    ''' </summary>
+    Public Sub InviaDocumenti(ByVal strSendTipo As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean, ByVal bAncheAgenti As Boolean,
+                              ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean, ByVal strCodruolo As String, ByRef strMsg As String)
+        Dim sbEsito As New Text.StringBuilder
+        dttWmai = New DataTable
+        For Each strCol As String In {"conto", "destinatari", "cc", "oggetto", "allegato"}
+            dttWmai.Columns.Add(strCol, GetType(String))
+        Next
+        For Each dtrDoc As DataRow In dttPubblica.Rows
+            Dim strConto As String = CLN__STD.NTSCStr(dtrDoc("conto"))
+            Dim strFile As String = CLN__STD.NTSCStr(dtrDoc("file"))
+            ThrowRemoteEvent("SENDDOC__:" & Path.GetFileName(strFile))
+            Dim dttConto As DataTable = Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, strConto)
+            If dttConto.Rows.Count = 0 Then
+                sbEsito.AppendLine(Path.GetFileName(strFile) & ": " & oApp.Tr(Me, 0, "conto |" & strConto & "| inesistente, documento non inviato"))
+                Continue For
+            End If
+            Dim dtrConto As DataRow = dttConto.Rows(0)
+            Dim strTipo As String = If(strSendTipo = " ", CLN__STD.NTSCStr(dtrConto("an_tipinvio")), strSendTipo)
+            Dim strEsito As String
+            If strTipo = "S" Then
+                strEsito = InviaEmail(dtrConto, strFile, strOggetto, bRicConferm, bAncheAgenti, bConsentiMod, bConvPdf, strCodruolo)
+            ElseIf strTipo.Trim = "" Then
+                strEsito = oApp.Tr(Me, 0, "nessun tipo di invio indicato in anagrafica, documento non inviato")
+            ElseIf CLN__STD.NTSCStr(dtrConto("an_faxtlx")).Trim = "" Then
+                strEsito = oApp.Tr(Me, 0, "nessun numero di fax, documento non inviato")
+            Else
+                CLE__FAX.Invia(oApp, strTipo, CLN__STD.NTSCStr(dtrConto("an_faxtlx")), strFile, strOggetto)
+                strEsito = oApp.Tr(Me, 0, "inviato via fax al |" & CLN__STD.NTSCStr(dtrConto("an_faxtlx")) & "|")
+            End If
+            sbEsito.AppendLine(oApp.Tr(Me, 0, "Conto |" & strConto & "| (" & Path.GetFileName(strFile) & "): ") & strEsito)
+        Next
+        If dttWmai.Rows.Count > 0 Then ThrowRemoteEvent("APRIWMAI_:")
+        strMsg = sbEsito.ToString
+    End Sub
+
+    ''' <summary>The e-mail of a document: to the account (or its contacts with the role strCodruolo), as the window's "Invia A" says; the outcome.</summary>
+    Public Function InviaEmail(ByVal dtrConto As DataRow, ByVal strFile As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean,
+                               ByVal bAncheAgenti As Boolean, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean, ByVal strCodruolo As String) As String
+        Dim lA As New List(Of String)
+        Dim lCc As New List(Of String)
+        If strCodruolo.Trim <> "" Then
+            lA.AddRange(Leggi("SELECT cc_email FROM contatti WHERE codditt = @p0 AND cc_conto = @p1 AND cc_ruolo = @p2", strDittaCorrente, dtrConto("an_conto"), strCodruolo).
+                        Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r(0))))
+        End If
+        If lA.Count = 0 Then lA.Add(CLN__STD.NTSCStr(dtrConto("an_email")))
+        If strInviaA.Trim <> "" Then
+            If strTipoInviaA = "O" Then lA.Clear()
+            lA.Add(strInviaA.Trim)
+        End If
+        lA.RemoveAll(Function(s) s.Trim = "")
+        If lA.Count = 0 Then Return oApp.Tr(Me, 0, "nessun indirizzo e-mail, documento non inviato")
+        If bAncheAgenti Then
+            lCc.AddRange(Leggi("SELECT ag_email FROM agenti WHERE codditt = @p0 AND ag_codage = @p1", strDittaCorrente, dtrConto("an_agente")).
+                         Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r(0))).Where(Function(s) s.Trim <> ""))
+        End If
+        If bConvPdf AndAlso {".doc", ".docx", ".odt"}.Contains(Path.GetExtension(strFile).ToLower) Then strFile = ConvertiInPdf(strFile)
+        If bConsentiMod Then
+            dttWmai.Rows.Add(dtrConto("an_conto"), String.Join(";", lA), String.Join(";", lCc), strOggetto, strFile)
+            Return oApp.Tr(Me, 0, "e-mail a |" & String.Join(";", lA) & "| passata alla finestra di invio")
+        End If
+        Dim strMittente As String = ""
+        If Not (bUsaPec AndAlso GetEmailOperatFromUser(strPec, strMittente)) Then GetEmailOperatFromUser(oApp.User.Nome, strMittente)
+        If strMittente = "" Then strMittente = oApp.GetSettingBusDitt(strDittaCorrente, "BSXXCMAI", "OPZIONI", ".", "Mittente", "sytavan@localhost")
+        Using oMsg As New Net.Mail.MailMessage()
+            oMsg.From = New Net.Mail.MailAddress(strMittente)
+            lA.ForEach(Sub(s) oMsg.To.Add(s))
+            lCc.ForEach(Sub(s) oMsg.CC.Add(s))
+            oMsg.Subject = strOggetto
+            oMsg.Body = strOggetto
+            oMsg.Attachments.Add(New Net.Mail.Attachment(strFile))
+            If bRicConferm Then
+                oMsg.DeliveryNotificationOptions = Net.Mail.DeliveryNotificationOptions.OnSuccess Or Net.Mail.DeliveryNotificationOptions.OnFailure
+                oMsg.Headers.Add("Disposition-Notification-To", strMittente)
+            End If
+            Using oSmtp As Net.Mail.SmtpClient = ClientPosta()
+                oSmtp.Send(oMsg)
+            End Using
+        End Using
+        Return oApp.Tr(Me, 0, "inviato per e-mail a |" & String.Join(";", lA.Concat(lCc)) & "|")
+    End Function
+
+    ''' <summary>The mail server of the settings (SmtpServer), or else the pickup folder (PickupFolder, default Posta in the working folder).</summary>
+    Public Function ClientPosta() As Net.Mail.SmtpClient
+        Dim strServer As String = oApp.GetSettingBusDitt(strDittaCorrente, "BSXXCMAI", "OPZIONI", ".", "SmtpServer", "")
+        If strServer <> "" Then Return New Net.Mail.SmtpClient(strServer)
+        Return New Net.Mail.SmtpClient With {.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory,
+            .PickupDirectoryLocation = Cartella(oApp.GetSettingBusDitt(strDittaCorrente, "BSXXCMAI", "OPZIONI", ".", "PickupFolder", Path.Combine(oApp.NetDir, "Posta")))}
+    End Function
+
+    ''' <summary>The document converted to PDF by Word, beside it.</summary>
+    Public Function ConvertiInPdf(ByVal strFile As String) As String
+        Dim strPdf As String = Path.ChangeExtension(strFile, ".pdf")
+        Dim oWord As Object = CreateObject("Word.Application")
+        oWord.Documents.Open(strFile).SaveAs(strPdf, 17)
+        oWord.Quit()
+        Return strPdf
     End Function
 
     ''' <summary>Shows the reason of a failed run, gives it back in strMsg, and returns False.</summary>

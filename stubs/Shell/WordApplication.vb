@@ -39,6 +39,11 @@ Public Class WordDocuments
         Return Apri(New WordDocument(oWord, If(Template Is Nothing, "", File.ReadAllText(CStr(Template)))))
     End Function
 
+    ''' <summary>An existing document.</summary>
+    Public Function Open(ByVal FileName As Object) As WordDocument
+        Return Apri(New WordDocument(oWord, File.ReadAllText(CStr(FileName))) With {.FullName = CStr(FileName)})
+    End Function
+
     Friend Function Apri(ByVal oDoc As WordDocument) As WordDocument
         Aperti.Add(oDoc)
         oWord.ActiveDocument = oDoc

@@ -12,6 +12,7 @@ Public Class Ambiente
         SytaVan.CLE__APP.bAutomatico = True
         SytaVan.CLE__APP.Registro.Clear()
         Menu = SytaVan.CLN__MAIN.Avvia("PROVA", Dir, Path.Combine(Dir, "sytavan.db"))
+        Menu.App.User.Nome = "admin"
     End Sub
 
     Public ReadOnly Property Modelli As String

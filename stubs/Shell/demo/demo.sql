@@ -1,8 +1,8 @@
 -- Demo rows of the company PROVA (stand-in data for the README's start commands).
 INSERT INTO tabditt VALUES ('PROVA', 'Prova S.r.l.', 'Via Roma 1', '20100', 'Milano', 'MI', '01234567890');
 
-INSERT INTO anagra VALUES ('PROVA', 1001, 'Rossi Mario S.p.A.', 'Via Verdi 10', '10100', 'Torino', 'TO', 'amministrazione@rossi.example', '011555111');
-INSERT INTO anagra VALUES ('PROVA', 1002, 'Bianchi & C. S.n.c.', 'Corso Italia 5', '16100', 'Genova', 'GE', '', '010555222');
+INSERT INTO anagra VALUES ('PROVA', 1001, 'Rossi Mario S.p.A.', 'Via Verdi 10', '10100', 'Torino', 'TO', 'amministrazione@rossi.example', '011555111', 'S', 1);
+INSERT INTO anagra VALUES ('PROVA', 1002, 'Bianchi & C. S.n.c.', 'Corso Italia 5', '16100', 'Genova', 'GE', '', '010555222', 'X', 0);
 
 INSERT INTO scaden VALUES ('PROVA', 1, 1001, 2026, 101, 101, '2026-01-15', '2026-02-28', 1200.50, 0);
 INSERT INTO scaden VALUES ('PROVA', 2, 1001, 2026, 102, 102, '2026-02-10', '2026-03-31', 830.00, 1);
@@ -15,3 +15,6 @@ INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
 INSERT INTO tabtmodsol VALUES (1, 0, 'sollecito.dot');
 INSERT INTO tabtmodsol VALUES (1, 1, 'sollecito2.dot');
+INSERT INTO agenti VALUES ('PROVA', 1, 'Neri Luca', 'luca.neri@agenti.example');
+INSERT INTO contatti VALUES ('PROVA', 1001, 'Anna Rossi', 'anna.rossi@rossi.example', 'AMM');
+INSERT INTO contatti VALUES ('PROVA', 1001, 'Paolo Rossi', 'paolo.rossi@rossi.example', 'COM');
