@@ -131,8 +131,9 @@ Public Class CLE__WORD
     End Function
 
     Public Function GetPathModello(ByVal strModello As String) As String
+        If strModello.Trim = "" Then Return strPathModelli
         Dim strDir As String = Path.GetDirectoryName(Percorso(strModello))
-        Return If(String.IsNullOrEmpty(strDir), strPathModelli, strDir)
+        Return If(strDir = "", strPathModelli, strDir)
     End Function
 
     Public Function GetPathDaGenerare(ByVal strModello As String) As String
