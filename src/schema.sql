@@ -21,3 +21,15 @@ CREATE TABLE opnome (opnome TEXT PRIMARY KEY, op_email TEXT);
 
 -- Settings of the programs (ditta '' holds the general value)
 CREATE TABLE settings (ditta TEXT, prog TEXT, sezione TEXT, sottosez TEXT, chiave TEXT, valore TEXT);
+
+-- BN__STW3 order documents (FRM__STW3, FRM__STW3_F)
+-- Orders (td_tipork: O customer order, H supplier order, ...; td_vers and td_codlead for the CRM offers) and their rows
+CREATE TABLE testord (codditt TEXT, td_tipork TEXT, td_anno INTEGER, td_serie TEXT, td_numord INTEGER, td_vers INTEGER DEFAULT 0,
+  td_datord DATE, td_conto INTEGER, td_codlead INTEGER DEFAULT 0, PRIMARY KEY (codditt, td_tipork, td_anno, td_serie, td_numord, td_vers));
+CREATE TABLE movord (codditt TEXT, mo_tipork TEXT, mo_anno INTEGER, mo_serie TEXT, mo_numord INTEGER, mo_riga INTEGER, mo_codart TEXT,
+  mo_descr TEXT, mo_unmis TEXT, mo_quant DECIMAL, mo_prezzo DECIMAL, mo_valore DECIMAL, PRIMARY KEY (codditt, mo_tipork, mo_anno, mo_serie, mo_numord, mo_riga));
+-- Delivery documents (tm_tipork B) and their rows
+CREATE TABLE testmag (codditt TEXT, tm_tipork TEXT, tm_anno INTEGER, tm_serie TEXT, tm_numdoc INTEGER, tm_datdoc DATE, tm_conto INTEGER,
+  PRIMARY KEY (codditt, tm_tipork, tm_anno, tm_serie, tm_numdoc));
+CREATE TABLE movmag (codditt TEXT, mm_tipork TEXT, mm_anno INTEGER, mm_serie TEXT, mm_numdoc INTEGER, mm_riga INTEGER, mm_codart TEXT,
+  mm_descr TEXT, mm_unmis TEXT, mm_quant DECIMAL, mm_prezzo DECIMAL, mm_valore DECIMAL, PRIMARY KEY (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga));

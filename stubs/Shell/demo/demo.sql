@@ -13,3 +13,13 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+
+-- BN__STW3 order documents: two customer orders and a delivery document (templates ordine.dot, bolla.dot)
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 1, 0, '2026-11-20', 1001, 0);
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 2, 0, '2026-11-25', 1002, 0);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 1, 'ART01', 'Viti inox 4x40', 'PZ', 100, 0.12, 12.00);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 2, 'ART02', 'Staffa zincata', 'PZ', 2.5, 45.00, 112.50);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 2, 1, 'ART03', 'Cavo elettrico 3x1,5', 'MT', 12.125, 1.80, 21.83);
+INSERT INTO testmag VALUES ('PROVA', 'B', 2026, 'A', 15, '2026-12-01', 1001);
+INSERT INTO movmag VALUES ('PROVA', 'B', 2026, 'A', 15, 1, 'ART01', 'Viti inox 4x40', 'PZ', 50, 0.12, 6.00);
+INSERT INTO movmag VALUES ('PROVA', 'B', 2026, 'A', 15, 2, 'ART02', 'Staffa zincata', 'PZ', 2, 45.00, 90.00);
