@@ -124,7 +124,7 @@ Partial Public Class CLE__STWO
             For Each grpDoc In dttRighe.Rows.Cast(Of DataRow).GroupBy(Function(r) CLN__STD.NTSCStr(r("td_tipork")) & "|" & NumeroDocumento(r))
                 Dim dTotdoc As Decimal = If(strValore = "", 0, grpDoc.Sum(Function(r) CLN__STD.NTSCDec(r(strValore))))
                 For Each dtrRiga As DataRow In grpDoc
-                    ThrowRemoteEvent("PRINTWORD:" & NumeroDocumento(dtrRiga))
+                    ThrowRemoteEvent("PRINTWORD:" & NumeroDocumento(dtrRiga).Replace("_", "/"))
                     Dim dtr As DataRow = dtt.NewRow
                     For Each dtc As DataColumn In dttRighe.Columns
                         If dtc.ColumnName.EndsWith("_quant") AndAlso Not IsDBNull(dtrRiga(dtc)) Then
