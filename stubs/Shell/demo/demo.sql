@@ -18,3 +18,13 @@ INSERT INTO tabtmodsol VALUES (1, 1, 'sollecito2.dot');
 INSERT INTO agenti VALUES ('PROVA', 1, 'Neri Luca', 'luca.neri@agenti.example');
 INSERT INTO contatti VALUES ('PROVA', 1001, 'Anna Rossi', 'anna.rossi@rossi.example', 'AMM');
 INSERT INTO contatti VALUES ('PROVA', 1001, 'Paolo Rossi', 'paolo.rossi@rossi.example', 'COM');
+
+-- BN__STW3 order documents: two customer orders and a delivery document (templates ordine.dot, bolla.dot)
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 1, 0, '2026-11-20', 1001, 0);
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 2, 0, '2026-11-25', 1002, 0);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 1, 'ART01', 'Viti inox 4x40', 'PZ', 100, 0.12, 12.00);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 2, 'ART02', 'Staffa zincata', 'PZ', 2.5, 45.00, 112.50);
+INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 2, 1, 'ART03', 'Cavo elettrico 3x1,5', 'MT', 12.125, 1.80, 21.83);
+INSERT INTO testmag VALUES ('PROVA', 'B', 2026, 'A', 15, '2026-12-01', 1001);
+INSERT INTO movmag VALUES ('PROVA', 'B', 2026, 'A', 15, 1, 'ART01', 'Viti inox 4x40', 'PZ', 50, 0.12, 6.00);
+INSERT INTO movmag VALUES ('PROVA', 'B', 2026, 'A', 15, 2, 'ART02', 'Staffa zincata', 'PZ', 2, 45.00, 90.00);
