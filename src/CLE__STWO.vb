@@ -103,7 +103,8 @@ Partial Public Class CLE__STWO
                     dtr("protocollo") = If(bProtCostante, strProtCost, lProt & If(strStrProt.Trim = "", "", "/" & strStrProt.Trim))
                 Next
                 CreaDocumento(grp, strModello, strFile, bModifWordAfter AndAlso strTipofile = "U")
-                DocumentoCreato(strFile, grp.Key)
+                Dim aConti() As String = grp.Select(Function(r) CLN__STD.NTSCStr(r("sc_conto"))).Distinct.ToArray
+                DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""))
                 lProt += 1
             Next
             ' The reminder counter goes up once for each item printed.
