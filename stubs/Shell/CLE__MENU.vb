@@ -8,10 +8,20 @@ Public Class CLE__MENU
     ''' <summary>The shell's communication component: none in this stand-in, the entity sends by itself.</summary>
     Public oCleComm As Object
 
-    ''' <summary>The tables behind the table numbers of NTSSetParamTabe: table, code column, description column.</summary>
+    ''' <summary>
+    ''' The tables behind the table numbers of NTSSetParamTabe: table, code column, description column
+    ''' and, for the tables kept per company, the company column.
+    ''' </summary>
     Public Shared ReadOnly Tabelle As New Dictionary(Of Integer, String()) From {
         {249, {"tabruaz", "tb_codruaz", "tb_desruaz"}},
-        {287, {"tabtmod", "tb_codtmod", "tb_destmod"}}}
+        {287, {"tabtmod", "tb_codtmod", "tb_destmod"}},
+        {3, {"anagra", "an_conto", "an_descr1", "codditt"}},
+        {290, {"commess", "co_comme", "co_descr", "codditt"}},
+        {291, {"tabtcom", "tb_codtcom", "tb_destcom"}}}
+
+    ''' <summary>The table numbers of the tables that ValCodiceDb names.</summary>
+    Public Shared ReadOnly TabelleNome As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {
+        {"TABRUAZ", 249}, {"TABTMOD", 287}, {"ANAGRA", 3}, {"COMMESS", 290}, {"TABTCOM", 291}}
 
     Public Sub New(ByVal oApp As CLE__APP)
         App = oApp
@@ -75,6 +85,32 @@ Public Class CLE__MENU
 
     Public Function ModuliSupDittaDitt(ByVal strDitta As String) As Integer
         Return 0
+    End Function
+
+    ''' <summary>
+    ''' Looks a code up in the named table of the company database (strTipo "N": a numeric code): True
+    ''' with its description (and its row in dttRow) when it is there; the end of a numeric range
+    ''' (999999999) is accepted without description. The last three options of the
+    ''' real shell are not used by this stand-in.
+    ''' </summary>
+    Public Function ValCodiceDb(ByVal strCodice As String, ByVal strDitta As String, ByVal strTabella As String, ByVal strTipo As String,
+                                ByRef strDescr As String, ByRef dttRow As DataTable, ByVal strOpz1 As String, ByVal strOpz2 As String, ByVal strOpz3 As String) As Boolean
+        Dim aTab() As String = Tabelle(TabelleNome(strTabella))
+        strDescr = ""
+        'the end of a range of numeric codes ("up to the last one", nine nines) stands for no code
+        If strTipo = "N" AndAlso strCodice.Trim = "999999999" Then Return True
+        Dim oCodice As Object = If(strTipo = "N", CObj(CLN__STD.NTSCInt(strCodice)), CObj(strCodice))
+        Dim strSql As String = "SELECT * FROM " & aTab(0) & " WHERE " & aTab(1) & " = @p0"
+        Dim dtt As DataTable
+        If aTab.Length > 3 Then
+            dtt = App.Db.Leggi(strSql & " AND " & aTab(3) & " = @p1", oCodice, strDitta)
+        Else
+            dtt = App.Db.Leggi(strSql, oCodice)
+        End If
+        dttRow = dtt
+        If dtt.Rows.Count = 0 Then Return False
+        strDescr = CLN__STD.NTSCStr(dtt.Rows(0)(aTab(2)))
+        Return True
     End Function
 
     ' Settings: kept by the application object, see CLE__APP.

@@ -33,6 +33,20 @@ Public Class CLN__STD
         Return "'" & NTSCStr(oVal).Replace("'", "''") & "'"
     End Function
 
+    ''' <summary>The longest series (serie) of a document or protocol number.</summary>
+    Public Const SerieMaxLen As Integer = 3
+
+    ''' <summary>
+    ''' A series as it is stored: upper case, cut to SerieMaxLen characters; a blank series is " " with
+    ''' bSpazioSeVuota, "" otherwise.
+    ''' </summary>
+    Public Shared Function TestSerieMaxLen(ByVal strSerie As String, ByVal bSpazioSeVuota As Boolean) As String
+        strSerie = NTSCStr(strSerie).Trim.ToUpper
+        If strSerie.Length > SerieMaxLen Then strSerie = strSerie.Substring(0, SerieMaxLen)
+        If strSerie = "" AndAlso bSpazioSeVuota Then Return " "
+        Return strSerie
+    End Function
+
     ''' <summary>This build is the standard edition, not the Bis one.</summary>
     Public Shared Function IsBis() As Boolean
 #If Bis Then

@@ -81,13 +81,14 @@ Public Class FRM__CHIL
         ValidateChildren()
     End Sub
 
-    ''' <summary>F5 on a field with a table: the zoom of that table, and the chosen code goes back.</summary>
+    ''' <summary>F5 on a field with a table: the zoom of that table (the current company's rows), and the chosen code goes back.</summary>
     Public Sub NTSCallStandardZoom()
         Dim ctrl As NTSTextBox = TryCast(NTSFindControlFocused(Me), NTSTextBox)
         If ctrl Is Nothing OrElse ctrl.NTSTableNum = 0 Then Exit Sub
         Dim aTab() As String = CLE__MENU.Tabelle(ctrl.NTSTableNum)
         NTSZOOM.strIn = ctrl.Text
-        If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, "SELECT " & aTab(1) & ", " & aTab(2) & " FROM " & aTab(0) & " ORDER BY 1") Then ctrl.NTSTextDB = NTSZOOM.strIn
+        Dim strSql As String = "SELECT " & aTab(1) & ", " & aTab(2) & " FROM " & aTab(0) & If(aTab.Length > 3, " WHERE " & aTab(3) & " = @p0", "") & " ORDER BY 1"
+        If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, strSql, If(aTab.Length > 3, {DittaCorrente}, {})) Then ctrl.NTSTextDB = NTSZOOM.strIn
     End Sub
 
     ''' <summary>A long message in a window of its own (or in the log when the shell runs unattended).</summary>
