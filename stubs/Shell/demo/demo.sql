@@ -13,3 +13,19 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+
+-- BN__STW4 job progress documents: job types, jobs, their estimates
+INSERT INTO tabtcom VALUES (1, 'Impianti elettrici');
+INSERT INTO tabtcom VALUES (2, 'Manutenzione');
+
+INSERT INTO commess VALUES ('PROVA', 1, 'Impianto uffici Torino', 1001, 1, 3);
+INSERT INTO commess VALUES ('PROVA', 2, 'Manutenzione sede Genova', 1002, 2, 3);
+INSERT INTO commess VALUES ('PROVA', 3, 'Ampliamento magazzino Torino', 1001, 1, 1);
+INSERT INTO commess VALUES ('PROVA', 4, 'Cablaggio reparto Torino', 1001, 2, 4);
+
+INSERT INTO prevcom VALUES ('PROVA', 1, 1, 'Materiali e quadri', 'E', 3, 12500.00);
+INSERT INTO prevcom VALUES ('PROVA', 1, 2, 'Manodopera interna', 'I', 3, 4800.00);
+INSERT INTO prevcom VALUES ('PROVA', 1, 3, 'Variante quadro generale', 'E', 0, 1500.00);
+INSERT INTO prevcom VALUES ('PROVA', 2, 1, 'Canone annuo', 'E', 3, 3600.00);
+INSERT INTO prevcom VALUES ('PROVA', 3, 1, 'Offerta ampliamento', 'E', 1, 28000.00);
+INSERT INTO prevcom VALUES ('PROVA', 4, 1, 'Cablaggio strutturato', 'E', 3, 7200.00);
