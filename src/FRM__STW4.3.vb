@@ -127,8 +127,8 @@ Partial Public Class FRM__STW4
 
             edTcomm.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693741170600, "Tipo comm."), NTSTableNum.TIPO_COMMESSA)
             edCliente.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693741482320, "Cliente"), NTSTableNum.CLIENTI)
-            edCommA.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693741794040, "Da commessa"), NTSTableNum.COMMESSE)
-            edCommDa.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693742105760, "A commessa"), NTSTableNum.COMMESSE)
+            edCommDa.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693741794040, "Da commessa"), NTSTableNum.COMMESSE)
+            edCommA.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693742105760, "A commessa"), NTSTableNum.COMMESSE)
 
             CType(edModello, NTSTextBox).NTSForzaVisZoom = True
             CType(edFileout, NTSTextBox).NTSForzaVisZoom = True
