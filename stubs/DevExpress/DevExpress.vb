@@ -96,8 +96,13 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub New()
             AddHandler Appearance.Changed, Sub(s, e) RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit : End Sub
+        ''' <summary>True between BeginInit and EndInit (the designer setting the editor up): the editor raises no change events.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _IsLoading = True
+        End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _IsLoading = False
             RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
         Public Property AutoHeight As Boolean
@@ -208,13 +213,13 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
-            MyBase.OnCheckedChanged(e)
+            If Not Properties.IsLoading Then MyBase.OnCheckedChanged(e)
             If Checked AndAlso IsRadio AndAlso Parent IsNot Nothing Then
                 For Each o In Parent.Controls.OfType(Of CheckEdit)()
                     If o IsNot Me AndAlso o.IsRadio Then o.Checked = False
                 Next
             End If
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            If Not Properties.IsLoading Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub
         Protected Overrides Sub OnClick(e As EventArgs)
             Dim keep = IsRadio AndAlso Checked AndAlso AutoCheck ' a checked radio stays checked when clicked
