@@ -15,6 +15,7 @@ Public Class CLE__MENU
 
     Public Sub New(ByVal oApp As CLE__APP)
         App = oApp
+        NTSZOOM.oMenu = Me
     End Sub
 
     ''' <summary>

@@ -90,6 +90,11 @@ Public Class FRM__CHIL
         If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, "SELECT " & aTab(1) & ", " & aTab(2) & " FROM " & aTab(0) & " ORDER BY 1") Then ctrl.NTSTextDB = NTSZOOM.strIn
     End Sub
 
+    ''' <summary>Prepares a zoom on the code typed in the field: the list opens on it.</summary>
+    Public Sub SetFastZoom(ByVal strTesto As String, ByVal oPar As CLE__PATB)
+        oPar.strFastZoom = CLN__STD.NTSCStr(strTesto).Trim
+    End Sub
+
     ''' <summary>A long message in a window of its own (or in the log when the shell runs unattended).</summary>
     Public Sub NTSBigBox(ByVal strMsg As String, ByVal strTitolo As String, ByVal nIcona As Integer, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean)
         If CLE__APP.bAutomatico Then
