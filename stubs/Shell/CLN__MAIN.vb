@@ -14,7 +14,7 @@ Public Module CLN__MAIN
         Dim aPos As New List(Of String)
         For Each strArg As String In aArgs.Skip(2)
             Dim nUg As Integer = strArg.IndexOf("="c)
-            If nUg > 0 AndAlso Not strArg.Contains(" ") Then dicOpz(strArg.Substring(0, nUg)) = strArg.Substring(nUg + 1) Else aPos.Add(strArg)
+            If nUg > 0 AndAlso Not strArg.Substring(0, nUg).Contains(" ") Then dicOpz(strArg.Substring(0, nUg)) = strArg.Substring(nUg + 1) Else aPos.Add(strArg)
         Next
         If aPos.Count > 0 Then oPar.strPar1 = aPos(0)
         If aPos.Count > 1 Then oPar.strPar2 = aPos(1)

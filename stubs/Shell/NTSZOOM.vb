@@ -14,7 +14,7 @@ Public Class NTSZOOM
     Public Shared Function Zoom(ByVal oMenu As CLE__MENU, ByVal strTitolo As String, ByVal strSql As String, Optional ByVal strCodice As String = "", Optional ByVal oValore As Object = Nothing) As Boolean
         Dim dtt As DataTable = If(oValore Is Nothing, oMenu.App.Db.Leggi(strSql), oMenu.App.Db.Leggi(strSql, oValore))
         Using frm As New Form With {.Text = strTitolo, .Size = New Size(500, 400), .StartPosition = FormStartPosition.CenterScreen}
-            Dim grd As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dtt, .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+            Dim grd As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dtt, .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
             Dim cmd As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
             frm.Controls.Add(grd)
             frm.Controls.Add(cmd)
