@@ -21,3 +21,14 @@ CREATE TABLE opnome (opnome TEXT PRIMARY KEY, op_email TEXT);
 
 -- Settings of the programs (ditta '' holds the general value)
 CREATE TABLE settings (ditta TEXT, prog TEXT, sezione TEXT, sottosez TEXT, chiave TEXT, valore TEXT);
+
+-- BN__STW1 article price lists (BNMGLSAR, BNMGSTLI)
+-- Articles with the four grouping fields: sottogruppo, fornitore (an account), marca, famiglia/linea
+CREATE TABLE artico (codditt TEXT, ar_codart TEXT, ar_descr TEXT, ar_unmis TEXT, ar_sotgru INTEGER, ar_forn INTEGER,
+  ar_codmarc TEXT, ar_famprod TEXT, PRIMARY KEY (codditt, ar_codart));
+-- Prices of the articles: lc_conto 0 is the general price, another account has its own price
+CREATE TABLE listini (codditt TEXT, lc_codart TEXT, lc_conto INTEGER, lc_prezzo DECIMAL, PRIMARY KEY (codditt, lc_codart, lc_conto));
+-- Article sottogruppi, marche and famiglie/linee
+CREATE TABLE tabsgme (tb_codsgme INTEGER PRIMARY KEY, tb_dessgme TEXT);
+CREATE TABLE tabmarc (tb_codmarc TEXT PRIMARY KEY, tb_desmarc TEXT);
+CREATE TABLE tabfamp (tb_codfamp TEXT PRIMARY KEY, tb_desfamp TEXT);

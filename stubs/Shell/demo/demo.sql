@@ -13,3 +13,26 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+
+-- BN__STW1 article price lists: suppliers, articles, general prices (conto 0) and prices of account 1001
+INSERT INTO anagra VALUES ('PROVA', 2001, 'Ferramenta Nord S.r.l.', 'Via Milano 3', '24100', 'Bergamo', 'BG', 'ordini@fnord.example', '035555333');
+INSERT INTO anagra VALUES ('PROVA', 2002, 'Utensili Sud S.p.A.', 'Via Napoli 8', '80100', 'Napoli', 'NA', '', '081555444');
+
+INSERT INTO tabsgme VALUES (10, 'Viteria');
+INSERT INTO tabsgme VALUES (20, 'Utensili manuali');
+INSERT INTO tabmarc VALUES ('ACM', 'Acme');
+INSERT INTO tabmarc VALUES ('TEC', 'Tecnoforge');
+INSERT INTO tabfamp VALUES ('FIS', 'Fissaggio');
+INSERT INTO tabfamp VALUES ('MAN', 'Manutenzione');
+
+INSERT INTO artico VALUES ('PROVA', 'VITE-M6', 'Vite M6x20 zincata', 'PZ', 10, 2001, 'ACM', 'FIS');
+INSERT INTO artico VALUES ('PROVA', 'DADO-M6', 'Dado M6 zincato', 'PZ', 10, 2001, 'TEC', 'FIS');
+INSERT INTO artico VALUES ('PROVA', 'CHIAVE-10', 'Chiave a forchetta 10 mm', 'PZ', 20, 2002, 'TEC', 'MAN');
+INSERT INTO artico VALUES ('PROVA', 'MARTELLO', 'Martello 500 g', 'PZ', 20, 2001, 'ACM', 'MAN');
+
+INSERT INTO listini VALUES ('PROVA', 'VITE-M6', 0, 0.12);
+INSERT INTO listini VALUES ('PROVA', 'DADO-M6', 0, 0.08);
+INSERT INTO listini VALUES ('PROVA', 'CHIAVE-10', 0, 6.50);
+INSERT INTO listini VALUES ('PROVA', 'MARTELLO', 0, 14.90);
+INSERT INTO listini VALUES ('PROVA', 'VITE-M6', 1001, 0.10);
+INSERT INTO listini VALUES ('PROVA', 'MARTELLO', 1001, 12.50);
