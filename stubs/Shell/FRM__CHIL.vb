@@ -88,7 +88,12 @@ Public Class FRM__CHIL
         Dim aTab() As String = CLE__MENU.Tabelle(ctrl.NTSTableNum)
         NTSZOOM.strIn = ctrl.Text
         Dim strSql As String = "SELECT " & aTab(1) & ", " & aTab(2) & " FROM " & aTab(0) & If(aTab.Length > 3, " WHERE " & aTab(3) & " = @p0", "") & " ORDER BY 1"
-        If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, strSql, If(aTab.Length > 3, {DittaCorrente}, {})) Then ctrl.NTSTextDB = NTSZOOM.strIn
+        If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, strSql, ctrl.Text, If(aTab.Length > 3, {DittaCorrente}, {})) Then ctrl.NTSTextDB = NTSZOOM.strIn
+    End Sub
+
+    ''' <summary>Prepares a zoom on the code typed in the field: the list opens on it.</summary>
+    Public Sub SetFastZoom(ByVal strTesto As String, ByVal oPar As CLE__PATB)
+        oPar.strFastZoom = CLN__STD.NTSCStr(strTesto).Trim
     End Sub
 
     ''' <summary>A long message in a window of its own (or in the log when the shell runs unattended).</summary>
