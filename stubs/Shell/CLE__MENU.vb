@@ -10,7 +10,12 @@ Public Class CLE__MENU
 
     ''' <summary>The tables behind the table numbers of NTSSetParamTabe: table, code column, description column.</summary>
     Public Shared ReadOnly Tabelle As New Dictionary(Of Integer, String()) From {
+        {1, {"artico", "ar_codart", "ar_descr"}},
+        {74, {"tabcamp", "tb_codcamp", "tb_descamp"}},
+        {223, {"tabperv", "tb_codperv", "tb_desperv"}},
         {249, {"tabruaz", "tb_codruaz", "tb_desruaz"}},
+        {268, {"tabtaco", "tb_codtaco", "tb_destaco"}},
+        {280, {"tabtopp", "tb_codtopp", "tb_destopp"}},
         {287, {"tabtmod", "tb_codtmod", "tb_destmod"}}}
 
     Public Sub New(ByVal oApp As CLE__APP)
@@ -75,6 +80,17 @@ Public Class CLE__MENU
 
     Public Function ModuliSupDittaDitt(ByVal strDitta As String) As Integer
         Return 0
+    End Function
+
+    ''' <summary>
+    ''' An operator to put in charge (users of the program, table opnome): an unknown one is refused
+    ''' with the reason, and the current user strUser is proposed in its place.
+    ''' </summary>
+    Public Function ValidaOpnomeInc(ByVal strDitta As String, ByVal strUser As String, ByRef strOpnome As String, ByVal nTipo As Integer) As Boolean
+        If App.Db.Leggi("SELECT opnome FROM opnome WHERE opnome = @p0", strOpnome.Trim).Rows.Count > 0 Then Return True
+        App.MsgBoxErr(App.Tr(Me, 0, "Operatore |" & strOpnome.Trim & "| inesistente"))
+        strOpnome = strUser
+        Return False
     End Function
 
     ' Settings: kept by the application object, see CLE__APP.

@@ -28,6 +28,11 @@ Public Class CLN__STD
         Return Date.MinValue
     End Function
 
+    ''' <summary>A date that the code writes in the fixed form dd/MM/yyyy, as this system writes dates.</summary>
+    Public Shared Function IntSetDate(ByVal strData As String) As String
+        Return Date.ParseExact(strData, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture).ToShortDateString
+    End Function
+
     ''' <summary>A value as an SQL string literal.</summary>
     Public Shared Function CStrSQL(ByVal oVal As Object) As String
         Return "'" & NTSCStr(oVal).Replace("'", "''") & "'"
@@ -47,7 +52,7 @@ Public Class CLN__STD
     ''' unattended); returns the message.
     ''' </summary>
     Public Shared Function GestError(ByVal ex As Exception, ByVal oForm As Object, ByVal strAgg As String, ByVal strInfoError As String,
-                                     ByVal strErrorLogFile As String, ByVal bMostra As Boolean) As String
+                                     ByVal strErrorLogFile As String, Optional ByVal bMostra As Boolean = True) As String
         Dim strMsg As String = NTSCStr(If(TryCast(oForm, Form)?.Name, "")) & ": " & ex.Message & If(strAgg <> "", vbCrLf & strAgg, "")
         If strErrorLogFile <> "" Then File.AppendAllText(strErrorLogFile, Date.Now.ToString("s") & " " & strMsg & vbCrLf & ex.StackTrace & vbCrLf)
         If bMostra Then

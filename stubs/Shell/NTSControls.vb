@@ -227,6 +227,15 @@ End Class
 
 Public Class NTSTabPage
     Inherits DevExpress.XtraTab.XtraTabPage
+
+    Public Property Enable As Boolean
+        Get
+            Return Enabled
+        End Get
+        Set(value As Boolean)
+            Enabled = value
+        End Set
+    End Property
 End Class
 
 Public Class NTSColorDialog

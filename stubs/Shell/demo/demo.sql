@@ -13,3 +13,25 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+
+-- BN__STW2 CRM letters to leads
+INSERT INTO leads VALUES ('PROVA', 1, 'Verdi Impianti S.r.l.', 'Via Po 3', '10100', 'Torino', 'TO', 'info@verdi.example', '011555333', 'P', 0);
+INSERT INTO leads VALUES ('PROVA', 2, 'Neri Costruzioni S.p.A.', 'Viale Europa 20', '40100', 'Bologna', 'BO', 'info@neri.example', '', 'P', 0);
+INSERT INTO leads VALUES ('PROVA', 3, 'Gialli Trasporti', 'Via Emilia 7', '41100', 'Modena', 'MO', '', '059555444', 'C', 1002);
+INSERT INTO leadcont VALUES ('PROVA', 1, 1, 'Anna Verdi', 'COM', 'anna@verdi.example', '');
+INSERT INTO leadcont VALUES ('PROVA', 1, 2, 'Luca Verdi', 'AMM', 'luca@verdi.example', '');
+INSERT INTO leadcont VALUES ('PROVA', 2, 1, 'Paolo Neri', 'AMM', 'paolo@neri.example', '');
+INSERT INTO leadcont VALUES ('PROVA', 3, 1, 'Sara Gialli', 'COM', 'sara@gialli.example', '');
+INSERT INTO leadsext VALUES ('PROVA', 1, 'Impiantistica', 25);
+INSERT INTO anagraext VALUES ('PROVA', 1002, 'Giorgio Bianchi');
+INSERT INTO leadsel VALUES ('PROVA', 'FIERA', 1);
+INSERT INTO leadsel VALUES ('PROVA', 'FIERA', 3);
+INSERT INTO leadsel VALUES ('PROVA', 'WEB', 2);
+INSERT INTO crmacti VALUES ('PROVA', 1, 2, '2026-11-02', 'Telefonata di presentazione', 1, '2026-11-02', 10.30, 'admin', 0, 'E', '');
+INSERT INTO artico VALUES ('SERV01', 'Servizio di consulenza');
+INSERT INTO tabcamp VALUES (1, 'Campagna autunno 2026');
+INSERT INTO tabperv VALUES (1, 'Fiera');
+INSERT INTO tabtaco VALUES (1, 'Telefonata');
+INSERT INTO tabtaco VALUES (2, 'Visita');
+INSERT INTO tabtopp VALUES (1, 'Nuovo cliente');
+INSERT INTO opnome VALUES ('mario', 'mario@prova.example');
