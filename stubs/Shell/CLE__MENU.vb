@@ -83,10 +83,12 @@ Public Class CLE__MENU
     End Function
 
     ''' <summary>
-    ''' An operator to put in charge (users of the program, table opnome): an unknown one is refused
-    ''' with the reason, and the current user strUser is proposed in its place.
+    ''' An operator to put in charge (users of the program, table opnome; the current user strUser,
+    ''' who is logged in, is one): an unknown one is refused with the reason, and the current user is
+    ''' proposed in its place.
     ''' </summary>
     Public Function ValidaOpnomeInc(ByVal strDitta As String, ByVal strUser As String, ByRef strOpnome As String, ByVal nTipo As Integer) As Boolean
+        If strOpnome.Trim = strUser Then Return True
         If App.Db.Leggi("SELECT opnome FROM opnome WHERE opnome = @p0", strOpnome.Trim).Rows.Count > 0 Then Return True
         App.MsgBoxErr(App.Tr(Me, 0, "Operatore |" & strOpnome.Trim & "| inesistente"))
         strOpnome = strUser
