@@ -13,9 +13,14 @@ Public Class CLE__MENU
     ''' and, for the tables kept per company, the company column.
     ''' </summary>
     Public Shared ReadOnly Tabelle As New Dictionary(Of Integer, String()) From {
-        {249, {"tabruaz", "tb_codruaz", "tb_desruaz"}},
-        {287, {"tabtmod", "tb_codtmod", "tb_destmod"}},
+        {1, {"artico", "ar_codart", "ar_descr", "codditt"}},
         {3, {"anagra", "an_conto", "an_descr1", "codditt"}},
+        {74, {"tabcamp", "tb_codcamp", "tb_descamp"}},
+        {223, {"tabperv", "tb_codperv", "tb_desperv"}},
+        {249, {"tabruaz", "tb_codruaz", "tb_desruaz"}},
+        {268, {"tabtaco", "tb_codtaco", "tb_destaco"}},
+        {280, {"tabtopp", "tb_codtopp", "tb_destopp"}},
+        {287, {"tabtmod", "tb_codtmod", "tb_destmod"}},
         {290, {"commess", "co_comme", "co_descr", "codditt"}},
         {291, {"tabtcom", "tb_codtcom", "tb_destcom"}}}
 
@@ -112,6 +117,19 @@ Public Class CLE__MENU
         If dtt.Rows.Count = 0 Then Return False
         strDescr = CLN__STD.NTSCStr(dtt.Rows(0)(aTab(2)))
         Return True
+    End Function
+
+    ''' <summary>
+    ''' An operator to put in charge (users of the program, table opnome; the current user strUser,
+    ''' who is logged in, is one): an unknown one is refused with the reason, and the current user is
+    ''' proposed in its place.
+    ''' </summary>
+    Public Function ValidaOpnomeInc(ByVal strDitta As String, ByVal strUser As String, ByRef strOpnome As String, ByVal nTipo As Integer) As Boolean
+        If strOpnome.Trim = strUser Then Return True
+        If App.Db.Leggi("SELECT opnome FROM opnome WHERE opnome = @p0", strOpnome.Trim).Rows.Count > 0 Then Return True
+        App.MsgBoxErr(App.Tr(Me, 0, "Operatore |" & strOpnome.Trim & "| inesistente"))
+        strOpnome = strUser
+        Return False
     End Function
 
     ' Settings: kept by the application object, see CLE__APP.
