@@ -21,3 +21,15 @@ CREATE TABLE opnome (opnome TEXT PRIMARY KEY, op_email TEXT);
 
 -- Settings of the programs (ditta '' holds the general value)
 CREATE TABLE settings (ditta TEXT, prog TEXT, sezione TEXT, sottosez TEXT, chiave TEXT, valore TEXT);
+
+-- BN__STW5 job documents (BNPMGCOM)
+-- Jobs (commesse) and the tasks of their estimates (preventivo, revisione, variante); pt_tipotask
+-- 0..12 as the window's task types, pt_flevas fulfilled and pt_rilasciato released (S/N)
+CREATE TABLE commess (codditt TEXT, co_comme INTEGER, co_descr TEXT, co_conto INTEGER, PRIMARY KEY (codditt, co_comme));
+CREATE TABLE pmtask (codditt TEXT, pt_comme INTEGER, pt_prev INTEGER, pt_rev INTEGER, pt_var INTEGER, pt_task INTEGER, pt_descr TEXT,
+  pt_tipotask INTEGER, pt_flevas TEXT DEFAULT 'N', pt_rilasciato TEXT DEFAULT 'N', pt_datini DATE, pt_datfin DATE, pt_importo DECIMAL,
+  PRIMARY KEY (codditt, pt_comme, pt_prev, pt_rev, pt_var, pt_task));
+-- Protocol numbers: the last number of the automatic progressive per series and year, and the
+-- register of the protocolled documents
+CREATE TABLE tabprot (codditt TEXT, tb_serprot TEXT, tb_annprot INTEGER, tb_numprot INTEGER, PRIMARY KEY (codditt, tb_serprot, tb_annprot));
+CREATE TABLE protdoc (codditt TEXT, pr_serie TEXT, pr_anno INTEGER, pr_numero INTEGER, pr_comme INTEGER, pr_data DATE, pr_file TEXT);

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word (a host program, not rebuilt): CreateObject("Word.Application") makes
 ' this class. A template is a text file with «field» markers; the mail merge replaces them with the
 ' values of the data file that it is handed, one section per data record, and SaveAs writes the
-' text. Only the members that CLE__WORD calls.
+' text; printing (PrintOut) only logs. Only the members that CLE__WORD calls.
 
 <System.Runtime.InteropServices.ProgId("Word.Application")>
 Public Class WordApplication
@@ -39,6 +39,11 @@ Public Class WordDocuments
         Return Apri(New WordDocument(oWord, If(Template Is Nothing, "", File.ReadAllText(CStr(Template)))))
     End Function
 
+    ''' <summary>A written document, opened again.</summary>
+    Public Function Open(ByVal FileName As Object) As WordDocument
+        Return Apri(New WordDocument(oWord, File.ReadAllText(CStr(FileName))) With {.FullName = CStr(FileName)})
+    End Function
+
     Friend Function Apri(ByVal oDoc As WordDocument) As WordDocument
         Aperti.Add(oDoc)
         oWord.ActiveDocument = oDoc
@@ -62,6 +67,11 @@ Public Class WordDocument
     Public Sub SaveAs(ByVal FileName As Object, Optional ByVal FileFormat As Object = Nothing)
         FullName = CStr(FileName)
         File.WriteAllText(FullName, Text)
+    End Sub
+
+    ''' <summary>Prints on the default printer: the printer stand-in only logs it.</summary>
+    Public Sub PrintOut()
+        CLE__APP.ScriviLog("Stampa su stampante predefinita: " & If(FullName <> "", FullName, "documento senza nome"))
     End Sub
 
     Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)

@@ -13,3 +13,12 @@ INSERT INTO tabruaz VALUES ('COM', 'Commerciale');
 INSERT INTO tabtmod VALUES (1, 'Solleciti di pagamento');
 
 INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
+
+-- BN__STW5 job documents: job 1 (estimate 1, revision 0, variant 0) with tasks of several types, protocol blank series at 7 in 2026
+INSERT INTO commess VALUES ('PROVA', 1, 'Impianto elettrico capannone Torino', 1001);
+INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 10, 'Progettazione esecutiva', 1, 'S', 'S', '2026-03-02', '2026-03-20', 4800.00);
+INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 20, 'Acquisto quadri elettrici', 0, 'N', 'S', '2026-03-23', '2026-04-10', 12500.00);
+INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 30, 'Cablaggio e posa', 1, 'N', 'N', '2026-04-13', '2026-05-29', 9600.00);
+INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 40, 'Spedizione materiale in cantiere', 5, 'S', 'N', '2026-04-08', '2026-04-09', 350.00);
+INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 50, 'Fattura di acconto', 7, 'N', 'N', '2026-04-30', '2026-04-30', 0);
+INSERT INTO tabprot VALUES ('PROVA', ' ', 2026, 7);
