@@ -83,7 +83,7 @@ Partial Public Class CLE__STWO
             If bStampa Then StampaDocumento(strFile)
             RegistraProt(strFile, lComm, dtDataelab)
             DocumentoCreato(strFile, CStr(lComm))
-            Return ConcludiElaborazione(False, "", "", False, False, bModifica, False, "", strMsg)
+            Return ConcludiElaborazione(False, "", "", False, False, False, False, "", strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)
         End Try

@@ -39,7 +39,7 @@ Public Class WordDocuments
         Return Apri(New WordDocument(oWord, If(Template Is Nothing, "", File.ReadAllText(CStr(Template)))))
     End Function
 
-    ''' <summary>A written document, opened again.</summary>
+    ''' <summary>An existing document.</summary>
     Public Function Open(ByVal FileName As Object) As WordDocument
         Return Apri(New WordDocument(oWord, File.ReadAllText(CStr(FileName))) With {.FullName = CStr(FileName)})
     End Function
