@@ -44,10 +44,12 @@ Public Class CLE__WORD
         End Set
     End Property
 
-    Public Sub ThrowRemoteEvent(ByVal strEvento As String)
+    ''' <summary>Raises the event to the window; the window's answer (RetValue, e.g. to MAILLIST_:) comes back.</summary>
+    Public Function ThrowRemoteEvent(ByVal strEvento As String) As String
         Dim e As New NTSEventArgs(strEvento, "")
         RaiseEvent RemoteEvent(Me, e)
-    End Sub
+        Return e.RetValue
+    End Function
 
     '-------------------------------------------------------------------------------------------
     ' Company database

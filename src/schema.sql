@@ -33,3 +33,10 @@ CREATE TABLE pmtask (codditt TEXT, pt_comme INTEGER, pt_prev INTEGER, pt_rev INT
 -- register of the protocolled documents
 CREATE TABLE tabprot (codditt TEXT, tb_serprot TEXT, tb_annprot INTEGER, tb_numprot INTEGER, PRIMARY KEY (codditt, tb_serprot, tb_annprot));
 CREATE TABLE protdoc (codditt TEXT, pr_serie TEXT, pr_anno INTEGER, pr_numero INTEGER, pr_comme INTEGER, pr_data DATE, pr_file TEXT);
+
+-- BN__STW6 job equipment documents (BNPMDOTA)
+-- Resources/contacts (equipment, teams, hired means: ri_conto the account they are sent to) and the
+-- resources of the job tasks
+CREATE TABLE risorse (codditt TEXT, ri_codris TEXT, ri_descr TEXT, ri_conto INTEGER, PRIMARY KEY (codditt, ri_codris));
+CREATE TABLE pmdota (codditt TEXT, pd_comme INTEGER, pd_task INTEGER, pd_riga INTEGER, pd_codris TEXT, pd_quant DECIMAL, pd_datini DATE,
+  pd_datfin DATE, pd_note TEXT, PRIMARY KEY (codditt, pd_comme, pd_task, pd_riga));

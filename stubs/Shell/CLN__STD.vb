@@ -145,6 +145,9 @@ End Module
 
 ''' <summary>The constants shared by the shell and the child programs.</summary>
 Public Module CLDCOSTANTS
+    ''' <summary>Document type of the forms that print free documents (GctlTipoDoc).</summary>
+    Public Const C__LIBE As String = "LIBE"
+
     Public Enum msgBigBoxIcon
         NTSNessuna = 0
         NTSInformazione = 1

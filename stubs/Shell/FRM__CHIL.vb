@@ -90,6 +90,15 @@ Public Class FRM__CHIL
         If NTSZOOM.Zoom(oMenu, ctrl.NTSCaption, "SELECT " & aTab(1) & ", " & aTab(2) & " FROM " & aTab(0) & " ORDER BY 1") Then ctrl.NTSTextDB = NTSZOOM.strIn
     End Sub
 
+    ''' <summary>A form of the shell or of a child program, created by name to be shown modal (the caller inits and shows it).</summary>
+    Public Function NTSNewFormModal(ByVal strForm As String) As Form
+        For Each oAss As Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies()
+            Dim tForm As Type = oAss.GetType("SytaVan." & strForm)
+            If tForm IsNot Nothing Then Return CType(Activator.CreateInstance(tForm), Form)
+        Next
+        Throw New ArgumentException("Form " & strForm & " non trovata")
+    End Function
+
     ''' <summary>A long message in a window of its own (or in the log when the shell runs unattended).</summary>
     Public Sub NTSBigBox(ByVal strMsg As String, ByVal strTitolo As String, ByVal nIcona As Integer, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean)
         If CLE__APP.bAutomatico Then

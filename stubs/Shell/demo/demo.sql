@@ -22,3 +22,13 @@ INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 30, 'Cablaggio e posa', 1, 'N', 
 INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 40, 'Spedizione materiale in cantiere', 5, 'S', 'N', '2026-04-08', '2026-04-09', 350.00);
 INSERT INTO pmtask VALUES ('PROVA', 1, 1, 0, 0, 50, 'Fattura di acconto', 7, 'N', 'N', '2026-04-30', '2026-04-30', 0);
 INSERT INTO tabprot VALUES ('PROVA', ' ', 2026, 7);
+
+-- BN__STW6 job equipment documents: task 30 of job 1 with three resources; the contact 1004 has neither e-mail nor fax
+INSERT INTO anagra (codditt, an_conto, an_descr1, an_indir, an_cap, an_citta, an_prov, an_email, an_faxtlx) VALUES ('PROVA', 1003, 'Noleggi Nord S.r.l.', 'Via Po 3', '10100', 'Torino', 'TO', 'noleggi@nord.example', '');
+INSERT INTO anagra (codditt, an_conto, an_descr1, an_indir, an_cap, an_citta, an_prov, an_email, an_faxtlx) VALUES ('PROVA', 1004, 'Gruppi Elettrogeni Sud', 'Via Etna 8', '95100', 'Catania', 'CT', '', '');
+INSERT INTO risorse VALUES ('PROVA', 'PIATT', 'Piattaforma aerea 16 m', 1003);
+INSERT INTO risorse VALUES ('PROVA', 'SQELE', 'Squadra elettricisti', 1002);
+INSERT INTO risorse VALUES ('PROVA', 'GRUPPO', 'Gruppo elettrogeno 60 kVA', 1004);
+INSERT INTO pmdota VALUES ('PROVA', 1, 30, 1, 'PIATT', 1, '2026-04-13', '2026-04-30', 'Consegna in cantiere');
+INSERT INTO pmdota VALUES ('PROVA', 1, 30, 2, 'SQELE', 3, '2026-04-13', '2026-05-29', '');
+INSERT INTO pmdota VALUES ('PROVA', 1, 30, 3, 'GRUPPO', 1, '2026-04-13', '2026-04-24', 'Con carburante');
