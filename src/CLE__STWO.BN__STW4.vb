@@ -19,7 +19,7 @@ Partial Public Class CLE__STWO
     ''' in the ticked job states (bStatoc0..4), one section per estimate in the ticked estimate states
     ''' (bStatop0..5) of the estimation strTipoprev ("INTERNA", "ESTERNA", "" both). The protocol of
     ''' the document: none when year, number and series are empty; the number given, or with number 0
-    ''' the next of the register for year and series; it is registered with the date strDatprot.
+    ''' the next of the automatic progressive; it is registered with the date strDatprot.
     ''' False with the reason (also shown) when nothing can be written.
     ''' </summary>
     Public Function GeneraFileBnpmprog(ByVal strTipofile As String, ByVal strModello As String, ByVal strFileout As String, ByVal bModifWordAfter As Boolean,
@@ -36,32 +36,23 @@ Partial Public Class CLE__STWO
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bnpmprog(lCommDa, lCommA, lCliente, NTSCInt(strTcomm), aStatoc, aStatop, strTipoprev)
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessuna commessa da elaborare")
 
-            'protocollo del documento
-            Dim strProt As String = ""
-            Dim bProt As Boolean = nAnnoRif <> 0 OrElse lNumRif <> 0 OrElse strSerieRif.Trim <> ""
-            If bProt Then
-                strSerieRif = strSerieRif.Trim
-                If lNumRif = 0 Then
-                    lNumRif = NTSCInt(Leggi("SELECT MAX(pd_numero) FROM protdoc WHERE codditt = @p0 AND pd_anno = @p1 AND pd_serie = @p2",
-                                            strDittaCorrente, nAnnoRif, strSerieRif).Rows(0)(0)) + 1
-                End If
-                strProt = lNumRif & If(strSerieRif <> "", "/" & strSerieRif, "") & "/" & nAnnoRif
-            End If
+            ' The protocol: none when year, number and series are empty; the number given, or with
+            ' number 0 the next of the automatic progressive of the series and year.
+            bProt = nAnnoRif <> 0 OrElse lNumRif <> 0 OrElse strSerieRif.Trim <> ""
+            nAnno = nAnnoRif
+            lNumero = lNumRif
+            strProtoca = strSerieRif
+            If bProt AndAlso lNumRif = 0 Then lNumero = AggNumProt(strSerieRif, nAnnoRif, GetNumProt(strSerieRif, nAnnoRif), strMsg)
             dtt.Columns.Add("dataelab", GetType(String), CStrSQL(strDtelab))
-            dtt.Columns.Add("protocollo", GetType(String), CStrSQL(strProt))
-            dtt.Columns.Add("prot_anno", GetType(String), CStrSQL(If(bProt, CStr(nAnnoRif), "")))
-            dtt.Columns.Add("prot_numero", GetType(String), CStrSQL(If(bProt, CStr(lNumRif), "")))
-            dtt.Columns.Add("prot_serie", GetType(String), CStrSQL(strSerieRif))
+            AggiungiDatiProt(dtt)
 
             NuovaElaborazione()
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & NTSCStr(dtr("co_comme")) & "/" & NTSCStr(dtr("pv_numprev")))
             Next
             CreaDocumento(dtt.Rows.Cast(Of DataRow), strModello, strFileout, bModifWordAfter)
-            If bProt Then
-                Leggi("INSERT INTO protdoc (codditt, pd_anno, pd_serie, pd_numero, pd_data, pd_file, pd_prog, pd_codprog) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
-                      strDittaCorrente, nAnnoRif, strSerieRif, lNumRif, NTSCDate(strDatprot).ToString("yyyy-MM-dd"), Percorso(strFileout), strPrgParent, stredCodprog)
-            End If
+            Dim aCommesse() As Integer = dtt.Rows.Cast(Of DataRow).Select(Function(r) NTSCInt(r("co_comme"))).Distinct.ToArray
+            RegistraProt(Percorso(strFileout), If(aCommesse.Length = 1, aCommesse(0), 0), NTSCDate(strDatprot), stredCodprog)
             'il documento è del cliente quando tutte le sue commesse sono di quel cliente
             Dim aClienti() As String = dtt.Rows.Cast(Of DataRow).Select(Function(r) NTSCStr(r("co_conto"))).Distinct.ToArray
             DocumentoCreato(Percorso(strFileout), If(aClienti.Length = 1, aClienti(0), ""))

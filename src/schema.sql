@@ -50,9 +50,6 @@ CREATE TABLE commess (codditt TEXT, co_comme INTEGER, co_descr TEXT, co_conto IN
 -- 3 approved, 4 refused, 5 cancelled
 CREATE TABLE prevcom (codditt TEXT, pv_comme INTEGER, pv_numprev INTEGER, pv_descr TEXT, pv_tipo TEXT, pv_stato INTEGER,
   pv_importo DECIMAL, PRIMARY KEY (codditt, pv_comme, pv_numprev));
--- Protocol register of the documents written (year, series, number), with the calling program and its code
-CREATE TABLE protdoc (codditt TEXT, pd_anno INTEGER, pd_serie TEXT, pd_numero INTEGER, pd_data DATE, pd_file TEXT,
-  pd_prog TEXT, pd_codprog TEXT);
 -- BN__STW1 article price lists (BNMGLSAR, BNMGSTLI)
 -- Articles with the four grouping fields: sottogruppo, fornitore (an account), marca, famiglia/linea
 CREATE TABLE artico (codditt TEXT, ar_codart TEXT, ar_descr TEXT, ar_unmis TEXT, ar_sotgru INTEGER, ar_forn INTEGER,
@@ -84,3 +81,21 @@ CREATE TABLE tabcamp (tb_codcamp INTEGER PRIMARY KEY, tb_descamp TEXT);
 CREATE TABLE tabperv (tb_codperv INTEGER PRIMARY KEY, tb_desperv TEXT);
 CREATE TABLE tabtaco (tb_codtaco INTEGER PRIMARY KEY, tb_destaco TEXT);
 CREATE TABLE tabtopp (tb_codtopp INTEGER PRIMARY KEY, tb_destopp TEXT);
+-- BN__STW5 job documents (BNPMGCOM)
+-- The tasks of the jobs' estimates (preventivo, revisione, variante); pt_tipotask
+-- 0..12 as the window's task types, pt_flevas fulfilled and pt_rilasciato released (S/N)
+CREATE TABLE pmtask (codditt TEXT, pt_comme INTEGER, pt_prev INTEGER, pt_rev INTEGER, pt_var INTEGER, pt_task INTEGER, pt_descr TEXT,
+  pt_tipotask INTEGER, pt_flevas TEXT DEFAULT 'N', pt_rilasciato TEXT DEFAULT 'N', pt_datini DATE, pt_datfin DATE, pt_importo DECIMAL,
+  PRIMARY KEY (codditt, pt_comme, pt_prev, pt_rev, pt_var, pt_task));
+-- Protocol numbers (BN__STW4, BN__STW5, BN__STW6): the last number of the automatic progressive per
+-- series and year, and the register of the protocolled documents with the calling program and its code
+CREATE TABLE tabprot (codditt TEXT, tb_serprot TEXT, tb_annprot INTEGER, tb_numprot INTEGER, PRIMARY KEY (codditt, tb_serprot, tb_annprot));
+CREATE TABLE protdoc (codditt TEXT, pr_serie TEXT, pr_anno INTEGER, pr_numero INTEGER, pr_comme INTEGER, pr_data DATE, pr_file TEXT,
+  pr_prog TEXT, pr_codprog TEXT);
+
+-- BN__STW6 job equipment documents (BNPMDOTA)
+-- Resources/contacts (equipment, teams, hired means: ri_conto the account they are sent to) and the
+-- resources of the job tasks
+CREATE TABLE risorse (codditt TEXT, ri_codris TEXT, ri_descr TEXT, ri_conto INTEGER, PRIMARY KEY (codditt, ri_codris));
+CREATE TABLE pmdota (codditt TEXT, pd_comme INTEGER, pd_task INTEGER, pd_riga INTEGER, pd_codris TEXT, pd_quant DECIMAL, pd_datini DATE,
+  pd_datfin DATE, pd_note TEXT, PRIMARY KEY (codditt, pd_comme, pd_task, pd_riga));

@@ -61,8 +61,8 @@ Public Class Stw4Tests
     ''' <summary>None; forced to year/number/series; automatic: the next number of the register for year and series.</summary>
     <Theory>
     <InlineData("opProt0", "", "", "", "", "")>
-    <InlineData("opProt1", "edAnno", "edNumero", "edSerie", "7/ABC/2025", "7/ABC/2025")>
-    <InlineData("opProt2", "edAnno1", "edNumero1", "edSerie1", "1/ABC/2025", "2/ABC/2025")>
+    <InlineData("opProt1", "edAnno", "edNumero", "edSerie", "ABC/7/2025", "ABC/7/2025")>
+    <InlineData("opProt2", "edAnno1", "edNumero1", "edSerie1", "ABC/1/2025", "ABC/2/2025")>
     Public Sub Protocollo(ByVal strOpzione As String, ByVal strAnno As String, ByVal strNumero As String, ByVal strSerie As String,
                           ByVal strPrimo As String, ByVal strSecondo As String)
         Using amb As New Ambiente
@@ -80,7 +80,7 @@ Public Class Stw4Tests
                 Assert.Contains("Protocollo: " & strAtteso & vbLf, Documento(amb))
             Next
             Dim nRegistrati As Integer = If(strPrimo = "", 0, 2)
-            Assert.Equal(nRegistrati, amb.Menu.App.Db.Leggi("SELECT * FROM protdoc WHERE codditt = 'PROVA' AND pd_codprog = 'P01' AND pd_prog = 'BNPMPROG'").Rows.Count)
+            Assert.Equal(nRegistrati, amb.Menu.App.Db.Leggi("SELECT * FROM protdoc WHERE codditt = 'PROVA' AND pr_codprog = 'P01' AND pr_prog = 'BNPMPROG'").Rows.Count)
         End Using
     End Sub
 
