@@ -189,6 +189,7 @@ Partial Public Class CLE__STWO
             If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dtt As DataTable = LeggiDestinatariLead(strColLead, strLsel, True, bRuoloDest, bDestconruolo, strCodruolo, strTipocl)
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessun lead da elaborare")
+            bDestinatariLead = True
             dtt.Columns.Add("dataelab", GetType(String), CLN__STD.CStrSQL(strDtelab))
             NuovaElaborazione()
             For Each dtr As DataRow In dtt.Rows

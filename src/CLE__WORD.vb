@@ -24,6 +24,8 @@ Public Class CLE__WORD
     Public strInviaA As String = ""
     Public dtrDitta As DataRow
     Public dttWmai As New DataTable
+    ''' <summary>The documents go to leads (BN__STW2), not to accounts.</summary>
+    Public bDestinatariLead As Boolean
     ''' <summary>The documents of the run, one row each (file, conto): what is sent and published.</summary>
     Public dttPubblica As New DataTable
 
@@ -243,7 +245,7 @@ Public Class CLE__WORD
             Dim strConto As String = CLN__STD.NTSCStr(dtrDoc("conto"))
             Dim strFile As String = CLN__STD.NTSCStr(dtrDoc("file"))
             ThrowRemoteEvent("SENDDOC__:" & Path.GetFileName(strFile))
-            Dim dttConto As DataTable = Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, strConto)
+            Dim dttConto As DataTable = LeggiDestinatario(strConto)
             If dttConto.Rows.Count = 0 Then
                 sbEsito.AppendLine(Path.GetFileName(strFile) & ": " & oApp.Tr(Me, 0, "conto |" & strConto & "| inesistente, documento non inviato"))
                 Continue For
@@ -267,13 +269,26 @@ Public Class CLE__WORD
         strMsg = sbEsito.ToString
     End Sub
 
+    ''' <summary>
+    ''' The record of a document's recipient, with the account's fields (an_conto, an_email, an_faxtlx,
+    ''' an_tipinvio, an_agente): the account, or with bDestinatariLead the lead (its channel: e-mail
+    ''' when it has an address, else fax).
+    ''' </summary>
+    Public Function LeggiDestinatario(ByVal strCodice As String) As DataTable
+        If Not bDestinatariLead Then Return Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, strCodice)
+        Return Leggi("SELECT le_codlead AS an_conto, le_email AS an_email, le_faxtlx AS an_faxtlx, 0 AS an_agente, " &
+                     "CASE WHEN le_email <> '' THEN 'S' WHEN le_faxtlx <> '' THEN 'X' ELSE '' END AS an_tipinvio FROM leads WHERE codditt = @p0 AND le_codlead = @p1",
+                     strDittaCorrente, strCodice)
+    End Function
+
     ''' <summary>The e-mail of a document: to the account (or its contacts with the role strCodruolo), as the window's "Invia A" says; the outcome.</summary>
     Public Function InviaEmail(ByVal dtrConto As DataRow, ByVal strFile As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean,
                                ByVal bAncheAgenti As Boolean, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean, ByVal strCodruolo As String) As String
         Dim lA As New List(Of String)
         Dim lCc As New List(Of String)
         If strCodruolo.Trim <> "" Then
-            lA.AddRange(Leggi("SELECT cc_email FROM contatti WHERE codditt = @p0 AND cc_conto = @p1 AND cc_ruolo = @p2", strDittaCorrente, dtrConto("an_conto"), strCodruolo).
+            lA.AddRange(Leggi(If(bDestinatariLead, "SELECT lc_email FROM leadcont WHERE codditt = @p0 AND lc_codlead = @p1 AND lc_codruaz = @p2",
+                                 "SELECT cc_email FROM contatti WHERE codditt = @p0 AND cc_conto = @p1 AND cc_ruolo = @p2"), strDittaCorrente, dtrConto("an_conto"), strCodruolo).
                         Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r(0))))
         End If
         If lA.Count = 0 Then lA.Add(CLN__STD.NTSCStr(dtrConto("an_email")))

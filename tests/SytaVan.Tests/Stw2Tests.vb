@@ -139,4 +139,22 @@ Public Class Stw2Tests
             Assert.Empty(Righe(amb, "SELECT * FROM crmopp"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LettereInviateAiLead()
+        Using amb As New Ambiente
+            Dim frm As Object = Apri(amb, "FRM__STW2", Ambiente.Par("PROVA", "BNCRSTAM", LEADS), "M", Path.Combine(amb.Dir, "out") & "\")
+            frm.ckSend.Checked = True
+            frm.cbSendTipo.SelectedValue = "S"
+            frm.edOggettoInvio.Text = "La nostra offerta"
+            frm.ckConsentiMod.Checked = False
+            frm.cmdProcedi.PerformClick()
+            Dim aMail() As String = Directory.GetFiles(Path.Combine(amb.Dir, "Posta")).Select(Function(f) File.ReadAllText(f)).OrderBy(Function(m) m).ToArray
+            Assert.Equal(2, aMail.Length)
+            Assert.Contains("To: info@neri.example", aMail(0))
+            Assert.Contains("To: info@verdi.example", aMail(1))
+            Assert.Contains("lettera_lead_1.doc", aMail(1))
+            Assert.Contains("Conto 3 (lettera_lead_3.doc): nessun indirizzo e-mail", amb.Log)
+        End Using
+    End Sub
 End Class
