@@ -100,7 +100,7 @@ Partial Public Class CLE__STWO
                 Dim dtr As DataRow = dtt.NewRow
                 dtr.ItemArray = dtrQuery.ItemArray
                 dtr("ca_codlead") = lCodlead
-                If dttLead.Rows.Count > 0 Then CompletaRigaLead(dtr, dttLead.Rows(0))
+                CompletaRiga(dtr, dttLead.Rows.Cast(Of DataRow))
                 For Each strCol As String In {"lc_nome", "lc_email", "lc_faxtlx"}
                     dtr(strCol) = If(nCont < dttCont.Rows.Count, NTSCStr(dttCont.Rows(nCont)(strCol)), "")
                 Next
@@ -113,22 +113,12 @@ Partial Public Class CLE__STWO
                 Dim aFonti As New List(Of DataRow) From {dtrDitta}
                 If bGestAnaExtLeads Then aFonti.AddRange(Leggi("SELECT * FROM leadsext WHERE codditt = @p0 AND lx_codlead = @p1", strDittaCorrente, dtr("ca_codlead")).Rows.Cast(Of DataRow))
                 If bGestAnaExtAnagra AndAlso NTSCInt(dtr("le_conto")) <> 0 Then aFonti.AddRange(Leggi("SELECT * FROM anagraext WHERE codditt = @p0 AND ax_conto = @p1", strDittaCorrente, dtr("le_conto")).Rows.Cast(Of DataRow))
-                For Each dtrFonte As DataRow In aFonti
-                    CompletaRigaLead(dtr, dtrFonte)
-                Next
+                CompletaRiga(dtr, aFonti)
             Next
         End If
         dtt.DefaultView.Sort = "ca_codlead"
         Return dtt.DefaultView.ToTable
     End Function
-
-    ''' <summary>Fills the fields of the record that are empty (added when missing) with those of another record.</summary>
-    Private Sub CompletaRigaLead(ByVal dtr As DataRow, ByVal dtrFonte As DataRow)
-        For Each dtc As DataColumn In dtrFonte.Table.Columns
-            If Not dtr.Table.Columns.Contains(dtc.ColumnName) Then dtr.Table.Columns.Add(dtc.ColumnName, dtc.DataType)
-            If IsDBNull(dtr(dtc.ColumnName)) Then dtr(dtc.ColumnName) = dtrFonte(dtc)
-        Next
-    End Sub
 
     '-------------------------------------------------------------------------------------------
     ' Letters

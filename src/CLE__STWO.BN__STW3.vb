@@ -54,22 +54,9 @@ Partial Public Class CLE__STWO
         dtv.RowFilter = strFiltro
         dtv.Sort = "td_tipork, td_anno, td_serie, td_numord" & If(dttQuery.Columns.Contains("mo_riga"), ", mo_riga", If(dttQuery.Columns.Contains("mm_riga"), ", mm_riga", ""))
         Dim dtt As DataTable = dtv.ToTable
-        If bPerDocumento Then AggiungiDatiDocumento(dtt)
+        If bPerDocumento Then AggiungiDatiConto(dtt, "td_conto")
         Return dtt
     End Function
-
-    ''' <summary>Adds to each row the fields of its account (an_... by td_conto) and of the company (dt_...) that the query has not got.</summary>
-    Private Sub AggiungiDatiDocumento(ByVal dtt As DataTable)
-        For Each dtr As DataRow In dtt.Rows
-            Dim dttConto As DataTable = Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, dtr("td_conto"))
-            For Each dtrFonte As DataRow In dttConto.Rows.Cast(Of DataRow).Concat({dtrDitta})
-                For Each dtc As DataColumn In dtrFonte.Table.Columns
-                    If Not dtt.Columns.Contains(dtc.ColumnName) Then dtt.Columns.Add(dtc.ColumnName, dtc.DataType)
-                    If IsDBNull(dtr(dtc.ColumnName)) Then dtr(dtc.ColumnName) = dtrFonte(dtc)
-                Next
-            Next
-        Next
-    End Sub
 
     ''' <summary>The first document of the selection (one row with its td_..., tm_... and cv_... fields): False when there is none.</summary>
     Public Function GetDatiOrd(ByRef dttWord As DataTable) As Boolean

@@ -89,12 +89,7 @@ Partial Public Class CLE__STWO
                 If nStatop < 0 OrElse nStatop >= aStatop.Length OrElse Not aStatop(nStatop) Then Continue For
                 If strTipo <> "" AndAlso NTSCStr(dtrPrev("pv_tipo")) <> strTipo Then Continue For
                 Dim dtr As DataRow = dtt.Rows.Add(dtrComm.ItemArray)
-                For Each dtrFonte As DataRow In {dtrPrev}.Concat(dttCliente.Rows.Cast(Of DataRow)).Concat(dttTipo.Rows.Cast(Of DataRow)).Concat({dtrDitta})
-                    For Each dtc As DataColumn In dtrFonte.Table.Columns
-                        If Not dtt.Columns.Contains(dtc.ColumnName) Then dtt.Columns.Add(dtc.ColumnName, dtc.DataType)
-                        If IsDBNull(dtr(dtc.ColumnName)) Then dtr(dtc.ColumnName) = dtrFonte(dtc)
-                    Next
-                Next
+                CompletaRiga(dtr, {dtrPrev}.Concat(dttCliente.Rows.Cast(Of DataRow)).Concat(dttTipo.Rows.Cast(Of DataRow)).Concat({dtrDitta}))
             Next
         Next
         If dtt.Rows.Count = 0 Then Return dtt

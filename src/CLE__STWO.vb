@@ -20,22 +20,9 @@ Partial Public Class CLE__STWO
         If bSolosollecito Then dtv.RowFilter = If(strSelectEx = "", "", "(" & strSelectEx & ") AND ") & "sc_numsoll = " & nSolosollec
         dtv.Sort = "sc_conto"
         Dim dtt As DataTable = dtv.ToTable
-        If bPerDocumento Then AggiungiDatiConto(dtt)
+        If bPerDocumento Then AggiungiDatiConto(dtt, "sc_conto")
         Return dtt
     End Function
-
-    ''' <summary>Adds to each record the fields of its account (an_...) and of the company (dt_...) that the query has not got.</summary>
-    Public Sub AggiungiDatiConto(ByVal dtt As DataTable)
-        For Each dtr As DataRow In dtt.Rows
-            Dim dttConto As DataTable = Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, dtr("sc_conto"))
-            For Each dtrFonte As DataRow In dttConto.Rows.Cast(Of DataRow).Concat({dtrDitta})
-                For Each dtc As DataColumn In dtrFonte.Table.Columns
-                    If Not dtt.Columns.Contains(dtc.ColumnName) Then dtt.Columns.Add(dtc.ColumnName, dtc.DataType)
-                    If IsDBNull(dtr(dtc.ColumnName)) Then dtr(dtc.ColumnName) = dtrFonte(dtc)
-                Next
-            Next
-        Next
-    End Sub
 
     ''' <summary>The template preset for the template type and the reminder number (file type "P"), "" when there is none.</summary>
     Public Function ModelloPreimpostato(ByVal nTipmodel As Integer, ByVal nSolosollec As Integer) As String

@@ -108,6 +108,23 @@ Public Class CLE__WORD
         Return True
     End Function
 
+    ''' <summary>Fills the empty fields of the record (adding those it has not got) with those of the other records, in their order.</summary>
+    Public Shared Sub CompletaRiga(ByVal dtr As DataRow, ByVal aFonti As IEnumerable(Of DataRow))
+        For Each dtrFonte As DataRow In aFonti
+            For Each dtc As DataColumn In dtrFonte.Table.Columns
+                If Not dtr.Table.Columns.Contains(dtc.ColumnName) Then dtr.Table.Columns.Add(dtc.ColumnName, dtc.DataType)
+                If IsDBNull(dtr(dtc.ColumnName)) Then dtr(dtc.ColumnName) = dtrFonte(dtc)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Adds to each record the fields of its account (an_..., the account in the column strColConto) and of the company (dt_...) that it has not got.</summary>
+    Public Sub AggiungiDatiConto(ByVal dtt As DataTable, ByVal strColConto As String)
+        For Each dtr As DataRow In dtt.Rows
+            CompletaRiga(dtr, Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, dtr(strColConto)).Rows.Cast(Of DataRow).Concat({dtrDitta}))
+        Next
+    End Sub
+
     '-------------------------------------------------------------------------------------------
     ' Folders and file names
     '-------------------------------------------------------------------------------------------
