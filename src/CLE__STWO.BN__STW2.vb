@@ -185,21 +185,11 @@ Partial Public Class CLE__STWO
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & NTSCStr(dtr("ca_codlead")))
             Next
-            Dim aLead = dtt.Rows.Cast(Of DataRow).GroupBy(Function(r) NTSCStr(r("ca_codlead"))).ToList
-            If strTipofile = "U" Then
-                CreaDocumento(dtt.Rows.Cast(Of DataRow), strModello, strFileout, bModifWordAfter)
-                DocumentoCreato(Percorso(strFileout), "")
-            Else
-                Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
-                For Each grp In aLead
-                    Dim strFile As String = Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello)
-                    CreaDocumento(grp, strModello, strFile, False)
-                    DocumentoCreato(strFile, grp.Key)
-                Next
-            End If
+            ScriviDocumenti(dtt.Rows.Cast(Of DataRow), strTipofile, strModello, strFileout, bModifWordAfter,
+                            Function(r) NTSCStr(r("ca_codlead")), Function(r) NTSCStr(r("ca_codlead")))
 
             Dim strDatains As String = DataDbLead(strDtelab)
-            For Each grp In aLead
+            For Each grp In dtt.Rows.Cast(Of DataRow).GroupBy(Function(r) NTSCStr(r("ca_codlead")))
                 If bGeneraOpportun Then
                     Leggi("INSERT INTO crmopp (codditt, op_id, op_codlead, op_datains, op_oggetto, op_codart, op_opinc, op_codperv, op_codtopp, op_codcamp, op_codorga) " &
                           "SELECT @p0, COALESCE(MAX(op_id), 0) + 1, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9 FROM crmopp WHERE codditt = @p0",

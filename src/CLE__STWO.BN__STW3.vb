@@ -131,20 +131,8 @@ Partial Public Class CLE__STWO
             Next
 
             If Percorso(strFileout) = "" Then Return Errore(strMsg, "Indicare il file da creare o la cartella di destinazione")
-            If strTipofile = "U" Then
-                Dim strFile As String = Percorso(strFileout)
-                If Path.GetExtension(strFile) = "" Then strFile &= RitornaExt(strModello)
-                CreaDocumento(dtt.Rows.Cast(Of DataRow), strModello, strFile, bModifWordAfter)
-                Dim aConti() As String = dtt.Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r("td_conto"))).Distinct.ToArray
-                DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""))
-            Else
-                Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
-                For Each grp In dtt.Rows.Cast(Of DataRow).GroupBy(Function(r) If(bckCliForn, CLN__STD.NTSCStr(r("td_conto")), NumeroDocumento(r)))
-                    Dim strFile As String = Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello)
-                    CreaDocumento(grp, strModello, strFile, False)
-                    DocumentoCreato(strFile, CLN__STD.NTSCStr(grp.First()("td_conto")))
-                Next
-            End If
+            ScriviDocumenti(dtt.Rows.Cast(Of DataRow), strTipofile, strModello, strFileout, bModifWordAfter,
+                            Function(r) If(bckCliForn, CLN__STD.NTSCStr(r("td_conto")), NumeroDocumento(r)), Function(r) CLN__STD.NTSCStr(r("td_conto")))
             Return ConcludiElaborazione(bSend, strSendTipo, strOggetto, bRicConferm, bAncheAgenti, bConsentiMod, bConvPdf, "", strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)

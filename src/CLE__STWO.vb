@@ -80,20 +80,16 @@ Partial Public Class CLE__STWO
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & CLN__STD.NTSCStr(dtr("sc_conto")))
             Next
-            ' "U": one document for all the items; "M" and "P": one per account, in the output folder.
-            Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
-            Dim aDocumenti = dtt.Rows.Cast(Of DataRow).GroupBy(Function(r) If(strTipofile = "U", "", CLN__STD.NTSCStr(r("sc_conto"))))
+            ' "U": one document for all the items; "M" and "P": one per account, each with its protocol.
             Dim lProt As Integer = lProtProg
-            For Each grp In aDocumenti
-                Dim strFile As String = If(strTipofile = "U", Percorso(strFileout), Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello))
-                For Each dtr As DataRow In grp
-                    dtr("protocollo") = If(bProtCostante, strProtCost, lProt & If(strStrProt.Trim = "", "", "/" & strStrProt.Trim))
-                Next
-                CreaDocumento(grp, strModello, strFile, bModifWordAfter AndAlso strTipofile = "U")
-                Dim aConti() As String = grp.Select(Function(r) CLN__STD.NTSCStr(r("sc_conto"))).Distinct.ToArray
-                DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""))
-                lProt += 1
-            Next
+            ScriviDocumenti(dtt.Rows.Cast(Of DataRow), strTipofile, strModello, strFileout, bModifWordAfter,
+                            Function(r) CLN__STD.NTSCStr(r("sc_conto")), Function(r) CLN__STD.NTSCStr(r("sc_conto")),
+                            Sub(aDoc)
+                                For Each dtr As DataRow In aDoc
+                                    dtr("protocollo") = If(bProtCostante, strProtCost, lProt & If(strStrProt.Trim = "", "", "/" & strStrProt.Trim))
+                                Next
+                                lProt += 1
+                            End Sub)
             ' The reminder counter goes up once for each item printed.
             If bIncrSollec Then
                 For Each dtr As DataRow In dtt.Rows

@@ -219,6 +219,31 @@ Public Class CLE__WORD
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes the records into the template: file type "U" one document, strFileout (the template's
+    ''' extension added when it has none); any other type one document per group of records (fGruppo)
+    ''' in the folder strFileout, named after strNomeFile (or the template) and the group. Prepara
+    ''' readies each group before it is written; each document is one of the run's (DocumentoCreato),
+    ''' for the account that all its records have (fConto).
+    ''' </summary>
+    Public Sub ScriviDocumenti(ByVal aRecord As IEnumerable(Of DataRow), ByVal strTipofile As String, ByVal strModello As String, ByVal strFileout As String,
+                               ByVal bModifica As Boolean, ByVal fGruppo As Func(Of DataRow, String), ByVal fConto As Func(Of DataRow, String),
+                               Optional ByVal Prepara As Action(Of IEnumerable(Of DataRow)) = Nothing)
+        Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
+        For Each grp In aRecord.GroupBy(Function(r) If(strTipofile = "U", "", fGruppo(r)))
+            Dim strFile As String = Percorso(strFileout)
+            If strTipofile <> "U" Then
+                strFile = Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello)
+            ElseIf Path.GetExtension(strFile) = "" Then
+                strFile &= RitornaExt(strModello)
+            End If
+            If Prepara IsNot Nothing Then Prepara(grp)
+            CreaDocumento(grp, strModello, strFile, bModifica AndAlso strTipofile = "U")
+            Dim aConti() As String = grp.Select(fConto).Distinct.ToArray
+            DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""))
+        Next
+    End Sub
+
     '-------------------------------------------------------------------------------------------
     ' The run's documents: sending and posts
     '-------------------------------------------------------------------------------------------
