@@ -70,7 +70,7 @@ Partial Public Class CLE__STWO
                                        ByVal nArtDes As Integer, ByVal bRaggruppa As Boolean, ByVal nRaggr As Integer, ByVal bSaltopagina As Boolean,
                                        ByVal lConto As Integer, ByRef strMsg As String, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean) As Boolean
         Try
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dtv As DataView = Leggi(strQuery).DefaultView
             dtv.RowFilter = strSelectEx
             Dim dttArt As DataTable = dtv.ToTable

@@ -176,7 +176,7 @@ Partial Public Class CLE__STWO
                                     ByVal strCaOpincpr As String, ByVal bScriviCract As Boolean, ByVal strCodruolo As String, ByVal bConsentiMod As Boolean,
                                     ByVal bConvPdf As Boolean) As Boolean
         Try
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dtt As DataTable = LeggiDestinatariLead(strColLead, strLsel, True, bRuoloDest, bDestconruolo, strCodruolo, strTipocl)
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessun lead da elaborare")
             bDestinatariLead = True
@@ -207,7 +207,7 @@ Partial Public Class CLE__STWO
                 For Each dtr As DataRow In dttPubblica.Rows
                     If NTSCStr(dtr("conto")) = "" Then Continue For
                     ScriviAttivitaLead(NTSCInt(dtr("conto")), strDatains, If(strOggetto.Trim <> "", strOggetto.Trim, Path.GetFileName(NTSCStr(dtr("file")))),
-                                       nCaCodtaco, strDatains, OraPrevistaLead(CDec(Date.Now.Hour) + CDec(Date.Now.Minute) / 100), oApp.User.Nome, "E", NTSCStr(dtr("file")))
+                                       nCaCodtaco, strDatains, CDec(Date.Now.Hour) + CDec(Date.Now.Minute) / 100, oApp.User.Nome, "E", NTSCStr(dtr("file")))
                 Next
             End If
             Return True
@@ -231,10 +231,10 @@ Partial Public Class CLE__STWO
 
     ''' <summary>
     ''' The planned time as hours.minutes (14.30). The window hands "14.30" with the separator made a
-    ''' comma; where the comma is not the decimal separator it reads as 1430.
+    ''' comma; where the comma is not the decimal separator it reads as 1430 ("00.30" as 30).
     ''' </summary>
     Private Shared Function OraPrevistaLead(ByVal dOra As Decimal) As Decimal
-        If dOra >= 100 Then Return Math.Truncate(dOra / 100) + (dOra Mod 100) / 100
+        If Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator <> "," Then Return Math.Truncate(dOra / 100) + (dOra Mod 100) / 100
         Return dOra
     End Function
 End Class

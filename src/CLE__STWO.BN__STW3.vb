@@ -10,7 +10,7 @@ Partial Public Class CLE__STWO
     Public bckCliForn As Boolean
     ''' <summary>Quantities with two decimals in the documents (option SuWordEsponiQta2Dec of BSORGSOR).</summary>
     Public bSuWordEsponiQta2Dec As Boolean
-    ''' <summary>Send to the document's contact person (ckDaReferente), read by the sending.</summary>
+    ''' <summary>The document of an order that names its referent goes to the referent's e-mail address alone (ckDaReferente).</summary>
     Public bDaReferente As Boolean
     ''' <summary>BNPABOLL: withholding tax base and professional fund base (dPar1, dPar2), merged as baserit and basecascom.</summary>
     Public dPabollBaseRit As Decimal
@@ -78,11 +78,37 @@ Partial Public Class CLE__STWO
     End Function
 
     ''' <summary>
+    ''' The windows' rules for the part of a file name that they take from the first document (one
+    ''' file per document): year, number, series and account; year, number and series (option
+    ''' NomeDocWordNumero).
+    ''' </summary>
+    Private Shared ReadOnly aNomeDocumento() As Func(Of DataRow, String) = {
+        Function(r) CLN__STD.NTSCInt(r("td_anno")) & CLN__STD.NTSCInt(r("td_numord")) & CLN__STD.NTSCStr(r("td_serie")) & CLN__STD.NTSCStr(r("td_conto")),
+        Function(r) CLN__STD.NTSCInt(r("td_anno")) & CLN__STD.NTSCInt(r("td_numord")) & If(CLN__STD.NTSCStr(r("td_serie")) = " ", "", CLN__STD.NTSCStr(r("td_serie")))}
+
+    ''' <summary>The window's file name strNome, made from the first document dtrPrimo, with the data of the document of dtr in place of the first's.</summary>
+    Private Shared Function NomeDocumento(ByVal strNome As String, ByVal dtrPrimo As DataRow, ByVal dtr As DataRow) As String
+        For Each fNome In aNomeDocumento
+            If strNome.EndsWith(fNome(dtrPrimo)) Then Return strNome.Substring(0, strNome.Length - fNome(dtrPrimo).Length) & fNome(dtr)
+        Next
+        Return strNome
+    End Function
+
+    ''' <summary>The e-mail address of the referent that the order of the row names (td_referente, a contact of its account); "" when none.</summary>
+    Private Function EmailReferente(ByVal dtr As DataRow) As String
+        Dim dtt As DataTable = Leggi("SELECT c.cc_email FROM testord t JOIN contatti c ON c.codditt = t.codditt AND c.cc_conto = t.td_conto AND c.cc_progr = t.td_referente " &
+                                     "WHERE t.codditt = @p0 AND t.td_tipork = @p1 AND t.td_anno = @p2 AND t.td_serie = @p3 AND t.td_numord = @p4",
+                                     strDittaCorrente, dtr("td_tipork"), dtr("td_anno"), dtr("td_serie"), dtr("td_numord"))
+        Return If(dtt.Rows.Count = 0, "", CLN__STD.NTSCStr(dtt.Rows(0)(0)).Trim)
+    End Function
+
+    ''' <summary>
     ''' Writes the order (or delivery) documents of the selected rows, one section per row with the
     ''' document's total (totdoc) and the processing date (dataelab): "U" one file for all of them
     ''' (strFileout is the file; without extension it gets the template's), "M" one file per
     ''' document, or per cli/forn with bckCliForn (strFileout is the folder, the file names are
-    ''' strNomeFile or the template's name, then "_" and the document or account). Quantities
+    ''' strNomeFile, with each document's own data, or the template's name, then "_" and the
+    ''' document or account). Quantities
     ''' (..._quant) show two decimals with bSuWordEsponiQta2Dec, else their own (up to three).
     ''' False with the reason (also shown) when nothing can be written.
     ''' </summary>
@@ -91,7 +117,7 @@ Partial Public Class CLE__STWO
                                        ByVal bRicConferm As Boolean, ByVal bAncheAgenti As Boolean, ByRef strMsg As String, ByVal bConsentiMod As Boolean,
                                        ByVal bConvPdf As Boolean) As Boolean
         Try
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dttRighe As DataTable = RitornaDatiDaElaborare_Bnorconf(True)
             If dttRighe.Rows.Count = 0 Then Return Errore(strMsg, "Nessun documento da elaborare")
             NuovaElaborazione()
@@ -132,7 +158,8 @@ Partial Public Class CLE__STWO
 
             If Percorso(strFileout) = "" Then Return Errore(strMsg, "Indicare il file da creare o la cartella di destinazione")
             ScriviDocumenti(dtt.Rows.Cast(Of DataRow), strTipofile, strModello, strFileout, bModifWordAfter,
-                            Function(r) If(bckCliForn, CLN__STD.NTSCStr(r("td_conto")), NumeroDocumento(r)), Function(r) CLN__STD.NTSCStr(r("td_conto")))
+                            Function(r) If(bckCliForn, CLN__STD.NTSCStr(r("td_conto")), NumeroDocumento(r)), Function(r) CLN__STD.NTSCStr(r("td_conto")),
+                            Nothing, Function(strNome, r) NomeDocumento(strNome, dtt.Rows(0), r), If(bDaReferente, New Func(Of DataRow, String)(AddressOf EmailReferente), Nothing))
             Return ConcludiElaborazione(bSend, strSendTipo, strOggetto, bRicConferm, bAncheAgenti, bConsentiMod, bConvPdf, "", strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)

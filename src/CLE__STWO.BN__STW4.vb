@@ -30,7 +30,7 @@ Partial Public Class CLE__STWO
                                        ByVal strDatprot As String) As Boolean
         Dim strMsg As String = ""
         Try
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim aStatoc() As Boolean = {bStatoc0, bStatoc1, bStatoc2, bStatoc3, bStatoc4}
             Dim aStatop() As Boolean = {bStatop0, bStatop1, bStatop2, bStatop3, bStatop4, bStatop5}
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bnpmprog(lCommDa, lCommA, lCliente, NTSCInt(strTcomm), aStatoc, aStatop, strTipoprev)
@@ -50,12 +50,10 @@ Partial Public Class CLE__STWO
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & NTSCStr(dtr("co_comme")) & "/" & NTSCStr(dtr("pv_numprev")))
             Next
-            CreaDocumento(dtt.Rows.Cast(Of DataRow), strModello, strFileout, bModifWordAfter)
+            ' One file, of the customer when all its jobs are of that customer.
+            ScriviDocumenti(dtt.Rows.Cast(Of DataRow), "U", strModello, strFileout, bModifWordAfter, Nothing, Function(r) NTSCStr(r("co_conto")))
             Dim aCommesse() As Integer = dtt.Rows.Cast(Of DataRow).Select(Function(r) NTSCInt(r("co_comme"))).Distinct.ToArray
-            RegistraProt(Percorso(strFileout), If(aCommesse.Length = 1, aCommesse(0), 0), NTSCDate(strDatprot), stredCodprog)
-            'il documento è del cliente quando tutte le sue commesse sono di quel cliente
-            Dim aClienti() As String = dtt.Rows.Cast(Of DataRow).Select(Function(r) NTSCStr(r("co_conto"))).Distinct.ToArray
-            DocumentoCreato(Percorso(strFileout), If(aClienti.Length = 1, aClienti(0), ""))
+            RegistraProt(NTSCStr(dttPubblica.Rows(0)("file")), If(aCommesse.Length = 1, aCommesse(0), 0), NTSCDate(strDatprot), stredCodprog)
             Return ConcludiElaborazione(False, "", "", False, False, False, False, "", strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)

@@ -68,7 +68,7 @@ Partial Public Class CLE__STWO
             nAnno = If(bProt, nAnnoProt, 0)
             lNumero = If(bProt, lNumProt, 0)
             If bProt Then strProtoca = strSerie
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bnpmgcom(strEvasi, strRilasciati,
                 {bTipo0, bTipo1, bTipo2, bTipo3, bTipo4, bTipo5, bTipo6, bTipo7, bTipo8, bTipo9, bTipo10, bTipo11, bTipo12})
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessuna attività della commessa |" & lComm & "| da elaborare")
@@ -93,10 +93,7 @@ Partial Public Class CLE__STWO
     Public Function FileDocumento(ByVal strFileout As String) As String
         Dim strFile As String = Percorso(strFileout)
         If strFile = "" Then Throw New ArgumentException(oApp.Tr(Me, 0, "Documento da creare non indicato"))
-        If Path.GetDirectoryName(strFile) = "" Then
-            LeggiPercorsi()
-            strFile = strPathDocumenti & strFile
-        End If
+        If Path.GetDirectoryName(strFile) = "" Then strFile = strPathDocumenti & strFile
         Return strFile
     End Function
 

@@ -43,7 +43,7 @@ Partial Public Class CLE__STWO
     Public Function GeneraFileBnpmdota(ByVal bModifica As Boolean, ByVal bStampa As Boolean, ByVal bSegnala As Boolean, ByVal dtDataelab As Date,
                                        ByRef strMsg As String) As Boolean
         Try
-            If Not File.Exists(Percorso(strMod)) Then Return Errore(strMsg, "Modello di Word |" & strMod & "| inesistente")
+            If Not File.Exists(FileModello(strMod)) Then Return Errore(strMsg, "Modello di Word |" & strMod & "| inesistente")
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bnpmdota()
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessuna risorsa dell'attività |" & lTask & "| della commessa |" & lComm & "| da elaborare")
             dtt.Columns.Add("dataelab", GetType(String), CLN__STD.CStrSQL(dtDataelab.ToShortDateString))
@@ -70,6 +70,7 @@ Partial Public Class CLE__STWO
             Next
             If Not bInvia Then DocumentoCreato(strFile, "")
             Dim strOggetto As String = oApp.Tr(Me, 0, "Commessa |" & lComm & "| attività |" & lTask & "| " & CLN__STD.NTSCStr(dtt.Rows(0)("pt_descr")) & If(bProt, " - protocollo " & TestoProt(), ""))
+            bInvioPerRecapito = True
             Return ConcludiElaborazione(bInvia, " ", strOggetto, False, False, False, False, "", strMsg)
         Catch ex As Exception
             Return Errore(strMsg, ex.Message)

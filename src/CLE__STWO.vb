@@ -70,7 +70,7 @@ Partial Public Class CLE__STWO
                 strModello = ModelloPreimpostato(nTipmodel, nSolosollec)
                 If strModello = "" Then Return Errore(strMsg, "Nessun modello preimpostato per il tipo modello |" & nTipmodel & "| e il sollecito n. |" & nSolosollec & "|")
             End If
-            If Not File.Exists(Percorso(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
+            If Not File.Exists(FileModello(strModello)) Then Return Errore(strMsg, "Modello di Word |" & strModello & "| inesistente")
             Dim dtt As DataTable = RitornaDatiDaElaborare_Bncgstsc(True, bSolosollecito, nSolosollec)
             If dtt.Rows.Count = 0 Then Return Errore(strMsg, "Nessuna scadenza da elaborare")
             dtt.Columns.Add("dataelab", GetType(String), CLN__STD.CStrSQL(strDtelab))
@@ -80,11 +80,14 @@ Partial Public Class CLE__STWO
             For Each dtr As DataRow In dtt.Rows
                 ThrowRemoteEvent("PRINTWORD:" & CLN__STD.NTSCStr(dtr("sc_conto")))
             Next
-            ' "U": one document for all the items; "M" and "P": one per account, each with its protocol.
+            ' "U": one document for all the items; "M" and "P": one per account, each with its protocol
+            ' (none when the caller gives none, as FRM__STWO_F).
             Dim lProt As Integer = lProtProg
+            Dim bProtocollo As Boolean = bProtCostante OrElse strProtCost <> "" OrElse lProtProg <> 0 OrElse strStrProt.Trim <> ""
             ScriviDocumenti(dtt.Rows.Cast(Of DataRow), strTipofile, strModello, strFileout, bModifWordAfter,
                             Function(r) CLN__STD.NTSCStr(r("sc_conto")), Function(r) CLN__STD.NTSCStr(r("sc_conto")),
                             Sub(aDoc)
+                                If Not bProtocollo Then Exit Sub
                                 For Each dtr As DataRow In aDoc
                                     dtr("protocollo") = If(bProtCostante, strProtCost, lProt & If(strStrProt.Trim = "", "", "/" & strStrProt.Trim))
                                 Next

@@ -26,7 +26,9 @@ Public Class CLE__WORD
     Public dttWmai As New DataTable
     ''' <summary>The documents go to leads (BN__STW2), not to accounts.</summary>
     Public bDestinatariLead As Boolean
-    ''' <summary>The documents of the run, one row each (file, conto): what is sent and published.</summary>
+    ''' <summary>Each account gets the documents by e-mail when it has an address, else by fax, not by its own channel (BN__STW6's contacts).</summary>
+    Public bInvioPerRecapito As Boolean
+    ''' <summary>The documents of the run, one row each (file, conto, email: the document's own address): what is sent and published.</summary>
     Public dttPubblica As New DataTable
 
     Public Overridable Function Init(ByRef App As CLE__APP, ByRef Script As Object, ByVal bRemoting As Boolean, ByVal strRemoteServer As String, ByVal strRemotePort As String) As Boolean
@@ -74,12 +76,13 @@ Public Class CLE__WORD
         End Using
     End Function
 
-    ''' <summary>True when the company exists; its data is kept for the documents.</summary>
+    ''' <summary>True when the company exists; its data and its folders are kept for the documents.</summary>
     Public Function LeggiDatiDitta(ByVal strDitta As String) As Boolean
         Dim dtt As DataTable = Leggi("SELECT * FROM tabditt WHERE codditt = @p0", strDitta)
         If dtt.Rows.Count = 0 Then Return False
         strDittaCorrente = strDitta
         dtrDitta = dtt.Rows(0)
+        LeggiPercorsi()
         Return True
     End Function
 
@@ -157,6 +160,11 @@ Public Class CLE__WORD
         Return If(strDir = "", strPathModelli, strDir)
     End Function
 
+    ''' <summary>The template's file: one given without a folder is in the templates folder.</summary>
+    Public Function FileModello(ByVal strModello As String) As String
+        Return Path.Combine(GetPathModello(strModello), Path.GetFileName(Percorso(strModello)))
+    End Function
+
     Public Function GetPathDaGenerare(ByVal strModello As String) As String
         Return strPathDocumenti
     End Function
@@ -205,7 +213,7 @@ Public Class CLE__WORD
         Next
         File.WriteAllText(strDati, sb.ToString)
         Dim oWord As Object = CreateObject("Word.Application")
-        Dim oDoc As Object = oWord.Documents.Add(Percorso(strModello))
+        Dim oDoc As Object = oWord.Documents.Add(FileModello(strModello))
         oDoc.MailMerge.OpenDataSource(strDati)
         oDoc.MailMerge.Execute()
         oDoc.Close()
@@ -222,25 +230,28 @@ Public Class CLE__WORD
     ''' <summary>
     ''' Writes the records into the template: file type "U" one document, strFileout (the template's
     ''' extension added when it has none); any other type one document per group of records (fGruppo)
-    ''' in the folder strFileout, named after strNomeFile (or the template) and the group. Prepara
-    ''' readies each group before it is written; each document is one of the run's (DocumentoCreato),
-    ''' for the account that all its records have (fConto).
+    ''' in the folder strFileout, named after strNomeFile (or the template), made the group's own by
+    ''' fNome from its first record, and the group. Prepara readies each group before it is written;
+    ''' each document is one of the run's (DocumentoCreato), for the account that all its records have (fConto),
+    ''' to the address that all its records have (fEmail) when there is one.
     ''' </summary>
     Public Sub ScriviDocumenti(ByVal aRecord As IEnumerable(Of DataRow), ByVal strTipofile As String, ByVal strModello As String, ByVal strFileout As String,
                                ByVal bModifica As Boolean, ByVal fGruppo As Func(Of DataRow, String), ByVal fConto As Func(Of DataRow, String),
-                               Optional ByVal Prepara As Action(Of IEnumerable(Of DataRow)) = Nothing)
+                               Optional ByVal Prepara As Action(Of IEnumerable(Of DataRow)) = Nothing, Optional ByVal fNome As Func(Of String, DataRow, String) = Nothing,
+                               Optional ByVal fEmail As Func(Of DataRow, String) = Nothing)
         Dim strNome As String = If(strNomeFile <> "", strNomeFile, GetNomeDaFile(strModello))
         For Each grp In aRecord.GroupBy(Function(r) If(strTipofile = "U", "", fGruppo(r)))
             Dim strFile As String = Percorso(strFileout)
             If strTipofile <> "U" Then
-                strFile = Cartella(strFileout) & strNome & "_" & grp.Key & RitornaExt(strModello)
+                strFile = Cartella(strFileout) & If(fNome Is Nothing, strNome, fNome(strNome, grp.First)) & "_" & grp.Key & RitornaExt(strModello)
             ElseIf Path.GetExtension(strFile) = "" Then
                 strFile &= RitornaExt(strModello)
             End If
             If Prepara IsNot Nothing Then Prepara(grp)
             CreaDocumento(grp, strModello, strFile, bModifica AndAlso strTipofile = "U")
             Dim aConti() As String = grp.Select(fConto).Distinct.ToArray
-            DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""))
+            Dim aEmail() As String = If(fEmail Is Nothing, {""}, grp.Select(fEmail).Distinct.ToArray)
+            DocumentoCreato(strFile, If(aConti.Length = 1, aConti(0), ""), If(aEmail.Length = 1, aEmail(0), ""))
         Next
     End Sub
 
@@ -252,11 +263,12 @@ Public Class CLE__WORD
         dttPubblica = New DataTable
         dttPubblica.Columns.Add("file", GetType(String))
         dttPubblica.Columns.Add("conto", GetType(String))
+        dttPubblica.Columns.Add("email", GetType(String))
     End Sub
 
-    ''' <summary>A document written by the run, for the account (or lead, or document) strConto.</summary>
-    Public Sub DocumentoCreato(ByVal strFile As String, ByVal strConto As String)
-        dttPubblica.Rows.Add(strFile, strConto)
+    ''' <summary>A document written by the run, for the account (or lead, or document) strConto; strEmail the address it goes to instead of the account's.</summary>
+    Public Sub DocumentoCreato(ByVal strFile As String, ByVal strConto As String, Optional ByVal strEmail As String = "")
+        dttPubblica.Rows.Add(strFile, strConto, strEmail)
     End Sub
 
     ''' <summary>
@@ -289,10 +301,11 @@ Public Class CLE__WORD
             ThrowRemoteEvent("SENDDOC__:" & Path.GetFileName(strFile))
             Dim dttConto As DataTable = LeggiDestinatario(strConto)
             If dttConto.Rows.Count = 0 Then
-                sbEsito.AppendLine(Path.GetFileName(strFile) & ": " & oApp.Tr(Me, 0, "conto |" & strConto & "| inesistente, documento non inviato"))
+                sbEsito.AppendLine(Path.GetFileName(strFile) & ": " & oApp.Tr(Me, 0, If(strConto = "", "documento di più conti o di nessun conto, non inviato", "conto |" & strConto & "| inesistente, documento non inviato")))
                 Continue For
             End If
             Dim dtrConto As DataRow = dttConto.Rows(0)
+            If CLN__STD.NTSCStr(dtrDoc("email")) <> "" Then dtrConto("an_email") = dtrDoc("email")
             Dim strTipo As String = If(strSendTipo = " ", CLN__STD.NTSCStr(dtrConto("an_tipinvio")), strSendTipo)
             Dim strEsito As String
             If strTipo = "S" Then
@@ -313,14 +326,15 @@ Public Class CLE__WORD
 
     ''' <summary>
     ''' The record of a document's recipient, with the account's fields (an_conto, an_email, an_faxtlx,
-    ''' an_tipinvio, an_agente): the account, or with bDestinatariLead the lead (its channel: e-mail
-    ''' when it has an address, else fax).
+    ''' an_tipinvio, an_agente): the account, or with bDestinatariLead the lead; the channel of a lead,
+    ''' and with bInvioPerRecapito of an account, is e-mail when it has an address, else fax.
     ''' </summary>
     Public Function LeggiDestinatario(ByVal strCodice As String) As DataTable
-        If Not bDestinatariLead Then Return Leggi("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, strCodice)
-        Return Leggi("SELECT le_codlead AS an_conto, le_email AS an_email, le_faxtlx AS an_faxtlx, 0 AS an_agente, " &
-                     "CASE WHEN le_email <> '' THEN 'S' WHEN le_faxtlx <> '' THEN 'X' ELSE '' END AS an_tipinvio FROM leads WHERE codditt = @p0 AND le_codlead = @p1",
-                     strDittaCorrente, strCodice)
+        Dim strCanale As String = "CASE WHEN {0}_email <> '' THEN 'S' WHEN {0}_faxtlx <> '' THEN 'X' ELSE '' END AS an_tipinvio"
+        If Not bDestinatariLead Then Return Leggi("SELECT an_conto, an_email, an_faxtlx, an_agente, " & If(bInvioPerRecapito, String.Format(strCanale, "an"), "an_tipinvio") &
+                                                  " FROM anagra WHERE codditt = @p0 AND an_conto = @p1", strDittaCorrente, strCodice)
+        Return Leggi("SELECT le_codlead AS an_conto, le_email AS an_email, le_faxtlx AS an_faxtlx, 0 AS an_agente, " & String.Format(strCanale, "le") &
+                     " FROM leads WHERE codditt = @p0 AND le_codlead = @p1", strDittaCorrente, strCodice)
     End Function
 
     ''' <summary>The e-mail of a document: to the account (or its contacts with the role strCodruolo), as the window's "Invia A" says; the outcome.</summary>

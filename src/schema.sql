@@ -26,13 +26,14 @@ CREATE TABLE settings (ditta TEXT, prog TEXT, sezione TEXT, sottosez TEXT, chiav
 -- Template presets per template type and reminder number (payment reminders, file type P)
 CREATE TABLE tabtmodsol (tb_codtmod INTEGER, tb_numsoll INTEGER, tb_modello TEXT, PRIMARY KEY (tb_codtmod, tb_numsoll));
 
--- Agents, and the accounts' contacts with their company role
+-- Agents, and the accounts' contacts (cc_progr numbers them in the account) with their company role
 CREATE TABLE agenti (codditt TEXT, ag_codage INTEGER, ag_descr TEXT, ag_email TEXT, PRIMARY KEY (codditt, ag_codage));
-CREATE TABLE contatti (codditt TEXT, cc_conto INTEGER, cc_nome TEXT, cc_email TEXT, cc_ruolo TEXT);
+CREATE TABLE contatti (codditt TEXT, cc_conto INTEGER, cc_nome TEXT, cc_email TEXT, cc_ruolo TEXT, cc_progr INTEGER);
 -- BN__STW3 order documents (FRM__STW3, FRM__STW3_F)
--- Orders (td_tipork: O customer order, H supplier order, ...; td_vers and td_codlead for the CRM offers) and their rows
+-- Orders (td_tipork: O customer order, H supplier order, ...; td_vers and td_codlead for the CRM offers; td_referente
+-- the contact of the account, cc_progr, who is the order's referent) and their rows
 CREATE TABLE testord (codditt TEXT, td_tipork TEXT, td_anno INTEGER, td_serie TEXT, td_numord INTEGER, td_vers INTEGER DEFAULT 0,
-  td_datord DATE, td_conto INTEGER, td_codlead INTEGER DEFAULT 0, PRIMARY KEY (codditt, td_tipork, td_anno, td_serie, td_numord, td_vers));
+  td_datord DATE, td_conto INTEGER, td_codlead INTEGER DEFAULT 0, td_referente INTEGER DEFAULT 0, PRIMARY KEY (codditt, td_tipork, td_anno, td_serie, td_numord, td_vers));
 CREATE TABLE movord (codditt TEXT, mo_tipork TEXT, mo_anno INTEGER, mo_serie TEXT, mo_numord INTEGER, mo_riga INTEGER, mo_codart TEXT,
   mo_descr TEXT, mo_unmis TEXT, mo_quant DECIMAL, mo_prezzo DECIMAL, mo_valore DECIMAL, PRIMARY KEY (codditt, mo_tipork, mo_anno, mo_serie, mo_numord, mo_riga));
 -- Delivery documents (tm_tipork B) and their rows

@@ -69,7 +69,8 @@ Public Class CLE__MENU
                     strMsg &= String.Join(" | ", dtr.ItemArray.Select(Function(o) CLN__STD.NTSCStr(o))) & vbCrLf
                 Next
             Case "FRMXXNEWP"
-                strMsg &= "file: " & oPar.strPar1 & vbCrLf & "testo: " & oPar.strPar3 & vbCrLf & "ruolo: " & oPar.strPar4 & vbCrLf & "modifica: " & (Not oPar.bPar1)
+                strMsg &= "file: " & oPar.strPar1 & vbCrLf & "testo: " & oPar.strPar3 & vbCrLf & "ruolo: " & oPar.strPar4 & vbCrLf & "modifica: " & (Not oPar.bPar1) &
+                          vbCrLf & "se manca il ruolo invia a tutti: " & oPar.bPar2
             Case Else
                 strMsg &= "programma non disponibile"
         End Select

@@ -15,6 +15,8 @@ Public Class NTSTextBox
     ''' <summary>Table number given by NTSSetParamTabe: F5 opens the zoom of that table.</summary>
     Public NTSTableNum As Integer
     Public NTSMaiuscolo As Boolean
+    ''' <summary>False when NTSSetParam does not allow the field to be left empty.</summary>
+    Public NTSVuotoAmmesso As Boolean = True
 
     Public Property TextStr As String
         Get
@@ -60,6 +62,12 @@ Public Class NTSTextBox
         End If
     End Sub
 
+    ''' <summary>A field that may not be left empty refuses the empty value (when the user can edit it).</summary>
+    Protected Overrides Sub OnValidating(e As System.ComponentModel.CancelEventArgs)
+        If Text = "" AndAlso Not NTSVuotoAmmesso AndAlso Enabled Then Rifiuta(NTSCaption & ": il campo non può essere vuoto", e)
+        MyBase.OnValidating(e)
+    End Sub
+
     ''' <summary>Refuses what the field's parameters do not allow: the message, then the old value.</summary>
     Protected Sub Rifiuta(ByVal strMsg As String, ByVal e As System.ComponentModel.CancelEventArgs)
         If oMenu IsNot Nothing Then oMenu.App.MsgBoxErr(strMsg)
@@ -73,6 +81,7 @@ Public Class NTSTextBoxStr
     Public Sub NTSSetParam(ByRef Menu As CLE__MENU, ByVal strCaption As String, ByVal nMaxLen As Integer, Optional ByVal bVuotoAmmesso As Boolean = True)
         oMenu = Menu
         NTSCaption = strCaption
+        NTSVuotoAmmesso = bVuotoAmmesso
         If nMaxLen > 0 Then MaxLength = nMaxLen
     End Sub
 End Class
@@ -127,6 +136,9 @@ End Class
 Public Class NTSTextBoxData
     Inherits NTSTextBox
 
+    ''' <summary>The format given by NTSSetParam: "M" is a time (14.30, 9:05, 00.00.00), any other a date.</summary>
+    Public NTSFormato As String = ""
+
     Public Property TextData As Date
         Get
             Return CLN__STD.NTSCDate(Text)
@@ -139,11 +151,18 @@ Public Class NTSTextBoxData
     Public Sub NTSSetParam(ByRef Menu As CLE__MENU, ByVal strCaption As String, ByVal bVuotoAmmesso As Boolean, Optional ByVal strFormato As String = "", Optional ByVal oMin As Object = Nothing, Optional ByVal oMax As Object = Nothing)
         oMenu = Menu
         NTSCaption = strCaption
+        NTSVuotoAmmesso = bVuotoAmmesso
+        NTSFormato = strFormato
     End Sub
 
     Protected Overrides Sub OnValidating(e As System.ComponentModel.CancelEventArgs)
         Dim dtVal As Date
-        If Text.Trim <> "" AndAlso Not Date.TryParse(Text, dtVal) Then Rifiuta(NTSCaption & ": " & Text & " non è una data", e)
+        If NTSFormato = "M" Then
+            If Text.Trim <> "" AndAlso Not Date.TryParseExact(Text.Trim.Replace("."c, ":"c), {"H:mm", "H:mm:ss"}, Globalization.CultureInfo.InvariantCulture,
+                                                             Globalization.DateTimeStyles.None, dtVal) Then Rifiuta(NTSCaption & ": " & Text & " non è un'ora", e)
+        ElseIf Text.Trim <> "" AndAlso Not Date.TryParse(Text, dtVal) Then
+            Rifiuta(NTSCaption & ": " & Text & " non è una data", e)
+        End If
         MyBase.OnValidating(e)
     End Sub
 End Class

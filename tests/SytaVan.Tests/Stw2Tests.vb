@@ -37,7 +37,7 @@ Public Class Stw2Tests
             frm.edCa_Oggetto.Text = "Visita dopo la lettera"
             frm.edCa_Codtaco.Text = "2"
             frm.edCa_Dataprev.Text = New Date(2026, 12, 20).ToShortDateString
-            frm.edCa_Oraprev.Text = "10.30"
+            frm.edCa_Oraprev.Text = "00.30"
             frm.edCa_Opincpr.Text = "admin"
             frm.cmdProcedi.PerformClick()
 
@@ -52,7 +52,7 @@ Public Class Stw2Tests
                 Valori(r, "op_oggetto", "op_codart", "op_opinc", "op_codperv", "op_codtopp", "op_codcamp", "op_codorga", "op_datains")))
             Dim aAtt = Righe(amb, "SELECT * FROM crmacti WHERE ca_id > 1 ORDER BY ca_id")
             Assert.Equal({1L, 2L, 3L}, aAtt.Select(Function(r) CLng(r("ca_codlead"))).ToArray)
-            Assert.All(aAtt, Sub(r) Assert.Equal("Visita dopo la lettera|2|2026-12-20|10.3|admin|7|A",
+            Assert.All(aAtt, Sub(r) Assert.Equal("Visita dopo la lettera|2|2026-12-20|0.3|admin|7|A",
                 Valori(r, "ca_oggetto", "ca_codtaco", "ca_dataprev", "ca_oraprev", "ca_opincpr", "ca_codorga", "ca_stato")))
             Assert.Contains("Elaborazione completata", amb.Log)
         End Using

@@ -49,8 +49,7 @@ Public Class Stw3Tests
             frm.edFileout.Text = Path.Combine(amb.Dir, "out") & "\"
             frm.cmdProcedi.PerformClick()
             Dim aFile() As String = Directory.GetFiles(Path.Combine(amb.Dir, "out")).OrderBy(Function(f) f).ToArray
-            Dim strNome As String = Oggi & "PROVA20261A1001_2026_A_"
-            Assert.Equal({strNome & "1.doc", strNome & "2.doc"}, aFile.Select(Function(f) Path.GetFileName(f)).ToArray)
+            Assert.Equal({Oggi & "PROVA20261A1001_2026_A_1.doc", Oggi & "PROVA20262A1002_2026_A_2.doc"}, aFile.Select(Function(f) Path.GetFileName(f)).ToArray)
             Dim strOrdine1 As String = File.ReadAllText(aFile(0))
             Assert.Contains(String.Format("PZ {0:0.00} x {1:0.00}", 2.5D, 45D), strOrdine1)
             Assert.DoesNotContain("Bianchi", strOrdine1)
@@ -97,6 +96,24 @@ Public Class Stw3Tests
             frm.ckSend.Checked = True
             Assert.Equal(bAbilitato, frm.cbInviaA.Enabled)
             Assert.Equal(bAbilitato, frm.edInviaA.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InviaAlReferenteDelDocumentoEFileDiPiuConti()
+        Using amb As New Ambiente
+            For Each strQuery As String In {ORDINE1, ORDINI}
+                Dim frm As Object = Apri(amb, "FRM__STW3", "BNORGSOR", strQuery, "ordine.dot")
+                frm.ckSend.Checked = True
+                frm.ckConsentiMod.Checked = False
+                frm.ckDaReferente.Checked = True
+                frm.edOggettoInvio.Text = "Conferma d'ordine"
+                frm.cmdProcedi.PerformClick()
+            Next
+            Dim aMail() As String = Directory.GetFiles(Path.Combine(amb.Dir, "Posta"))
+            Assert.Single(aMail)
+            Assert.Contains("To: anna.rossi@rossi.example" & vbCrLf, File.ReadAllText(aMail(0)))
+            Assert.Contains("ordine" & Oggi & "PROVA20261A1001.doc: documento di più conti o di nessun conto, non inviato", amb.Log)
         End Using
     End Sub
 

@@ -63,6 +63,8 @@ Public Class Stw6Tests
             End Using
             Assert.Equal(strContatti, Contatti(frm))
             Assert.Equal(nDomande, aDomande.Count)
+            Assert.Contains("To: noleggi@nord.example", File.ReadAllText(Directory.GetFiles(Path.Combine(amb.Dir, "Posta")).Single))
+            Assert.Contains("numero: 010555222", File.ReadAllText(Directory.GetFiles(Path.Combine(amb.Dir, "Fax"), "*.txt").Single))
             If nDomande > 0 Then Assert.StartsWith("Il contatto 1004 Gruppi Elettrogeni Sud della risorsa Gruppo elettrogeno 60 kVA non ha né e-mail né numero di fax", aDomande(0))
         End Using
     End Sub

@@ -49,8 +49,35 @@ Public Class StwoTests
             Dim strRossi As String = File.ReadAllText(aFile(0))
             Assert.Equal(2, strRossi.Split(ChrW(12)).Length)
             Assert.Contains("partita 102/2026", strRossi)
+            Assert.Contains("Prot. " & vbLf, strRossi)
             Assert.DoesNotContain("Bianchi", strRossi)
             Assert.Contains("partita 103/2026", File.ReadAllText(aFile(1)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModelloIndicatoColSoloNomeNellaCartellaDeiModelli()
+        Using amb As New Ambiente
+            Dim strOut As String = Path.Combine(amb.Dir, "out", "solleciti.doc")
+            Procedi(amb, "FRM__STWO_F", "U", strOut, Sub(frm) frm.edModello.Text = "sollecito.dot")
+            Assert.Contains("Spett.le Bianchi & C. S.n.c.", File.ReadAllText(strOut))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CampoCheNonAmmetteIlVuotoRiprendeIlValorePrecedente()
+        Using amb As New Ambiente
+            Dim frm As Object = amb.Apri("FRM__STWO", Ambiente.Par("PROVA", "BNCGSTSC", QUERY))
+            frm.ckCalcInt.Checked = True
+            frm.ckSend.Checked = True
+            For Each ctl As Control In {frm.edDataCalc, frm.edOggettoInvio}
+                ctl.Focus()
+                ctl.Text = ""
+                frm.cmdProcedi.Focus()
+            Next
+            Assert.Equal(Date.Now.ToShortDateString, frm.edDataCalc.Text)
+            Assert.Equal("", frm.edOggettoInvio.Text)
+            Assert.Equal("Errore: Data per calcolo interessi: il campo non può essere vuoto", amb.Log)
         End Using
     End Sub
 

@@ -16,12 +16,12 @@ INSERT INTO opnome VALUES ('admin', 'admin@prova.example');
 INSERT INTO tabtmodsol VALUES (1, 0, 'sollecito.dot');
 INSERT INTO tabtmodsol VALUES (1, 1, 'sollecito2.dot');
 INSERT INTO agenti VALUES ('PROVA', 1, 'Neri Luca', 'luca.neri@agenti.example');
-INSERT INTO contatti VALUES ('PROVA', 1001, 'Anna Rossi', 'anna.rossi@rossi.example', 'AMM');
-INSERT INTO contatti VALUES ('PROVA', 1001, 'Paolo Rossi', 'paolo.rossi@rossi.example', 'COM');
+INSERT INTO contatti VALUES ('PROVA', 1001, 'Anna Rossi', 'anna.rossi@rossi.example', 'AMM', 1);
+INSERT INTO contatti VALUES ('PROVA', 1001, 'Paolo Rossi', 'paolo.rossi@rossi.example', 'COM', 2);
 
--- BN__STW3 order documents: two customer orders and a delivery document (templates ordine.dot, bolla.dot)
-INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 1, 0, '2026-11-20', 1001, 0);
-INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 2, 0, '2026-11-25', 1002, 0);
+-- BN__STW3 order documents: two customer orders (order 1's referent Anna Rossi) and a delivery document (templates ordine.dot, bolla.dot)
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 1, 0, '2026-11-20', 1001, 0, 1);
+INSERT INTO testord VALUES ('PROVA', 'O', 2026, 'A', 2, 0, '2026-11-25', 1002, 0, 0);
 INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 1, 'ART01', 'Viti inox 4x40', 'PZ', 100, 0.12, 12.00);
 INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 1, 2, 'ART02', 'Staffa zincata', 'PZ', 2.5, 45.00, 112.50);
 INSERT INTO movord VALUES ('PROVA', 'O', 2026, 'A', 2, 1, 'ART03', 'Cavo elettrico 3x1,5', 'MT', 12.125, 1.80, 21.83);
