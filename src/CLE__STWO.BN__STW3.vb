@@ -89,7 +89,8 @@ Partial Public Class CLE__STWO
     ''' <summary>The window's file name strNome, made from the first document dtrPrimo, with the data of the document of dtr in place of the first's.</summary>
     Private Shared Function NomeDocumento(ByVal strNome As String, ByVal dtrPrimo As DataRow, ByVal dtr As DataRow) As String
         For Each fNome In aNomeDocumento
-            If strNome.EndsWith(fNome(dtrPrimo)) Then Return strNome.Substring(0, strNome.Length - fNome(dtrPrimo).Length) & fNome(dtr)
+            Dim strPrimo As String = fNome(dtrPrimo)
+            If strNome.EndsWith(strPrimo) Then Return strNome.Substring(0, strNome.Length - strPrimo.Length) & fNome(dtr)
         Next
         Return strNome
     End Function
