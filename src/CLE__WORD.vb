@@ -366,13 +366,14 @@ Public Class CLE__WORD
         Dim strMittente As String = ""
         If Not (bUsaPec AndAlso GetEmailOperatFromUser(strPec, strMittente)) Then GetEmailOperatFromUser(oApp.User.Nome, strMittente)
         If strMittente = "" Then strMittente = oApp.GetSettingBusDitt(strDittaCorrente, "BSXXCMAI", "OPZIONI", ".", "Mittente", "sytavan@localhost")
-        Using oMsg As New Net.Mail.MailMessage()
+        ' The attachment is disposed by itself: Mono's MailMessage leaves its file open.
+        Using oMsg As New Net.Mail.MailMessage(), oAllegato As New Net.Mail.Attachment(strFile)
             oMsg.From = New Net.Mail.MailAddress(strMittente)
             lA.ForEach(Sub(s) oMsg.To.Add(s))
             lCc.ForEach(Sub(s) oMsg.CC.Add(s))
             oMsg.Subject = strOggetto
             oMsg.Body = strOggetto
-            oMsg.Attachments.Add(New Net.Mail.Attachment(strFile))
+            oMsg.Attachments.Add(oAllegato)
             If bRicConferm Then
                 oMsg.DeliveryNotificationOptions = Net.Mail.DeliveryNotificationOptions.OnSuccess Or Net.Mail.DeliveryNotificationOptions.OnFailure
                 oMsg.Headers.Add("Disposition-Notification-To", strMittente)
