@@ -126,6 +126,7 @@ Partial Public Class FRM__STW1
                                     strOut &= oApp.Tr(Me, 130420318206075738, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(nCont)("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
+                            If strOut <> "" Then oApp.MsgBoxExclamation(strOut)
                         End If
                 End Select
             Next nCount
@@ -283,8 +284,6 @@ Partial Public Class FRM__STW1
                 GctlSetVisEnab(edConto, False)
                 GctlSetVisEnab(lbDesconto, False)
                 GctlSetVisEnab(ckConsentiMod, False)
-                ' While sending is on, each refresh checks this box again.
-                ckConsentiMod.Checked = True
 
                 GctlSetVisEnab(ckConvPdf, False)
 
@@ -474,6 +473,7 @@ Partial Public Class FRM__STW1
             ' the box starts cleared.
             If bUsaEmailFatt Then
                 GctlSetVisEnab(ckConsentiMod, False)
+                ckConsentiMod.Checked = True
             Else
                 ckConsentiMod.Checked = False
             End If
@@ -503,7 +503,7 @@ Partial Public Class FRM__STW1
                     If Not strEmail = "" Then
                         ckPec.Text &= strEmail
                         ckPec.Visible = True
-                        ckPec.Checked = NTSCInt(oMenu.GetSettingBus("BSPDGENP", "RECENT", ".", "ckPec", "0", " ", "0")) <> 0
+                        ckPec.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", "0", " ", "0")) <> 0
                     End If
                 End If
             End If

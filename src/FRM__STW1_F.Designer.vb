@@ -259,7 +259,7 @@ Partial Class FRM__STW1_F
         '
         'edModello
         '
-        Me.edModello.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edModello.Cursor = System.Windows.Forms.Cursors.Default
         Me.edModello.Location = New System.Drawing.Point(184, 23)
         Me.edModello.Name = "edModello"
         Me.edModello.NTSDbField = ""

@@ -236,10 +236,6 @@ Partial Public Class FRM__STW1_F
                 GctlSetVisEnab(edConto, False)
                 GctlSetVisEnab(lbDesconto, False)
                 GctlSetVisEnab(ckConsentiMod, False)
-                ' With sending on, every SetStato call re-checks this box, overriding both the
-                ' user's choice and the unchecked state set in Load from the saved ConsentiMod
-                ' value.
-                ckConsentiMod.Checked = True
                 GctlSetVisEnab(ckConvPdf, False)
             Else
                 ' With sending off, the subject is blanked and the account set to "0", so NTSCInt
@@ -400,9 +396,10 @@ Partial Public Class FRM__STW1_F
             Dim bLeggiZOOMPROC As Boolean = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
             ckConvPdf.Checked = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", "0", " ", "0")) <> 0
 
-            ' When the saved value is on, the box is left to GctlSetVisEnab and not checked here.
+            ' The saved value is restored: on checks the box, off clears it.
             If bLeggiZOOMPROC Then
                 GctlSetVisEnab(ckConsentiMod, False)
+                ckConsentiMod.Checked = True
             Else
                 ckConsentiMod.Checked = False
             End If

@@ -294,9 +294,6 @@ Partial Public Class FRM__STW2
 
 
                 Me.GctlSetVisEnab(ckConsentiMod, False)
-                ' Whenever automatic sending is active, the user is always allowed to edit the
-                ' e-mail before it goes out.
-                ckConsentiMod.Checked = True
 
 
                 Me.GctlSetVisEnab(ckConvPdf, False)

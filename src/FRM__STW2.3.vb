@@ -228,6 +228,7 @@ Partial Public Class FRM__STW2
       ckModificaPost.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", "0", ".", "0"))
       If noModif Then
         GctlSetVisEnab(ckConsentiMod, False)
+        ckConsentiMod.Checked = True
       Else
         ckConsentiMod.Checked = False
       End If
@@ -265,7 +266,7 @@ Partial Public Class FRM__STW2
           If Not strUtentePEC = "" Then
             Me.ckPec.Text = Me.ckPec.Text & strUtentePEC
             Me.ckPec.Visible = True
-            ckPec.Checked = NTSCInt(oMenu.GetSettingBus("BSPDGENP", "RECENT", ".", "ckPec", "0", " ", "0"))
+            ckPec.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", "0", " ", "0"))
           End If
         End If
       End If

@@ -277,9 +277,6 @@ Partial Public Class FRM__STW2_F
                 GctlSetVisEnab(ckRicConferm, False)
                 GctlSetVisEnab(ckAncheAgenti, False)
                 GctlSetVisEnab(ckConsentiMod, False)
-                ' While sending is on, this box is forced checked on every SetStato run, whatever
-                ' was loaded at startup.
-                ckConsentiMod.Checked = True
 
                 GctlSetVisEnab(ckConvPdf, False)
 
@@ -442,6 +439,7 @@ Partial Public Class FRM__STW2_F
             ckConvPdf.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0")) <> 0
             If bModPer Then
                 GctlSetVisEnab(ckConsentiMod, False)
+                ckConsentiMod.Checked = True
             Else
                 ckConsentiMod.Checked = False
             End If

@@ -112,6 +112,7 @@ Partial Public Class FRM__STW3
                                     strErr = strErr & oApp.Tr(Me, 130420318312795171, "Per il conto |" + NTSCStr(oCleStwo.dttPubblica.Rows(f).Item("conto")) + "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
+                            If strErr <> "" Then oApp.MsgBoxExclamation(strErr)
                         End If
                 End Select
             Next
@@ -409,9 +410,6 @@ Partial Public Class FRM__STW3
                 GctlSetVisEnab(ckRicConferm, False)
                 GctlSetVisEnab(ckAncheAgenti, False)
                 GctlSetVisEnab(ckConsentiMod, False)
-                ' Sending forces "allow editing the mail" on; the user can still clear it while
-                ' the box is enabled.
-                ckConsentiMod.Checked = True
                 GctlSetVisEnab(ckConvPdf, False)
                 GctlSetVisEnab(ckDaReferente, False)
                 ' PEC applies only to " " (method from the cli/forn master data) and "S" (E-mail
@@ -619,8 +617,8 @@ Partial Public Class FRM__STW3
                                 ' so each type remembers its own template. FormClosing writes back
                                 ' under the same key.
                                 Me.edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" + Me.oCleStwo.strTipork, "", " ", "")
-                                ' Stored as "-1" or "0". A non-zero value hands the box to
-                                ' GctlSetVisEnab; otherwise it starts unchecked.
+                                ' Stored as "-1" or "0". A non-zero value checks the box; otherwise it starts
+                                ' unchecked.
                                 Dim bNoMod As Boolean = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")))
                                 Me.ckConvPdf.Checked = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0")))
                                 Me.ckPubblicaPost.Checked = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0")))
@@ -632,6 +630,7 @@ Partial Public Class FRM__STW3
 
                                 If bNoMod Then
                                     GctlSetVisEnab(ckConsentiMod, False)
+                                    Me.ckConsentiMod.Checked = True
                                 Else
                                     Me.ckConsentiMod.Checked = False
                                 End If
@@ -674,7 +673,7 @@ Partial Public Class FRM__STW3
                                         If strEmailName <> "" Then
                                             Me.ckPec.Text += strEmailName
                                             Me.ckPec.Visible = True
-                                            Me.ckPec.Checked = CBool(NTSCInt(oMenu.GetSettingBus("BSPDGENP", "RECENT", ".", "ckPec", "0", " ", "0")))
+                                            Me.ckPec.Checked = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "ckPec", "0", " ", "0")))
                                         End If
                                     End If
                                 End If
@@ -735,6 +734,8 @@ Partial Public Class FRM__STW3
     End Sub
     Public Overridable Sub FRM__STW3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
+            ' Load closes the window without call parameters or caller name: nothing to save.
+            If oCallParams Is Nothing OrElse oCallParams.strPar1 = "" Then Exit Sub
             ' Runs on every close, including Annulla, so the last template is remembered per
             ' caller and document type under the key Load reads.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" + Me.oCleStwo.strTipork, Me.edModello.Text, " ", "NS.", "...", "...")

@@ -403,7 +403,7 @@ Partial Class FRM__STW3_F
     Me.pnMain.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
     Me.pnMain.Controls.Add(Me.fmWord)
     Me.pnMain.Controls.Add(Me.fmSend)
-    Me.pnMain.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+    Me.pnMain.Cursor = System.Windows.Forms.Cursors.Default
     Me.pnMain.Location = New System.Drawing.Point(5, 28)
     Me.pnMain.Name = "pnMain"
     Me.pnMain.NTSActiveTrasparency = True

@@ -387,10 +387,6 @@ Partial Class FRM__STW3_F
                 GctlSetVisEnab(ckAncheAgenti, False)
                 GctlSetVisEnab(ckConsentiMod, False)
 
-                ' Whenever sending is on, the user may edit the mail before it goes out,
-                ' overriding the value restored at load.
-                ckConsentiMod.Checked = True
-
                 GctlSetVisEnab(ckConvPdf, False)
             Else
                 cbSendTipo.Enabled = False
@@ -568,6 +564,7 @@ Partial Class FRM__STW3_F
       ckConvPdf.Checked = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", "0", " ", "0"))
       If bConsentiMod Then
         GctlSetVisEnab(Me.ckConsentiMod, False)
+        Me.ckConsentiMod.Checked = True
       Else
         ckConsentiMod.Checked = False
       End If
@@ -626,6 +623,8 @@ Partial Class FRM__STW3_F
 
     Public Overridable Sub FRM__STW3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
+            ' Load closes the window without call parameters or caller name: nothing to save.
+            If oCallParams Is Nothing OrElse oCallParams.strPar1 = "" Then Exit Sub
             ' The template is remembered on every close, including Annulla.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
         Catch ex As Exception

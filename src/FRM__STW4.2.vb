@@ -119,6 +119,7 @@ Partial Public Class FRM__STW4
                                     NomeFileErr &= oApp.Tr(Me, 130420318381389360, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(J).Item("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
+                            If NomeFileErr <> "" Then oApp.MsgBoxExclamation(NomeFileErr)
 
 
                         End If

@@ -429,6 +429,8 @@ Partial Public Class FRM__STW4
     Public Overridable Sub FRM__STW4_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Try
+            ' Load closes the window without call parameters or caller name: nothing to save.
+            If oCallParams Is Nothing OrElse oCallParams.strPar1 = "" Then Exit Sub
 
             ' Must build the same key as the read in Load, or the saved template is never found
             ' again.

@@ -897,7 +897,7 @@ Partial Public Class FRM__STW5
         '
         'opFlevas1
         '
-        Me.opFlevas1.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.opFlevas1.Cursor = System.Windows.Forms.Cursors.Default
         Me.opFlevas1.Location = New System.Drawing.Point(22, 40)
         Me.opFlevas1.Name = "opFlevas1"
         Me.opFlevas1.NTSCheckValue = "S"

@@ -576,6 +576,7 @@ Partial Public Class FRM__STW5
                         ' the field is rewritten with the returned value, so the document gets the
                         ' number shown.
                         Me.edNumero1.Text = NTSCStr(oCleStwo.AggNumProt(serie, anno, NTSCInt(Me.edNumero1.Text), strErr))
+                        If strErr <> "" Then oApp.MsgBoxExclamation(strErr)
                         num = NTSCInt(Me.edNumero1.Text)
                     Else
                         bprot = False

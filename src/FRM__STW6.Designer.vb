@@ -478,7 +478,7 @@ Partial Class FRM__STW6
         '
         'ckStampa
         '
-        Me.ckStampa.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckStampa.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckStampa.EditValue = True
         Me.ckStampa.Location = New System.Drawing.Point(12, 110)
         Me.ckStampa.Name = "ckStampa"

@@ -66,7 +66,7 @@ Public Class FRM__STW6
             TabTipoEvento = e.TipoEvento.Split("|"c)
             '21/07/2015 TASK:20150044997 in caso di invio massivo con mail od fax non presenti domanda se inviare o meno LM
             For i = 0 To TabTipoEvento.Length - 1
-                Select Case TabTipoEvento(i).Substring(0, 10)
+                Select Case TabTipoEvento(i).PadRight(10).Substring(0, 10)
                     Case "MAILLIST_:"
                         If ckSegnala.Checked = True Then
                             strRetMailAddress = "S"
@@ -332,6 +332,7 @@ Public Class FRM__STW6
                 ' The entity assigns the number for series strProtoca and the chosen year. Its
                 ' returned value replaces the one shown and is the one stored in lNumero.
                 edNumero1.Text = NTSCStr(oCleStwo.AggNumProt(oCleStwo.strProtoca, oCleStwo.nAnno, NTSCInt(edNumero1.Text), strMsg))
+                If strMsg <> "" Then oApp.MsgBoxExclamation(strMsg)
                 oCleStwo.lNumero = NTSCInt(edNumero1.Text)
             Else
                 oCleStwo.bProt = False

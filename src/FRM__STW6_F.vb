@@ -57,12 +57,12 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 		If IsMyThrowRemoteEvent = False Then Exit Sub
 		Call MyBase.GestisciEventiEntity(sender, e)
 		Try
-			' Any segment beginning with "MAILLIST_:" answers "S"; shorter event strings are
-			' ignored.
+			' Any segment beginning with "MAILLIST_:" answers "S"; shorter event strings and
+			' segments are ignored.
 			If e.TipoEvento.Length < 10 Then Exit Sub
 			Dim vResults() As String = e.TipoEvento.Split("|")
 			For I = 0 To vResults.Length - 1
-				Messaggio = vResults(I).Substring(0, 10)
+				Messaggio = vResults(I).PadRight(10).Substring(0, 10)
 				If Messaggio = "MAILLIST_:" Then e.RetValue = "S"
 			Next I
 		Catch Errore As Exception

@@ -572,7 +572,7 @@ Partial Class FRM__STWO
         '
         'edStrProt
         '
-        Me.edStrProt.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edStrProt.Cursor = System.Windows.Forms.Cursors.Default
         Me.edStrProt.Location = New System.Drawing.Point(158, 51)
         Me.edStrProt.Name = "edStrProt"
         Me.edStrProt.NTSDbField = ""

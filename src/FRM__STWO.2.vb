@@ -226,8 +226,6 @@ Partial Public Class FRM__STWO
         GctlSetVisEnab(ckAncheAgenti, False)
         GctlSetVisEnab(ckConsentiMod, False)
         GctlSetVisEnab(edCodruolo, False)
-        ' While sending automatically, editing the mail before sending is always forced on.
-        ckConsentiMod.Checked = True
         GctlSetVisEnab(ckConvPdf, False)
 
         ' PEC is offered only for e-mail, or for the channel taken from the customer or supplier

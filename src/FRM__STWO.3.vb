@@ -76,6 +76,7 @@ Partial Public Class FRM__STWO
 
             If bIsBis Then
                 Me.GctlSetVisEnab(ckConsentiMod, False)
+                Me.ckConsentiMod.Checked = True
             Else
                 ckConsentiMod.Checked = False
             End If
@@ -105,7 +106,7 @@ Partial Public Class FRM__STWO
                     If sEmail <> "" Then
                         ckPec.Text += sEmail
                         ckPec.Visible = True
-                        ckPec.Checked = NTSCInt(oMenu.GetSettingBus("BSCGSTSC", "RECENT", ".", "ckPec", "0", " ", "0"))
+                        ckPec.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "ckPec", "0", " ", "0"))
                     End If
                 End If
             End If

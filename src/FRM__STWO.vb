@@ -94,6 +94,7 @@ Partial Public Class FRM__STWO
                                     strSaltati &= oApp.Tr(Me, 129876950888582107, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(r)("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & Chr(13) & Chr(10))
                                 End If
                             Next
+                            If strSaltati <> "" Then oApp.MsgBoxExclamation(strSaltati)
                         End If
                 End Select
             Next

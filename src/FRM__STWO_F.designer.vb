@@ -369,7 +369,7 @@ Partial Class FRM__STWO_F
         '
         'ckConsentiMod
         '
-        Me.ckConsentiMod.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckConsentiMod.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckConsentiMod.Location = New System.Drawing.Point(5, 106)
         Me.ckConsentiMod.Name = "ckConsentiMod"
         Me.ckConsentiMod.NTSCheckValue = "S"
@@ -437,7 +437,7 @@ Partial Class FRM__STWO_F
         '
         'ckSend
         '
-        Me.ckSend.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckSend.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckSend.Location = New System.Drawing.Point(5, 26)
         Me.ckSend.Name = "ckSend"
         Me.ckSend.NTSCheckValue = "S"

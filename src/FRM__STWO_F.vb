@@ -254,9 +254,6 @@ Partial Public Class FRM__STWO_F
                 GctlSetVisEnab(ckRicConferm, False)
                 GctlSetVisEnab(ckAncheAgenti, False)
                 GctlSetVisEnab(ckConsentiMod, False)
-                ' While sending is on, every call of SetStato checks ckConsentiMod again, so a
-                ' user's uncheck lasts only until the next state refresh.
-                ckConsentiMod.Checked = True
                 GctlSetVisEnab(ckConvPdf, False)
             Else
                 cbSendTipo.Enabled = False
@@ -387,10 +384,11 @@ Partial Public Class FRM__STWO_F
             ' -1 into True and 0 into False.
             bConsentiMod = CBool(CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", "0", " ", "0")))
             ckConvPdf.Checked = CBool(CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", "0", " ", "0")))
-            ' ckConsentiMod stays usable only when the saved flag is on; otherwise it starts
+            ' ckConsentiMod starts checked when the saved flag is on; otherwise it starts
             ' unchecked.
             If bConsentiMod Then
                 GctlSetVisEnab(ckConsentiMod, False)
+                ckConsentiMod.Checked = True
             Else
                 ckConsentiMod.Checked = False
             End If

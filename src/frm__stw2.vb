@@ -72,6 +72,7 @@ Partial Public Class FRM__STW2
                                            "| non sono state trovate relazioni. Post non pubblicato." + ControlChars.CrLf)
                 End If
               Next
+              If strErroriPost <> "" Then oApp.MsgBoxExclamation(strErroriPost)
             End If
         End Select
       Next

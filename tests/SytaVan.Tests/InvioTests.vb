@@ -86,4 +86,39 @@ Public Class InvioTests
             Assert.Contains("sollecito_1002.doc" & vbCrLf & "testo: {\rtf", amb.Log)
         End Using
     End Sub
+
+    ''' <summary>A window with the query and the parameters of its start command.</summary>
+    Private Shared Function Par(ByVal strProg As String, ByVal strQuery As String, ByVal strPar3 As String, ByVal dPar1 As Decimal) As SytaVan.CLE__CLDP
+        Dim oPar As SytaVan.CLE__CLDP = Ambiente.Par("PROVA", strProg, strQuery)
+        oPar.strPar3 = strPar3
+        oPar.dPar1 = dPar1
+        Return oPar
+    End Function
+
+    <Fact>
+    Public Sub PecEModificaDellaMailRestanoComeScelteERiaprendoTornano()
+        Const ORDINI As String = "SELECT * FROM testord JOIN movord USING (codditt) WHERE codditt = 'PROVA' AND mo_tipork = td_tipork AND mo_anno = td_anno AND mo_serie = td_serie AND mo_numord = td_numord"
+        Using amb As New Ambiente
+            amb.Menu.SaveSettingBus("OPZIONIUT", ".", ".", "UtentePEC", "mario", " ", "NS.", "...", "...")
+            For Each f In {("FRM__STWO", "BNCGSTSC", QUERY, "", 0D, True), ("FRM__STWO_F", "BNCGSTSC", QUERY, "", 0D, False),
+                           ("FRM__STW1", "BNMGLSAR", "SELECT * FROM artico WHERE codditt = 'PROVA'", "", 0D, True),
+                           ("FRM__STW1_F", "BNMGLSAR", "SELECT * FROM artico WHERE codditt = 'PROVA'", "", 0D, False),
+                           ("FRM__STW2", "BNCRSTAM", "SELECT * FROM leads WHERE codditt = 'PROVA'", "1", 0D, True),
+                           ("FRM__STW2_F", "BNCRSTAM", "SELECT * FROM crmacti WHERE codditt = 'PROVA'", "", 2D, False),
+                           ("FRM__STW3", "BNORGSOR", ORDINI, "O", 0D, True), ("FRM__STW3_F", "BNORGSOR", ORDINI, "O", 0D, False)}
+                Dim frm As Object = amb.Apri(f.Item1, Par(f.Item2, f.Item3, f.Item4, f.Item5))
+                frm.ckSend.Checked = True
+                frm.ckConsentiMod.Checked = False
+                frm.SetStato()
+                Assert.False(frm.ckConsentiMod.Checked, f.Item1)
+                If f.Item6 Then frm.ckPec.Checked = True
+                amb.Menu.SaveSettingBusDitt("PROVA", frm.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "-1", " ", "NS.", "...", "...")
+                frm.Close()
+                frm = amb.Apri(f.Item1, Par(f.Item2, f.Item3, f.Item4, f.Item5))
+                Assert.True(frm.ckConsentiMod.Checked, f.Item1)
+                If f.Item6 Then Assert.True(frm.ckPec.Checked, f.Item1)
+                frm.Close()
+            Next
+        End Using
+    End Sub
 End Class
