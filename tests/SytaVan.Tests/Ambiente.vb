@@ -26,6 +26,16 @@ Public Class Ambiente
         Return Menu.RunChild("SytaVan", strForm, "", "PROVA", "", oPar?.strPar1, oPar, "", False, False)
     End Function
 
+    ''' <summary>FRM__STW5, FRM__STW6: the automatic protocol with a number typed after going through year and series, then Ok.</summary>
+    Public Shared Sub ProtocolloAutomatico(ByVal frm As Object, ByVal strNumero As String)
+        frm.opProt2.Checked = True
+        frm.edAnno1.Focus()
+        frm.edSerie1.Focus()
+        frm.edNumero1.Focus()
+        frm.edNumero1.Text = strNumero
+        frm.cmdOk.PerformClick()
+    End Sub
+
     Public Shared Function Par(ByVal strDitta As String, ByVal strProg As String, ByVal strQuery As String) As SytaVan.CLE__CLDP
         Return New SytaVan.CLE__CLDP With {.Ditta = strDitta, .strPar1 = strProg, .strPar2 = strQuery}
     End Function

@@ -65,15 +65,10 @@ Public Class Stw5Tests
             Assert.Equal(" ,2026,8;B,2025,123", Leggi(amb, "SELECT pr_serie, pr_anno, pr_numero FROM protdoc ORDER BY pr_serie"))
             Assert.Equal("PROVA, ,2026,8", Leggi(amb, "SELECT * FROM tabprot"))
 
-            ' A number already taken (typed after going through the fields) gives way to the next one, and the user is told
+            ' A number already taken gives way to the next one, and the user is told
             frm = Apri(amb, "FRM__STW5")
             Tipi(frm, 7)
-            frm.opProt2.Checked = True
-            frm.edAnno1.Focus()
-            frm.edSerie1.Focus()
-            frm.edNumero1.Focus()
-            frm.edNumero1.Text = "5"
-            frm.cmdOk.PerformClick()
+            Ambiente.ProtocolloAutomatico(frm, "5")
             Assert.Contains("Numero di protocollo 5 già utilizzato: assegnato il numero 9", amb.Log)
             Assert.Contains("Protocollo n. 9/2026", File.ReadAllText(Path.Combine(amb.Dir, "out", "commessa.doc")))
         End Using

@@ -47,15 +47,10 @@ Public Class Stw6Tests
             Assert.True(frm.oCallParams.bPar5)
             Assert.Equal({True, 2026, 55}, {frm.oCallParams.ctlPar2, frm.oCallParams.ctlPar3, frm.oCallParams.ctlPar4})
 
-            ' An automatic number already taken (typed after going through the fields) gives way to the next one, and the user is told
+            ' An automatic number already taken gives way to the next one, and the user is told
             frm = Apri(amb, "FRM__STW6")
             frm.ckSegnala.Checked = False
-            frm.opProt2.Checked = True
-            frm.edAnno1.Focus()
-            frm.edSerie1.Focus()
-            frm.edNumero1.Focus()
-            frm.edNumero1.Text = "3"
-            frm.cmdOk.PerformClick()
+            Ambiente.ProtocolloAutomatico(frm, "3")
             Assert.Contains("Numero di protocollo 3 già utilizzato: assegnato il numero 8", amb.Log)
             Assert.Contains("Protocollo n. 8/2026", File.ReadAllText(Path.Combine(amb.Dir, "out", "dotazioni.doc")))
         End Using
