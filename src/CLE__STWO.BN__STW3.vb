@@ -134,9 +134,9 @@ Partial Public Class CLE__STWO
                 dtt.Columns.Add("baserit", GetType(Decimal))
                 dtt.Columns.Add("basecascom", GetType(Decimal))
             End If
-            Dim strValore As String = If(dttRighe.Columns.Contains("mo_valore"), "mo_valore", If(dttRighe.Columns.Contains("mm_valore"), "mm_valore", ""))
+            Dim strColValore As String = If(dttRighe.Columns.Contains("mo_valore"), "mo_valore", If(dttRighe.Columns.Contains("mm_valore"), "mm_valore", ""))
             For Each grpDoc In dttRighe.Rows.Cast(Of DataRow).GroupBy(Function(r) CLN__STD.NTSCStr(r("td_tipork")) & "|" & NumeroDocumento(r))
-                Dim dTotdoc As Decimal = If(strValore = "", 0, grpDoc.Sum(Function(r) CLN__STD.NTSCDec(r(strValore))))
+                Dim dTotdoc As Decimal = If(strColValore = "", 0, grpDoc.Sum(Function(r) CLN__STD.NTSCDec(r(strColValore))))
                 For Each dtrRiga As DataRow In grpDoc
                     ThrowRemoteEvent("PRINTWORD:" & NumeroDocumento(dtrRiga).Replace("_", "/"))
                     Dim dtr As DataRow = dtt.NewRow

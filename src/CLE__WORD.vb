@@ -340,28 +340,28 @@ Public Class CLE__WORD
     ''' <summary>The e-mail of a document: to the account (or its contacts with the role strCodruolo), as the window's "Invia A" says; the outcome.</summary>
     Public Function InviaEmail(ByVal dtrConto As DataRow, ByVal strFile As String, ByVal strOggetto As String, ByVal bRicConferm As Boolean,
                                ByVal bAncheAgenti As Boolean, ByVal bConsentiMod As Boolean, ByVal bConvPdf As Boolean, ByVal strCodruolo As String) As String
-        Dim lA As New List(Of String)
-        Dim lCc As New List(Of String)
+        Dim aDestinatari As New List(Of String)
+        Dim aCc As New List(Of String)
         If strCodruolo.Trim <> "" Then
-            lA.AddRange(Leggi(If(bDestinatariLead, "SELECT lc_email FROM leadcont WHERE codditt = @p0 AND lc_codlead = @p1 AND lc_codruaz = @p2",
+            aDestinatari.AddRange(Leggi(If(bDestinatariLead, "SELECT lc_email FROM leadcont WHERE codditt = @p0 AND lc_codlead = @p1 AND lc_codruaz = @p2",
                                  "SELECT cc_email FROM contatti WHERE codditt = @p0 AND cc_conto = @p1 AND cc_ruolo = @p2"), strDittaCorrente, dtrConto("an_conto"), strCodruolo).
                         Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r(0))))
         End If
-        If lA.Count = 0 Then lA.Add(CLN__STD.NTSCStr(dtrConto("an_email")))
+        If aDestinatari.Count = 0 Then aDestinatari.Add(CLN__STD.NTSCStr(dtrConto("an_email")))
         If strInviaA.Trim <> "" Then
-            If strTipoInviaA = "O" Then lA.Clear()
-            lA.Add(strInviaA.Trim)
+            If strTipoInviaA = "O" Then aDestinatari.Clear()
+            aDestinatari.Add(strInviaA.Trim)
         End If
-        lA.RemoveAll(Function(s) s.Trim = "")
-        If lA.Count = 0 Then Return oApp.Tr(Me, 0, "nessun indirizzo e-mail, documento non inviato")
+        aDestinatari.RemoveAll(Function(s) s.Trim = "")
+        If aDestinatari.Count = 0 Then Return oApp.Tr(Me, 0, "nessun indirizzo e-mail, documento non inviato")
         If bAncheAgenti Then
-            lCc.AddRange(Leggi("SELECT ag_email FROM agenti WHERE codditt = @p0 AND ag_codage = @p1", strDittaCorrente, dtrConto("an_agente")).
+            aCc.AddRange(Leggi("SELECT ag_email FROM agenti WHERE codditt = @p0 AND ag_codage = @p1", strDittaCorrente, dtrConto("an_agente")).
                          Rows.Cast(Of DataRow).Select(Function(r) CLN__STD.NTSCStr(r(0))).Where(Function(s) s.Trim <> ""))
         End If
         If bConvPdf AndAlso {".doc", ".docx", ".odt"}.Contains(Path.GetExtension(strFile).ToLower) Then strFile = ConvertiInPdf(strFile)
         If bConsentiMod Then
-            dttWmai.Rows.Add(dtrConto("an_conto"), String.Join(";", lA), String.Join(";", lCc), strOggetto, strFile)
-            Return oApp.Tr(Me, 0, "e-mail a |" & String.Join(";", lA) & "| passata alla finestra di invio")
+            dttWmai.Rows.Add(dtrConto("an_conto"), String.Join(";", aDestinatari), String.Join(";", aCc), strOggetto, strFile)
+            Return oApp.Tr(Me, 0, "e-mail a |" & String.Join(";", aDestinatari) & "| passata alla finestra di invio")
         End If
         Dim strMittente As String = ""
         If Not (bUsaPec AndAlso GetEmailOperatFromUser(strPec, strMittente)) Then GetEmailOperatFromUser(oApp.User.Nome, strMittente)
@@ -369,8 +369,8 @@ Public Class CLE__WORD
         ' The attachment is disposed by itself: Mono's MailMessage leaves its file open.
         Using oMsg As New Net.Mail.MailMessage(), oAllegato As New Net.Mail.Attachment(strFile)
             oMsg.From = New Net.Mail.MailAddress(strMittente)
-            lA.ForEach(Sub(s) oMsg.To.Add(s))
-            lCc.ForEach(Sub(s) oMsg.CC.Add(s))
+            aDestinatari.ForEach(Sub(s) oMsg.To.Add(s))
+            aCc.ForEach(Sub(s) oMsg.CC.Add(s))
             oMsg.Subject = strOggetto
             oMsg.Body = strOggetto
             oMsg.Attachments.Add(oAllegato)
@@ -382,7 +382,7 @@ Public Class CLE__WORD
                 oSmtp.Send(oMsg)
             End Using
         End Using
-        Return oApp.Tr(Me, 0, "inviato per e-mail a |" & String.Join(";", lA.Concat(lCc)) & "|")
+        Return oApp.Tr(Me, 0, "inviato per e-mail a |" & String.Join(";", aDestinatari.Concat(aCc)) & "|")
     End Function
 
     ''' <summary>The mail server of the settings (SmtpServer), or else the pickup folder (PickupFolder, default Posta in the working folder).</summary>

@@ -80,16 +80,14 @@ Partial Public Class FRM__STW1
                         lbStatus.Text = oApp.Tr(Me, 128963525813594265, "Invio documento ") & vMessage(nCount).Substring(10)
                         Me.Refresh()
                     Case "APRIWMAI_:"
-                        ' This local object shadows the form's oCallParams field inside this case,
-                        ' so the caller's parameters are left untouched.
-                        Dim oCallParams As New CLE__CLDP
-                        oCallParams.ctlPar1 = oCleStwo.dttWmai
-                        oCallParams.bPar1 = True 'abilitato al click di riga
-                        oCallParams.bPar2 = True 'Insert
-                        oCallParams.bPar3 = True 'Update
-                        oCallParams.bPar4 = True 'Delete
-                        oCallParams.bPar5 = True 'Mostra lista
-                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316649659527, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oCallParams, "", True, True)
+                        Dim oPar As New CLE__CLDP
+                        oPar.ctlPar1 = oCleStwo.dttWmai
+                        oPar.bPar1 = True 'abilitato al click di riga
+                        oPar.bPar2 = True 'Insert
+                        oPar.bPar3 = True 'Update
+                        oPar.bPar4 = True 'Delete
+                        oPar.bPar5 = True 'Mostra lista
+                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316649659527, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oPar, "", True, True)
                     Case "PUBBLICA_:"
                         If ckPubblicaPost.Checked Then
                             ' The warning is shown only when there is no automatic send and Word
@@ -402,8 +400,8 @@ Partial Public Class FRM__STW1
     ''' read.
     ''' </summary>
     Public Overridable Sub FRM__STW1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bUsaEmailFatt As Boolean
-        Dim strVal As String
+        Dim bConsentiMod As Boolean
+        Dim strDefaultNotifica As String
         Try
             '- Controllo che il programma di stampa su word sia chiamato con il passaggio dei parametri ------
             If oCallParams Is Nothing Then
@@ -458,7 +456,7 @@ Partial Public Class FRM__STW1
             ' FormClosing saves under the same key.
             edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
             ' Values are saved as "-1" or "0". Any non-zero value reads as on.
-            bUsaEmailFatt = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
+            bConsentiMod = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
             ckConvPdf.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0")) <> 0
             ckPubblicaPost.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0")) <> 0
             ' The stored string is converted to Boolean: "-1" gives True and "0" gives False.
@@ -471,7 +469,7 @@ Partial Public Class FRM__STW1
 
             ' Modifying the mail is allowed only if it was enabled on the previous run. Otherwise
             ' the box starts cleared.
-            If bUsaEmailFatt Then
+            If bConsentiMod Then
                 GctlSetVisEnab(ckConsentiMod, False)
                 ckConsentiMod.Checked = True
             Else
@@ -484,11 +482,11 @@ Partial Public Class FRM__STW1
 
             ' A single space means the user has no setting of their own, so the general option is
             ' used instead.
-            strVal = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
-            If strVal = " " Then
+            strDefaultNotifica = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
+            If strDefaultNotifica = " " Then
                 ckRicConferm.Checked = oMenu.GetSettingBus("BSXXCMAI", "OPZIONI", ".", "DefaultNotifica", "0", " ", "0")
             Else
-                ckRicConferm.Checked = strVal
+                ckRicConferm.Checked = strDefaultNotifica
             End If
 
             ' The user-level PEC account takes precedence over the general one.
@@ -646,11 +644,11 @@ Partial Public Class FRM__STW1
         End Try
     End Sub
     Public Overridable Sub cmdProcedi_Click(sender As Object, e As System.EventArgs) Handles cmdProcedi.Click
-        Dim nArtDes, nArtDesRaggrpag As Integer
+        Dim nArtDes, nRaggr As Integer
         Dim strError As String
         strError = ""
         nArtDes = 0
-        nArtDesRaggrpag = 0
+        nRaggr = 0
         Try
             If ckSend.Checked Then
                 ' In this mode, automatic sending requires bit 32 of the company's supplementary
@@ -694,12 +692,12 @@ Partial Public Class FRM__STW1
             If ckRaggruppa.Checked Then
                 ' Grouping codes are 1 for Sottogruppo, 2 for Fornitore, 3 for Marca and 4 for
                 ' Famiglia, and 0 when grouping is off.
-                If opSottogruppo.Checked Then nArtDesRaggrpag = 1
-                If opFornitore.Checked Then nArtDesRaggrpag = 2
-                If opMarca.Checked Then nArtDesRaggrpag = 3
-                If opFamiglia.Checked Then nArtDesRaggrpag = 4
+                If opSottogruppo.Checked Then nRaggr = 1
+                If opFornitore.Checked Then nRaggr = 2
+                If opMarca.Checked Then nRaggr = 3
+                If opFamiglia.Checked Then nRaggr = 4
             Else
-                nArtDesRaggrpag = 0
+                nRaggr = 0
             End If
             ' PEC is used only if the checkbox was actually shown.
             oCleStwo.bUsaPec = ckPec.Checked And ckPec.Visible
@@ -713,7 +711,7 @@ Partial Public Class FRM__STW1
                                                ckRicConferm.Checked, _
                                                nArtDes, _
                                                ckRaggruppa.Checked, _
-                                               nArtDesRaggrpag, _
+                                               nRaggr, _
                                                ckSaltopagina.Checked, _
                                                NTSCInt(edConto.Text), _
                                                strError, _

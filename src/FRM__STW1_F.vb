@@ -65,22 +65,22 @@ Partial Public Class FRM__STW1_F
         If Not IsMyThrowRemoteEvent() Then
             Exit Sub
         End If
-        Dim iIx_i As Integer
+        Dim nCount As Integer
         MyBase.GestisciEventiEntity(sender, e)
         Try
             ' Intercetta gli eventi della parte Engine e personalizza il messaggio creato dalle funzioni GCTL
-            Dim aListeTip() As String = e.TipoEvento.Split("|"c)
-            For iIx_i = 0 To aListeTip.Length - 1
+            Dim vMessage() As String = e.TipoEvento.Split("|"c)
+            For nCount = 0 To vMessage.Length - 1
                 ' Padding to 10 keeps Substring from throwing on short tokens. A short token can
                 ' never equal a 10-character case label, so Substring(10) below only runs on
                 ' tokens of at least 10 characters. For example, "PRINTWORD:12" shows
                 ' "Elaborazione record 12".
-                Select Case aListeTip(iIx_i).PadRight(10).Substring(0, 10)
+                Select Case vMessage(nCount).PadRight(10).Substring(0, 10)
                     Case "PRINTWORD:"
-                        lbStatus.Text = oApp.Tr(Me, 128843406642039396, "Elaborazione record ") & aListeTip(iIx_i).Substring(10)
+                        lbStatus.Text = oApp.Tr(Me, 128843406642039396, "Elaborazione record ") & vMessage(nCount).Substring(10)
                         Me.Refresh()
                     Case "SENDDOC__:"
-                        lbStatus.Text = oApp.Tr(Me, 128963525813594265, "Invio documento ") & aListeTip(iIx_i).Substring(10)
+                        lbStatus.Text = oApp.Tr(Me, 128963525813594265, "Invio documento ") & vMessage(nCount).Substring(10)
                         Me.Refresh()
                     Case "APRIWMAI_:"
                         Dim oClePar As New CLE__CLDP
@@ -122,12 +122,12 @@ Partial Public Class FRM__STW1_F
         Me.MinimumSize = Me.Size
         '------------------------------------------- IMPORTANTE da dopo questa istruzione gli eventi associati ai controlli verranno gestiti
         '------------------------------------------- Crea Entity Clayer (DLL specifica di contollo processo)
-        Dim sObjName As String = ""
+        Dim strErr As String = ""
         Dim oEnt As Object = Nothing
         ' On failure the method returns before oCleStwo is set, which is why edConto_Validated
         ' checks for Nothing.
-        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW1", "BE__STWO", oEnt, sObjName) Then
-            oApp.MsgBoxErr(oApp.Tr(Me, 128963526009365491, "ERRORE in fase di creazione Entity:" & vbCrLf & "|") & sObjName & "|")
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW1", "BE__STWO", oEnt, strErr) Then
+            oApp.MsgBoxErr(oApp.Tr(Me, 128963526009365491, "ERRORE in fase di creazione Entity:" & vbCrLf & "|") & strErr & "|")
             Return False
         End If
         oCleStwo = oEnt
@@ -393,11 +393,11 @@ Partial Public Class FRM__STW1_F
                                                     ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
             ' These values are stored as "-1" or "0" by cmdProcedi_Click, so any nonzero value
             ' means checked.
-            Dim bLeggiZOOMPROC As Boolean = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
+            Dim bConsentiMod As Boolean = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
             ckConvPdf.Checked = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", "0", " ", "0")) <> 0
 
             ' The saved value is restored: on checks the box, off clears it.
-            If bLeggiZOOMPROC Then
+            If bConsentiMod Then
                 GctlSetVisEnab(ckConsentiMod, False)
                 ckConsentiMod.Checked = True
             Else
@@ -412,11 +412,11 @@ Partial Public Class FRM__STW1_F
             Const NomeSett As String = "DefaultNotifica"
             ' A blank value means no per-user setting exists, so the general OPZIONI value is
             ' used, with "0" as the default.
-            Dim strValueReturn As String = oMenu.GetSettingBus(NomeProgr, "OPZIONIUT", ".", NomeSett, " ", " ", " ")
-            If strValueReturn = " " Then
+            Dim strDefaultNotifica As String = oMenu.GetSettingBus(NomeProgr, "OPZIONIUT", ".", NomeSett, " ", " ", " ")
+            If strDefaultNotifica = " " Then
                 ckRicConferm.Checked = CBool(oMenu.GetSettingBus(NomeProgr, "OPZIONI", ".", NomeSett, "0", " ", "0"))
             Else
-                ckRicConferm.Checked = CBool(strValueReturn)
+                ckRicConferm.Checked = CBool(strDefaultNotifica)
             End If
             ' In the Bis build the mail-editing option is hidden and unchecked unless bit 32 is
             ' set, the same test cmdProcedi_Click applies before sending. Editing the Word
@@ -546,7 +546,7 @@ Partial Public Class FRM__STW1_F
         End Try
     End Sub
     Public Overridable Sub cmdProcedi_Click(sender As Object, e As System.EventArgs) Handles cmdProcedi.Click
-        Dim strDoveScaricaEM As String = ""
+        Dim strError As String = ""
         Try
             If ckSend.Checked Then
                 If IsBis() AndAlso (oMenu.ModuliSupDittaDitt(DittaCorrente) And 32) = 0 Then
@@ -588,11 +588,11 @@ Partial Public Class FRM__STW1_F
             oCleStwo.bUsaPec = False
             ' The result is the negation of GeneraFileBnmglsar, so True means generation did not
             ' succeed; the method then exits without the completion message and without showing
-            ' strDoveScaricaEM.
+            ' strError.
             Dim result As Boolean = Not oCleStwo.GeneraFileBnmglsar(edModello.Text.Trim, edFileout.Text.Trim, ckModifWordAfter.Checked, _
                         edDtelab.Text, ckSend.Checked, cbSendTipo.SelectedValue, _
                         edOggettoInvio.Text, ckRicConferm.Checked, iOrdinam, _
-                        ckRaggruppa.Checked, iRaggruppa, ckSaltopagina.Checked, NTSCInt(edConto.Text), strDoveScaricaEM, ckConsentiMod.Checked, ckConvPdf.Checked)
+                        ckRaggruppa.Checked, iRaggruppa, ckSaltopagina.Checked, NTSCInt(edConto.Text), strError, ckConsentiMod.Checked, ckConvPdf.Checked)
 
             If result Then
                 Exit Sub
@@ -603,11 +603,11 @@ Partial Public Class FRM__STW1_F
 
             ' Only a non-empty result text is shown. Bis uses a plain message box, the other
             ' builds use NTSBigBox.
-            If strDoveScaricaEM <> "" Then
+            If strError <> "" Then
                 If IsBis() Then
-                    oApp.MsgBoxInfo(oApp.Tr(Me, 130420321395939903, "Risultato invio automatico documenti") & vbCrLf & strDoveScaricaEM)
+                    oApp.MsgBoxInfo(oApp.Tr(Me, 130420321395939903, "Risultato invio automatico documenti") & vbCrLf & strError)
                 Else
-                    NTSBigBox(strDoveScaricaEM, oApp.Tr(Me, 130396338463632778, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strError, oApp.Tr(Me, 130396338463632778, "Risultato invio automatico documenti"), 0, True, False, False)
                 End If
             End If
         Catch Ex As Exception

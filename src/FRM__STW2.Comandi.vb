@@ -161,12 +161,12 @@ Partial Public Class FRM__STW2
 
     Public Overridable Sub edPostRuolo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edPostRuolo.Validated
         Dim msg As String
-        Dim msgR As String = ""
+        Dim szDes As String = ""
         msg = ""
         Try
             ' Validation is skipped while oCleStwo is not set.
             If oCleStwo Is Nothing Then Exit Sub
-            If Not oCleStwo.edCodruolo_Validated(edPostRuolo.Text, msgR, msg) Then
+            If Not oCleStwo.edCodruolo_Validated(edPostRuolo.Text, szDes, msg) Then
                 oApp.MsgBoxErr(msg)
                 ' An invalid role clears both code and description. This keeps a rejected code
                 ' from being saved as RuoloPost on the next run.
@@ -174,8 +174,8 @@ Partial Public Class FRM__STW2
                 lbPostRuolo.Text = ""
 
             Else
-                ' On success msgR holds the role description.
-                lbPostRuolo.Text = msgR
+                ' On success szDes holds the role description.
+                lbPostRuolo.Text = szDes
             End If
         Catch ex As Exception
             Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

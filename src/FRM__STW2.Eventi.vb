@@ -214,7 +214,7 @@ Partial Public Class FRM__STW2
       edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
 
       'Consenti modifiche
-      Dim noModif As Boolean = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0"))
+      Dim bConsentiMod As Boolean = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0"))
 
       'Converti in PDF
       ckConvPdf.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0"))
@@ -226,7 +226,7 @@ Partial Public Class FRM__STW2
       edPostRuolo.Text = CStr(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", "", ".", ""))
       ckAltriRuoli.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", "0", ".", "0"))
       ckModificaPost.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", "0", ".", "0"))
-      If noModif Then
+      If bConsentiMod Then
         GctlSetVisEnab(ckConsentiMod, False)
         ckConsentiMod.Checked = True
       Else
@@ -239,13 +239,13 @@ Partial Public Class FRM__STW2
       SetStato()
 
       'Imposto default conferma ricezione
-      Dim modo As String
+      Dim strDefaultNotifica As String
       ' A single space means the per-user option is unset; only then is the general option used.
-      modo = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
-      If modo = " " Then
+      strDefaultNotifica = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
+      If strDefaultNotifica = " " Then
         ckRicConferm.Checked = CBool(oMenu.GetSettingBus("BSXXCMAI", "OPZIONI", ".", "DefaultNotifica", "0", " ", "0"))
       Else
-        ckRicConferm.Checked = CBool(modo)
+        ckRicConferm.Checked = CBool(strDefaultNotifica)
       End If
 
       Dim strUtentePEC As String

@@ -16,7 +16,7 @@ Partial Public Class FRM__STW2
         Me.oCallParams = Param
 
         Dim oIstanza As Object
-        Dim nomeIstanza As String
+        Dim strErr As String
 
         ' An empty Ditta means the calling code did not choose a company, so the application's
         ' current one is used.
@@ -35,10 +35,10 @@ Partial Public Class FRM__STW2
 
         'Creazione entity
         '----------------------------
-        nomeIstanza = ""
-        If CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW2", "BE__STWO", oIstanza, nomeIstanza, False, "", "") = False Then
+        strErr = ""
+        If CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW2", "BE__STWO", oIstanza, strErr, False, "", "") = False Then
             'Errore:
-            oApp.MsgBoxErr(oApp.Tr(Me, 128963543588010059, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & nomeIstanza & "|"))
+            oApp.MsgBoxErr(oApp.Tr(Me, 128963543588010059, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strErr & "|"))
             Return False
         End If
         ' Assigned only after a successful load; every later call in this method depends on it.

@@ -37,18 +37,16 @@ Partial Public Class FRM__STW2_F
                         lbStatus.Text = oApp.Tr(Me, 128963543445973355, "Invio documento ") & aEvent(Cont).Substring(10)
                         Me.Refresh()
                     Case "APRIWMAI_:"
-                        ' This local hides the oCallParams field, so the parameters this form
-                        ' received are left untouched.
-                        Dim oCallParams As New CLE__CLDP
+                        Dim oPar As New CLE__CLDP
 
-                        oCallParams.ctlPar1 = oCleStwo.dttWmai
-                        oCallParams.bPar1 = True
-                        oCallParams.bPar2 = True
-                        oCallParams.bPar3 = True
-                        oCallParams.bPar4 = True
-                        oCallParams.bPar5 = True
+                        oPar.ctlPar1 = oCleStwo.dttWmai
+                        oPar.bPar1 = True
+                        oPar.bPar2 = True
+                        oPar.bPar3 = True
+                        oPar.bPar4 = True
+                        oPar.bPar5 = True
 
-                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316758722725, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oCallParams, "", True, True)
+                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316758722725, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oPar, "", True, True)
                 End Select
             Next
 
@@ -104,7 +102,7 @@ Partial Public Class FRM__STW2_F
 
 
     Public Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
-        Dim oAutoPostCreation As Object
+        Dim oEnt As Object
         Dim strErr As String
 
         oMenu = Menu
@@ -128,14 +126,14 @@ Partial Public Class FRM__STW2_F
 
         ' The entity is created by name. On failure strErr carries the reason shown to the user,
         ' and Init returns False.
-        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW2", "BE__STWO", oAutoPostCreation, strErr) Then
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW2", "BE__STWO", oEnt, strErr) Then
 
             oApp.MsgBoxErr(oApp.Tr(Me, 128963543588010059, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strErr & "|"))
             Return False
         End If
 
         ' Assigning from Object compiles only because Option Strict is Off.
-        oCleStwo = oAutoPostCreation
+        oCleStwo = oEnt
 
         bRemoting = Menu.Remoting("BN__STW2", strRemoteServer, strRemotePort)
         ' The handler is attached before oCleStwo.Init, so events raised during Init already reach
@@ -432,12 +430,12 @@ Partial Public Class FRM__STW2_F
             edDtelab.Text = Date.Now.ToShortDateString
             edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
 
-            Dim bModPer As Boolean
+            Dim bConsentiMod As Boolean
             ' "ConsentiMod" and "ConvPdf" are saved as "-1" or "0" in cmdProcedi_Click. Any
             ' nonzero value counts as set.
-            bModPer = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
+            bConsentiMod = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
             ckConvPdf.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0")) <> 0
-            If bModPer Then
+            If bConsentiMod Then
                 GctlSetVisEnab(ckConsentiMod, False)
                 ckConsentiMod.Checked = True
             Else
@@ -448,15 +446,15 @@ Partial Public Class FRM__STW2_F
 
             SetStato()
 
-            Dim Val As String
-            Val = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
+            Dim strDefaultNotifica As String
+            strDefaultNotifica = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
             ' A single space means no per-user value exists, so the general option is used,
             ' defaulting to "0". CType accepts numeric strings and "True"/"False". Any other text
             ' throws, and the Catch skips the rest of Load.
-            If Val = " " Then
+            If strDefaultNotifica = " " Then
                 ckRicConferm.Checked = CType(oMenu.GetSettingBus("BSXXCMAI", "OPZIONI", ".", "DefaultNotifica", "0", " ", "0"), Boolean)
             Else
-                ckRicConferm.Checked = CType(Val, Boolean)
+                ckRicConferm.Checked = CType(strDefaultNotifica, Boolean)
             End If
 
             ' Bit value 32 (2^5) of the company's supplementary module mask is tested here. The

@@ -73,14 +73,14 @@ Partial Public Class FRM__STW3
                         lbStatus.Text = oApp.Tr(Me, 128843405735928180, "Invio documento ") & Items(i).Substring(10)
                         Me.Refresh()
                     Case "APRIWMAI_:"
-                        Dim oCleach As New CLE__CLDP
-                        oCleach.ctlPar1 = oCleStwo.dttWmai
-                        oCleach.bPar1 = True
-                        oCleach.bPar2 = True
-                        oCleach.bPar3 = True
-                        oCleach.bPar4 = True
-                        oCleach.bPar5 = True
-                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316799191734, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oCleach, "", True, True)
+                        Dim oPar As New CLE__CLDP
+                        oPar.ctlPar1 = oCleStwo.dttWmai
+                        oPar.bPar1 = True
+                        oPar.bPar2 = True
+                        oPar.bPar3 = True
+                        oPar.bPar4 = True
+                        oPar.bPar5 = True
+                        oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316799191734, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oPar, "", True, True)
                     Case "PUBBLICA_:"
                         ' Posts are published only when requested, one post per row of
                         ' dttPubblica.
@@ -91,24 +91,24 @@ Partial Public Class FRM__STW3
                             End If
                             Dim strErr As String = ""
                             For f As Integer = 0 To oCleStwo.dttPubblica.Rows.Count - 1
-                                Dim cleCon As New CLE__CLDP
-                                cleCon.strPar1 = NTSCStr(oCleStwo.dttPubblica.Rows(f).Item("file"))
+                                Dim oParPost As New CLE__CLDP
+                                oParPost.strPar1 = NTSCStr(oCleStwo.dttPubblica.Rows(f).Item("file"))
                                 ' The whole editor text is taken as RTF. The same text goes into
                                 ' every post, and the editor's selection changes as a side effect.
                                 edTestoPost.SelectAll()
-                                cleCon.strPar3 = edTestoPost.SelectedRtf
-                                cleCon.ctlPar1 = oCleStwo.dttPubblica.Rows(f)
+                                oParPost.strPar3 = edTestoPost.SelectedRtf
+                                oParPost.ctlPar1 = oCleStwo.dttPubblica.Rows(f)
                                 ' Choosing to edit the post turns off the no-confirmation flag.
-                                cleCon.bPar1 = Not ckModificaPost.Checked
+                                oParPost.bPar1 = Not ckModificaPost.Checked
                                 'cleSoci={strPar1=Codice file , strPar2=Testo, ctlPar1=datatable record da pubblicare, bPar1= Non chiedere conferma su invio automatico post, bPar2= oDataSetPar1 contiene anche altri ruoli non settati in oCleStwo.oCleComm.ddsRuoli, bPar3=oDataSetPar1 contiene tutti i ruoli , strPar4= Codice ruolo da utilizzare, strPar5=Chiamante, strPar6=Tipo archivio (per ruoliprg), strPar7=Codice archivio (per ruoliprg), ctlPar2=Dataset autorizz ruoliprg, bPar4= se aprendo l'archivio richiesto per l'autorizzazione ruoliprg è andato in errore, bPar5= valore di uscita, segnala se non ci sono ruoli validi da utilizzare per postare, bPar6= se .t. per ogni ruolo presente nel post se non trovato chiede fino a che non viene dato conferma non solo 1 volta, ddsRuoli=Recordset dei ruoli da utilizzare in oModelPossibili, bPar7= ignora la verifica autorizz ruoliprg, bPar8= nel caso bPar7 sia = .f. verifica che l'operatore è associato ai ruoli passati con l'autorizzazione per il conto, bPar9=Chiedi conferma 2 volte nel caso di errore, strPar8=manda in errore forzato e ne stampa l'errore, bPar10= verifica le regole sui documenti pubblici e privati., bPar11(Postasocial)=. se un modello post di default è selezionato, bPar12= filtra post di default x tabella (Da mettere prima di bPar11), bPar13= stampa delle statistiche
                                 If Me.ckPostSoloRuolo.Checked Then
-                                    cleCon.strPar4 = Me.edPostRuolo.Text
-                                    cleCon.bPar2 = Me.ckAltriRuoli.Checked
+                                    oParPost.strPar4 = Me.edPostRuolo.Text
+                                    oParPost.bPar2 = Me.ckAltriRuoli.Checked
                                 End If
-                                oMenu.RunChild("SytaVan", "FRMXXNEWP", "", DittaCorrente, "", "BNXXSOCI", cleCon, "", True, True)
+                                oMenu.RunChild("SytaVan", "FRMXXNEWP", "", DittaCorrente, "", "BNXXSOCI", oParPost, "", True, True)
                                 ' bPar5 comes back True when no valid role was found for this
                                 ' account.
-                                If cleCon.bPar5 = True Then
+                                If oParPost.bPar5 = True Then
                                     strErr = strErr & oApp.Tr(Me, 130420318312795171, "Per il conto |" + NTSCStr(oCleStwo.dttPubblica.Rows(f).Item("conto")) + "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
@@ -172,7 +172,7 @@ Partial Public Class FRM__STW3
         InitControlsBeginEndInit(Me, False)
         Try
             Dim dtb As DataTable
-            Dim dtbPerc As DataTable
+            Dim dtbSendTipo As DataTable
             Dim dtbInviaA As DataTable
 
             dtb = New DataTable
@@ -187,19 +187,19 @@ Partial Public Class FRM__STW3
             Me.cbTipofile.ValueMember = "cod"
             Me.cbTipofile.DisplayMember = "val"
 
-            dtbPerc = New DataTable
-            dtbPerc.Columns.Add("cod", GetType(String))
-            dtbPerc.Columns.Add("val", GetType(String))
+            dtbSendTipo = New DataTable
+            dtbSendTipo.Columns.Add("cod", GetType(String))
+            dtbSendTipo.Columns.Add("val", GetType(String))
             ' The blank code " " means the send method set in the cli/forn master data. SetStato
             ' and cbSendTipo_SelectedValueChanged compare against it literally.
-            dtbPerc.Rows.Add(New Object() {" ", "Come indicato in anagrafica cli/forn"})
-            dtbPerc.Rows.Add(New Object() {"S", "E-mail Internet"})
-            dtbPerc.Rows.Add(New Object() {"X", "Fax service Win XP/2003"})
-            dtbPerc.Rows.Add(New Object() {"N", "Microsoft Fax (mapi)"})
-            dtbPerc.Rows.Add(New Object() {"Z", "Zetafax MAPI"})
-            dtbPerc.Rows.Add(New Object() {"H", "HylaFAX"})
-            dtbPerc.AcceptChanges()
-            Me.cbSendTipo.DataSource = dtbPerc
+            dtbSendTipo.Rows.Add(New Object() {" ", "Come indicato in anagrafica cli/forn"})
+            dtbSendTipo.Rows.Add(New Object() {"S", "E-mail Internet"})
+            dtbSendTipo.Rows.Add(New Object() {"X", "Fax service Win XP/2003"})
+            dtbSendTipo.Rows.Add(New Object() {"N", "Microsoft Fax (mapi)"})
+            dtbSendTipo.Rows.Add(New Object() {"Z", "Zetafax MAPI"})
+            dtbSendTipo.Rows.Add(New Object() {"H", "HylaFAX"})
+            dtbSendTipo.AcceptChanges()
+            Me.cbSendTipo.DataSource = dtbSendTipo
             Me.cbSendTipo.ValueMember = "cod"
             Me.cbSendTipo.DisplayMember = "val"
 
@@ -489,7 +489,7 @@ Partial Public Class FRM__STW3
     Public Overridable Sub AbilitaFunzioniInvioDocumentoSingolo()
         Try
             Dim dttBnorconf As DataTable
-            Dim bBnorconfVuoto As Boolean
+            Dim bDocumentoSingolo As Boolean
 
             dttBnorconf = Me.oCleStwo.RitornaDatiDaElaborare_Bnorconf(False)
             If dttBnorconf.Rows.Count > 0 Then
@@ -497,16 +497,16 @@ Partial Public Class FRM__STW3
                 ' number, i.e. the selection is a single document. For example, three rows of the
                 ' same order give 3 = 3. An empty table counts as not single.
                 If dttBnorconf.Select("codditt = " & CStrSQL(dttBnorconf.Rows(0).Item("codditt")) & " AND td_tipork = " & CStrSQL(dttBnorconf.Rows(0).Item("td_tipork")) & " AND td_anno = " & NTSCInt(dttBnorconf.Rows(0).Item("td_anno")) & " AND td_serie = " & CStrSQL(dttBnorconf.Rows(0).Item("td_serie")) & " AND td_numord = " & NTSCInt(dttBnorconf.Rows(0).Item("td_numord"))).Length = dttBnorconf.Rows.Count Then
-                    bBnorconfVuoto = True
+                    bDocumentoSingolo = True
                 Else
-                    bBnorconfVuoto = False
+                    bDocumentoSingolo = False
                 End If
             Else
-                bBnorconfVuoto = False
+                bDocumentoSingolo = False
             End If
 
             ' Only for a single document are the extra-recipient controls offered.
-            If bBnorconfVuoto Then
+            If bDocumentoSingolo Then
                 GctlSetVisEnab(cbInviaA, False)
                 GctlSetVisEnab(edInviaA, False)
             Else
@@ -619,7 +619,7 @@ Partial Public Class FRM__STW3
                                 Me.edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" + Me.oCleStwo.strTipork, "", " ", "")
                                 ' Stored as "-1" or "0". A non-zero value checks the box; otherwise it starts
                                 ' unchecked.
-                                Dim bNoMod As Boolean = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")))
+                                Dim bConsentiMod As Boolean = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")))
                                 Me.ckConvPdf.Checked = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0")))
                                 Me.ckPubblicaPost.Checked = CBool(NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0")))
                                 Me.ckPostSoloRuolo.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", "0", ".", "0"))
@@ -628,7 +628,7 @@ Partial Public Class FRM__STW3
                                 Me.ckModificaPost.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", "0", ".", "0"))
 
 
-                                If bNoMod Then
+                                If bConsentiMod Then
                                     GctlSetVisEnab(ckConsentiMod, False)
                                     Me.ckConsentiMod.Checked = True
                                 Else
@@ -643,11 +643,11 @@ Partial Public Class FRM__STW3
 
                                 ' A per-user value overrides the general one; " " means no
                                 ' per-user value is set.
-                                Dim dfting As String = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
-                                If dfting = " " Then
+                                Dim strDefaultNotifica As String = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
+                                If strDefaultNotifica = " " Then
                                     Me.ckRicConferm.Checked = CBool(oMenu.GetSettingBus("BSXXCMAI", "OPZIONI", ".", "DefaultNotifica", "0", " ", "0"))
                                 Else
-                                    Me.ckRicConferm.Checked = CBool(dfting)
+                                    Me.ckRicConferm.Checked = CBool(strDefaultNotifica)
                                 End If
                                 Select Case Me.oCleStwo.strPrgParent.ToUpper
                                     Case "BNORGSOR", "BNORCONF"

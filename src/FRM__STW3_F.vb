@@ -48,7 +48,7 @@ Partial Class FRM__STW3_F
 
   Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
     Dim indice As Integer
-    Dim nRig As String
+    Dim strTipoEvento As String
     Dim Msg As String
     Dim vRighe() As String
 
@@ -67,8 +67,8 @@ Partial Class FRM__STW3_F
     For indice = 0 To vRighe.Length - 1
       ' Each message starts with a 10-character tag. Padding to 10 keeps a shorter message from
       ' throwing in Substring, and the text after the tag is read from position 10.
-      nRig = vRighe(indice).PadRight(10).Substring(0, 10)
-      Select Case nRig
+      strTipoEvento = vRighe(indice).PadRight(10).Substring(0, 10)
+      Select Case strTipoEvento
             Case "PRINTWORD:"
                 Me.lbStatus.Text = oApp.Tr(Me, 128963546311508960, "Elaborazione record ") & vRighe(indice).Substring(10)
                 Me.Refresh()
@@ -76,16 +76,14 @@ Partial Class FRM__STW3_F
                 Me.lbStatus.Text = oApp.Tr(Me, 128843405735928180, "Invio documento ") & vRighe(indice).Substring(10)
                 Me.Refresh()
             Case "APRIWMAI_:"
-                ' This local variable hides the oCallParams field, so opening the e-mail form
-                ' never changes the parameters this form hands back to its caller.
-                Dim oCallParams As New CLE__CLDP
-                oCallParams.ctlPar1 = oCleStwo.dttWmai
-                    oCallParams.bPar1 = True
-                    oCallParams.bPar2 = True
-                    oCallParams.bPar3 = True
-                    oCallParams.bPar4 = True
-                    oCallParams.bPar5 = True
-                oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316834191958, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oCallParams, "", True, True)
+                Dim oPar As New CLE__CLDP
+                oPar.ctlPar1 = oCleStwo.dttWmai
+                    oPar.bPar1 = True
+                    oPar.bPar2 = True
+                    oPar.bPar3 = True
+                    oPar.bPar4 = True
+                    oPar.bPar5 = True
+                oMenu.RunChild("SytaVan", "FRMEMWMAI", oApp.Tr(Me, 130420316834191958, "Invio e-mail"), DittaCorrente, "", "BNEMWMAI", oPar, "", True, True)
         End Select
     Next
 
@@ -95,7 +93,7 @@ Partial Class FRM__STW3_F
   End Sub
 
     Public Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As SytaVan.CLE__EVNT = Nothing) As Boolean
-        Dim Session As Object = Nothing
+        Dim oEnt As Object = Nothing
         Dim ErrMsg As String = ""
 
         oMenu = Menu
@@ -115,11 +113,11 @@ Partial Class FRM__STW3_F
         ' Set after InitializeComponent so the designer size becomes the minimum.
         Me.MinimumSize = Me.Size
 
-    If Not CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW3", "BE__STWO", Session, ErrMsg) Then
+    If Not CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW3", "BE__STWO", oEnt, ErrMsg) Then
         oApp.MsgBoxErr(oApp.Tr(Me, 128963546451199142, "ERRORE in fase di creazione Entity:" + ControlChars.CrLf + "|" + ErrMsg + "|"))
       Return False
     End If
-    Me.oCleStwo = Session
+    Me.oCleStwo = oEnt
 
     Me.bRemoting = Menu.Remoting("BN__STW3", Me.strRemoteServer, Me.strRemotePort)
 
@@ -463,7 +461,7 @@ Partial Class FRM__STW3_F
     ''' the initial state.
     ''' </summary>
     Public Overridable Sub FRM__STW3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim SettingBus As String
+        Dim strDefaultNotifica As String
         Try
             If oCallParams Is Nothing Then
                 oApp.MsgBoxErr(oApp.Tr(Me, 128963547249809423, "Il programma di stampa su Word è stato chiamato senza passaggio delle informazioni necessarie per essere utilizzato"))
@@ -577,11 +575,11 @@ Partial Class FRM__STW3_F
 
             'Ricevi messaggio di conferma spedizione dal sistema' Setting \ Opzioni Utente \ Default Risp.email
 
-                SettingBus = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
-                If SettingBus = " " Then
+                strDefaultNotifica = oMenu.GetSettingBus("BSXXCMAI", "OPZIONIUT", ".", "DefaultNotifica", " ", " ", " ")
+                If strDefaultNotifica = " " Then
                     ckRicConferm.Checked = oMenu.GetSettingBus("BSXXCMAI", "OPZIONI", ".", "DefaultNotifica", "0", " ", "0")
                 Else
-                    ckRicConferm.Checked = SettingBus
+                    ckRicConferm.Checked = strDefaultNotifica
                 End If
 
         Dim sBnProgr As String = oCleStwo.strPrgParent.ToUpper

@@ -21,7 +21,7 @@ Partial Public Class FRM__STW4
         Dim iAnnoRif As Integer
         Dim sErrore As String = ""
         Dim sSerieRif As String
-        Dim sTipoPreview As String = ""
+        Dim sTipoprev As String = ""
 
         Try
 
@@ -44,16 +44,16 @@ Partial Public Class FRM__STW4
             End If
             lbStatus.Text = ""
             Cursor = System.Windows.Forms.Cursors.WaitCursor
-            ' Preview mode maps opTipoprev2 to "", opTipoprev0 to "INTERNA" and opTipoprev1 to
+            ' The estimate type maps opTipoprev2 to "", opTipoprev0 to "INTERNA" and opTipoprev1 to
             ' "ESTERNA". If no option is checked, the value stays "".
             If opTipoprev2.Checked Then
-                sTipoPreview = ""
+                sTipoprev = ""
             Else
                 If opTipoprev0.Checked Then
-                    sTipoPreview = "INTERNA"
+                    sTipoprev = "INTERNA"
                 Else
                     If opTipoprev1.Checked Then
-                        sTipoPreview = "ESTERNA"
+                        sTipoprev = "ESTERNA"
                     End If
                 End If
             End If
@@ -81,7 +81,7 @@ Partial Public Class FRM__STW4
                     ckModifWordAfter.Checked, edDtelab.Text,
                     NTSCInt(edCommDa.Text), NTSCInt(edCommA.Text), NTSCInt(edCliente.Text), edTcomm.Text,
                     ckStatoc0.Checked, ckStatoc1.Checked, ckStatoc2.Checked, ckStatoc3.Checked, ckStatoc4.Checked,
-                    sTipoPreview, ckStatop0.Checked, ckStatop1.Checked, ckStatop2.Checked, ckStatop3.Checked,
+                    sTipoprev, ckStatop0.Checked, ckStatop1.Checked, ckStatop2.Checked, ckStatop3.Checked,
                     ckStatop4.Checked, ckStatop5.Checked, iAnnoRif, iNumRif, sSerieRif, edDtelab.Text) Then
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Return
@@ -232,12 +232,12 @@ Partial Public Class FRM__STW4
     ''' </summary>
     Public Overridable Sub edSerie_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSerie.Validated
 
-        Dim sErrore As String = ""
+        Dim sSerie As String = ""
 
         Try
-            sErrore = TestSerieMaxLen(edSerie.Text, False)
-            If sErrore <> edSerie.Text Then
-                edSerie.Text = sErrore
+            sSerie = TestSerieMaxLen(edSerie.Text, False)
+            If sSerie <> edSerie.Text Then
+                edSerie.Text = sSerie
             End If
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
@@ -248,12 +248,12 @@ Partial Public Class FRM__STW4
 
     Public Overridable Sub edSerie1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSerie1.Validated
 
-        Dim sErrore As String = ""
+        Dim sSerie As String = ""
 
         Try
-            sErrore = TestSerieMaxLen(edSerie1.Text, False)
-            If sErrore <> edSerie1.Text Then
-                edSerie1.Text = sErrore
+            sSerie = TestSerieMaxLen(edSerie1.Text, False)
+            If sSerie <> edSerie1.Text Then
+                edSerie1.Text = sSerie
             End If
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

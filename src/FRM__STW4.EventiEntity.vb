@@ -46,7 +46,7 @@ Partial Public Class FRM__STW4
         Dim J As Integer
         Dim ArrEventi() As String
         Dim oCLDPRT As CLE__CLDP
-        Dim NomeFileErr As String
+        Dim strErroriPost As String
 
         ' Events raised for other forms are ignored, and the base handler runs only for this
         ' form's own events.
@@ -91,7 +91,7 @@ Partial Public Class FRM__STW4
                             End If
 
                             'Invio post
-                            NomeFileErr = ""
+                            strErroriPost = ""
                             ' An empty dttPubblica publishes nothing.
                             For J = 0 To oCleStwo.dttPubblica.Rows.Count - 1
                                 ' A fresh parameter object per row stops one row's settings and
@@ -116,10 +116,10 @@ Partial Public Class FRM__STW4
                                 ' bPar5 is read back after the child form returns; when set, the
                                 ' account had no relations and its post was not published.
                                 If oCLDPRT.bPar5 Then
-                                    NomeFileErr &= oApp.Tr(Me, 130420318381389360, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(J).Item("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
+                                    strErroriPost &= oApp.Tr(Me, 130420318381389360, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(J).Item("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
-                            If NomeFileErr <> "" Then oApp.MsgBoxExclamation(NomeFileErr)
+                            If strErroriPost <> "" Then oApp.MsgBoxExclamation(strErroriPost)
 
 
                         End If

@@ -275,7 +275,7 @@ Partial Public Class FRM__STW4
     ''' Then reads paths, restores the last-used options and sets default filters.
     ''' </summary>
     Public Overridable Sub FRM__STW4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bAttivaChk5 As Boolean
+        Dim bConsentiMod As Boolean
 
         Try
 
@@ -351,7 +351,7 @@ Partial Public Class FRM__STW4
             ' FormClosing saves under the same key; change both together.
             edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
 
-            bAttivaChk5 = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
+            bConsentiMod = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0")) <> 0
             ckPubblicaPost.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0")) <> 0
             ' CBool on the stored text accepts numbers or True/False; any other text throws and
             ' the Catch ends Load.

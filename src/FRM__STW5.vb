@@ -77,14 +77,14 @@ Partial Public Class FRM__STW5
         'Set the minimal size of the form
         MinimumSize = Size
         Dim strErr As String = ""
-        Dim o As Object = Nothing
+        Dim oEnt As Object = Nothing
         ' If the entity cannot be created, the error is shown and Init returns False. The caller
         ' must not show the form then.
         If Not NTSIstanziaDll(oApp.ServerDir, _
                               oApp.NetDir, _
                               "BN__STW5", _
                               "BE__STWO", _
-                              o, _
+                              oEnt, _
                               strErr, _
                               NTSSuFileEseguibile:=False) Then
             oApp.MsgBoxErr(oApp.Tr(Me, _
@@ -92,10 +92,10 @@ Partial Public Class FRM__STW5
                               "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strErr & "|"))
             Return False
         End If
-        oCleStwo = CType(o, CLE__STWO)
+        oCleStwo = CType(oEnt, CLE__STWO)
 
         ' Remoting is resolved before Init because Init receives the flag, server and port.
-        bRemoting = Menu.Remoting("BN__STW5", StrRemoteServer, strRemotePort)
+        bRemoting = Menu.Remoting("BN__STW5", strRemoteServer, strRemotePort)
 
         'aggiungo l'handler di remoting
         AddHandler oCleStwo.RemoteEvent, AddressOf GestisciEventiEntity
@@ -113,14 +113,14 @@ Partial Public Class FRM__STW5
         ' call runs even if setup throws.
         InitControlsBeginEndInit(Me, False)
         Try
-            Dim dt As New DataTable
-            dt.Columns.Add("cod", GetType(String))
-            dt.Columns.Add("val", GetType(String))
+            Dim dttTipofile As New DataTable
+            dttTipofile.Columns.Add("cod", GetType(String))
+            dttTipofile.Columns.Add("val", GetType(String))
             ' "U" is the only row, so SetStato and Zoom always take their single-file branch once
             ' it is selected.
-            dt.Rows.Add("U", "Crea un unico file (*.doc/docx)")
-            dt.AcceptChanges()
-            Me.cbTipofile.DataSource = dt
+            dttTipofile.Rows.Add("U", "Crea un unico file (*.doc/docx)")
+            dttTipofile.AcceptChanges()
+            Me.cbTipofile.DataSource = dttTipofile
             Me.cbTipofile.ValueMember = "cod"
             Me.cbTipofile.DisplayMember = "val"
             opFlevas0.NTSSetParam(oMenu, oApp.Tr(Me, 129979676178455455, "Evasi"), "S")
@@ -510,8 +510,8 @@ Partial Public Class FRM__STW5
             Dim bprot As Boolean
             Dim anno, num As Integer
             Dim serie As String
-            Dim tipofile As String
-            Dim stato As String
+            Dim strEvasi As String
+            Dim strRilasciati As String
             Try
                 ' The last edited control is validated first, so a value still being typed is read
                 ' by the checks below.
@@ -542,21 +542,21 @@ Partial Public Class FRM__STW5
                 ' Neither of the first two options checked means "ENTRAMBI". The same fallback
                 ' applies to the release state below.
                 If Me.opFlevas0.Checked Then
-                    tipofile = "EVASI"
+                    strEvasi = "EVASI"
                 Else
                     If Me.opFlevas1.Checked Then
-                        tipofile = "NON EVASI"
+                        strEvasi = "NON EVASI"
                     Else
-                        tipofile = "ENTRAMBI"
+                        strEvasi = "ENTRAMBI"
                     End If
                 End If
                 If Me.opRilasciato0.Checked Then
-                    stato = "RILASCIATO"
+                    strRilasciati = "RILASCIATO"
                 Else
                     If Me.opRilasciato1.Checked Then
-                        stato = "NON RILASCIATO"
+                        strRilasciati = "NON RILASCIATO"
                     Else
-                        stato = "ENTRAMBI"
+                        strRilasciati = "ENTRAMBI"
                     End If
                 End If
                 ' Forzato passes the typed year, series and number. Automatico takes the next
@@ -592,8 +592,8 @@ Partial Public Class FRM__STW5
                     Me.ckConsentiModifiche.Checked = False
                 End If
 
-                If Not oCleStwo.GeneraFileBnpmgcom(tipofile, _
-                                                   stato, _
+                If Not oCleStwo.GeneraFileBnpmgcom(strEvasi, _
+                                                   strRilasciati, _
                                                    Me.ckTipotask0.Checked, _
                                                    Me.ckTipotask1.Checked, _
                                                    Me.ckTipotask2.Checked, _

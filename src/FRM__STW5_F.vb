@@ -97,15 +97,15 @@ Partial Public Class FRM__STW5_F
   Public Overridable Sub InitControls()
     InitControlsBeginEndInit(Me, False)
     Try
-      Dim Tabellino As DataTable = New DataTable
-      Tabellino.Columns.Add("cod", GetType(String))
-      Tabellino.Columns.Add("val", GetType(String))
+      Dim dttTipofile As DataTable = New DataTable
+      dttTipofile.Columns.Add("cod", GetType(String))
+      dttTipofile.Columns.Add("val", GetType(String))
       ' "U" is the only row, so the non-"U" branches in SetStato and Zoom apply only if a script
       ' adds rows.
-      Tabellino.Rows.Add(New Object() {"U", "Crea un unico file (*.doc/docx)"})
-      Tabellino.AcceptChanges()
+      dttTipofile.Rows.Add(New Object() {"U", "Crea un unico file (*.doc/docx)"})
+      dttTipofile.AcceptChanges()
 
-      cbTipofile.DataSource = Tabellino
+      cbTipofile.DataSource = dttTipofile
       cbTipofile.ValueMember = "cod"
       cbTipofile.DisplayMember = "val"
 
@@ -358,10 +358,10 @@ Partial Public Class FRM__STW5_F
       End If
       ' The filter is always "ENTRAMBI". Only the status follows the radio buttons.
       wFiltro = "ENTRAMBI"
-      Dim wEstraiSoloRFQ As Boolean = False
-      Dim wNumParz As Integer = 0
-      Dim wNumTot As Integer = 0
-      Dim wOrderBy As String = ""
+      Dim bProtocollo As Boolean = False
+      Dim nAnnoProt As Integer = 0
+      Dim lNumProt As Integer = 0
+      Dim strSerie As String = ""
 
       Me.Cursor = Cursors.WaitCursor
 
@@ -377,7 +377,7 @@ Partial Public Class FRM__STW5_F
                                      edModello.Text, _
                                      edFileout.Text, _
                                      ckConsentiModifiche.Checked, _
-                                     ckStampa.Checked, NTSCDate(edDataelab.Text), wEstraiSoloRFQ, wNumParz, wNumTot, wOrderBy) = False Then
+                                     ckStampa.Checked, NTSCDate(edDataelab.Text), bProtocollo, nAnnoProt, lNumProt, strSerie) = False Then
         Me.Cursor = Cursors.Default
         Exit Sub
       End If

@@ -54,7 +54,7 @@ Public Class FRM__STW6
     ''' several only the last answer reaches the entity.
     ''' </summary>
     Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
-        Dim strRetMailAddress As String
+        Dim strRetValue As String
         Dim i As Integer = 0
         Dim ofrmMsad As FRM__MSAD
         Dim oCallParamsFrmMsad As CLE__CLDP
@@ -69,16 +69,16 @@ Public Class FRM__STW6
                 Select Case TabTipoEvento(i).PadRight(10).Substring(0, 10)
                     Case "MAILLIST_:"
                         If ckSegnala.Checked = True Then
-                            strRetMailAddress = "S"
+                            strRetValue = "S"
                             oCallParamsFrmMsad = Nothing
                             ofrmMsad = CType(NTSNewFormModal("FRM__MSAD"), FRM__MSAD)
                             ofrmMsad.Init(oMenu, Nothing, DittaCorrente)
                             ofrmMsad.edMess.Text = TabTipoEvento(i).Substring(10)
                             ofrmMsad.ShowDialog()
-                            strRetMailAddress = IIf(ofrmMsad.bOk = True, "S", "N").ToString
+                            strRetValue = IIf(ofrmMsad.bOk = True, "S", "N").ToString
                             ofrmMsad.Dispose()
                             ofrmMsad = Nothing
-                            e.RetValue = strRetMailAddress
+                            e.RetValue = strRetValue
                         Else
                             ' With reporting turned off the entity always gets "S" and the user is
                             ' never asked.

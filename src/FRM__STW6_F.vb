@@ -233,7 +233,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 
 	Public Overridable Sub cmdOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOk.Click
 		Dim nModuloId As String = ""
-		Dim strError As String = ""
+		Dim strMsgEndProcess As String = ""
 		Try
 			Try
 				ValidaLastControl()
@@ -258,18 +258,18 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 				If CLN__STD.IsBis Then ckConsentiModifiche.Checked = False
 				' On failure the form stays open with bPar5 still False, so the user can retry or
 				' cancel.
-				If Not oCleStwo.GeneraFileBnpmdota(ckConsentiModifiche.Checked, ckStampa.Checked, False, CLN__STD.NTSCDate(edDataelab.Text), strError) Then
+				If Not oCleStwo.GeneraFileBnpmdota(ckConsentiModifiche.Checked, ckStampa.Checked, False, CLN__STD.NTSCDate(edDataelab.Text), strMsgEndProcess) Then
 					Cursor = Cursors.Default
 					Exit Sub
 				Else
 					Cursor = Cursors.Default
 					oApp.MsgBoxInfo(oApp.Tr(Me, 128963547786541914, "Elaborazione completata."))
 					lbStatus.Text = ""
-					If strError <> "" Then
+					If strMsgEndProcess <> "" Then
 						If CLN__STD.IsBis Then
-							oApp.MsgBoxInfo(oApp.Tr(Me, 130396338579718159, "Risultato invio automatico documenti") & vbCrLf & strError)
+							oApp.MsgBoxInfo(oApp.Tr(Me, 130396338579718159, "Risultato invio automatico documenti") & vbCrLf & strMsgEndProcess)
 						Else
-							Call NTSBigBox(strError, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), 0, True, False, False)
+							Call NTSBigBox(strMsgEndProcess, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), 0, True, False, False)
 						End If
 					End If
 				End If

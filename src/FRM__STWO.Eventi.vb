@@ -62,7 +62,7 @@ Partial Public Class FRM__STWO
             ' back under the same key.
             edModello.Text = oMenu.GetSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, "", " ", "")
 
-            Dim bIsBis As Boolean = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0"))
+            Dim bConsentiMod As Boolean = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", "0", " ", "0"))
             ' Flags are stored as "-1" or "0", and any nonzero value reads as checked.
             ckConvPdf.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", "0", " ", "0"))
             ckPubblicaPost.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0"))
@@ -74,7 +74,7 @@ Partial Public Class FRM__STWO
             ckAltriRuoli.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", "0", ".", "0"))
             ckModificaPost.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", "0", ".", "0"))
 
-            If bIsBis Then
+            If bConsentiMod Then
                 Me.GctlSetVisEnab(ckConsentiMod, False)
                 Me.ckConsentiMod.Checked = True
             Else

@@ -20,19 +20,19 @@ Partial Class FRM__STWO
     Public Overridable Sub edPostRuolo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edPostRuolo.Validated
 
         Try
-            Dim sRuoloVal As String = ""
+            Dim strDesruolo As String = ""
             Dim sError As String = ""
             ' Without oCleStwo, no check is made and the typed code stays, with its label
             ' unchanged.
             If oCleStwo Is Nothing Then Exit Sub
-            If Not oCleStwo.edCodruolo_Validated(edPostRuolo.Text, sRuoloVal, sError) Then
+            If Not oCleStwo.edCodruolo_Validated(edPostRuolo.Text, strDesruolo, sError) Then
                 oApp.MsgBoxErr(sError)
                 ' A rejected code clears both the field and its label, so no stale description
                 ' stays shown.
                 edPostRuolo.Text = ""
                 lbPostRuolo.Text = ""
             Else
-                lbPostRuolo.Text = sRuoloVal
+                lbPostRuolo.Text = strDesruolo
             End If
         Catch ex As System.Exception
             Dim sMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

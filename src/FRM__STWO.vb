@@ -71,26 +71,26 @@ Partial Public Class FRM__STWO
                             End If
                             Dim strSaltati As String = ""
                             For r = 0 To oCleStwo.dttPubblica.Rows.Count - 1
-                                Dim opC As New CLE__CLDP
-                                opC.strPar1 = NTSCStr(oCleStwo.dttPubblica.Rows(r)("file"))
+                                Dim oParPost As New CLE__CLDP
+                                oParPost.strPar1 = NTSCStr(oCleStwo.dttPubblica.Rows(r)("file"))
                                 ' SelectedRtf returns only the selection, so the whole post text
                                 ' is selected first.
                                 edTestoPost.SelectAll()
-                                opC.strPar3 = edTestoPost.SelectedRtf
-                                opC.ctlPar1 = oCleStwo.dttPubblica.Rows(r)
-                                opC.bPar1 = Not ckModificaPost.Checked
+                                oParPost.strPar3 = edTestoPost.SelectedRtf
+                                oParPost.ctlPar1 = oCleStwo.dttPubblica.Rows(r)
+                                oParPost.bPar1 = Not ckModificaPost.Checked
                                 ' The role filter is passed only when this box is checked.
                                 ' Otherwise strPar4 and bPar2 keep their defaults.
                                 If ckPostSoloRuolo.Checked = True Then
-                                    opC.strPar4 = edPostRuolo.Text
-                                    opC.bPar2 = ckAltriRuoli.Checked
+                                    oParPost.strPar4 = edPostRuolo.Text
+                                    oParPost.bPar2 = ckAltriRuoli.Checked
                                 End If
                                 oMenu.RunChild("SytaVan", "FRMXXNEWP", "", _
-                                    DittaCorrente, "", "BNXXSOCI", opC, "", True, True)
+                                    DittaCorrente, "", "BNXXSOCI", oParPost, "", True, True)
 
                                 ' bPar5 is read back after the child window returns. When it is
                                 ' True, the account is added to strSaltati.
-                                If opC.bPar5 = True Then
+                                If oParPost.bPar5 = True Then
                                     strSaltati &= oApp.Tr(Me, 129876950888582107, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(r)("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & Chr(13) & Chr(10))
                                 End If
                             Next

@@ -97,7 +97,7 @@ Partial Public Class FRM__STWO_F
         oMenu = Menu
         oApp = oMenu.App
         oCallParams = Param
-        Dim oTmp As Object
+        Dim oEnt As Object
         Dim strErr As String
         If Ditta <> "" Then
             DittaCorrente = Ditta
@@ -110,12 +110,12 @@ Partial Public Class FRM__STWO_F
         Me.MinimumSize = Me.Size
 
         strErr = ""
-        oTmp = Nothing
-        If CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STWO", "BE__STWO", oTmp, strErr, False, "", "") = False Then
+        oEnt = Nothing
+        If CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STWO", "BE__STWO", oEnt, strErr, False, "", "") = False Then
             oApp.MsgBoxErr(oApp.Tr(Me, 128963551691027286, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strErr & "|"))
             Return False
         End If
-        oCleStwo = CType(oTmp, CLE__STWO)
+        oCleStwo = CType(oEnt, CLE__STWO)
         bRemoting = Menu.Remoting("BN__STWO", strRemoteServer, strRemotePort)
         AddHandler oCleStwo.RemoteEvent, AddressOf GestisciEventiEntity
         If oCleStwo.Init(oApp, NTSScript, bRemoting, strRemoteServer, strRemotePort) = False Then Return False
@@ -447,19 +447,19 @@ Partial Public Class FRM__STWO_F
 
     Public Overridable Sub edTipmodelp_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edTipmodel.Validated
         Dim strErr As String
-        Dim strTmp As String = ""
+        Dim strDesc As String = ""
         strErr = ""
         Try
             ' Returns if validation arrives before Init has created the entity.
             If oCleStwo Is Nothing Then Return
 
             ' A rejected type is reset to 0 and its description cleared.
-            If Not oCleStwo.edTipmodel_Validated(CLN__STD.NTSCInt(edTipmodel.Text), strTmp, strErr) Then
+            If Not oCleStwo.edTipmodel_Validated(CLN__STD.NTSCInt(edTipmodel.Text), strDesc, strErr) Then
                 oApp.MsgBoxErr(strErr)
                 edTipmodel.Text = "0"
                 lbTipmodel.Text = ""
             Else
-                lbTipmodel.Text = strTmp
+                lbTipmodel.Text = strDesc
             End If
         Catch ex As Exception
             Dim strErrGest As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
