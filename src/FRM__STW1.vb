@@ -350,9 +350,7 @@ Partial Public Class FRM__STW1
             c = NTSFindControlFocused(Me)
             If c.Name = edModello.Name Then
                 '---- file di modello
-                Dim strPath As String
-                strPath = oCleStwo.GetPathModello(edModello.Text)
-                OpenFileDialog1.InitialDirectory = strPath
+                OpenFileDialog1.InitialDirectory = oCleStwo.GetPathModello(edModello.Text)
                 OpenFileDialog1.FileName = edModello.Text
                 OpenFileDialog1.DefaultExt = "*.dot"
                 OpenFileDialog1.Filter = "Modelli di Word 97-2003 (*.dot)|*.dot|Modelli di Word (*.dotx)|*.dotx|Modelli openoffice (*.ott)|*.ott|Tutti i file (*.*)|*.*"
@@ -765,9 +763,8 @@ Partial Public Class FRM__STW1
             fdSelectFont.Font = edTestoPost.SelectionFont
             fdSelectFont.ShowApply = True
             'Visualizzo la modal form
-            Dim dsResult As DialogResult = fdSelectFont.ShowDialog()
             'Se scelto un font ed eseguito l'ok
-            If dsResult = Windows.Forms.DialogResult.OK Then
+            If fdSelectFont.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 edTestoPost.SelectionFont = fdSelectFont.Font
             End If
         Catch ex As Exception
@@ -779,9 +776,8 @@ Partial Public Class FRM__STW1
         Try
             cdSelectColor.Color = edTestoPost.SelectionColor
             'Visualizzo la modal form
-            Dim dsResult As DialogResult = cdSelectColor.ShowDialog()
             'Se scelto un colore ed eseguito l'ok
-            If dsResult = Windows.Forms.DialogResult.OK Then
+            If cdSelectColor.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 edTestoPost.SelectionColor = cdSelectColor.Color
             End If
             edTestoPost.Focus()

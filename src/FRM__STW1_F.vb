@@ -96,7 +96,7 @@ Partial Public Class FRM__STW1_F
         Catch Ex As Exception
             ' Errors are logged and shown, not rethrown, so one failing token stops the remaining
             ' tokens in the list.
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #Region " Init dell'oggetto qui creato "
@@ -137,9 +137,7 @@ Partial Public Class FRM__STW1_F
         '-------------------------------------------- Connette gli eventi lanciati dalla Entity alla gestione locale
         AddHandler oCleStwo.RemoteEvent, AddressOf Me.GestisciEventiEntity
         '-------------------------------------------- Init oggetto Entity
-        Dim bEntityOk As Boolean
-        bEntityOk = oCleStwo.Init(oApp, NTSScript, bRemoting, strRemoteServer, strRemotePort)
-        If Not bEntityOk Then Return False
+        If Not oCleStwo.Init(oApp, NTSScript, bRemoting, strRemoteServer, strRemotePort) Then Return False
         Return True
 
     End Function
@@ -198,7 +196,7 @@ Partial Public Class FRM__STW1_F
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
@@ -279,7 +277,7 @@ Partial Public Class FRM__STW1_F
                 ckSaltopagina.Text = "Salto pagina ad ogni cambio di Sottogruppo"
             End If
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -333,7 +331,7 @@ Partial Public Class FRM__STW1_F
 
 
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRM__STW1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -431,7 +429,7 @@ Partial Public Class FRM__STW1_F
             End If
 
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -446,7 +444,7 @@ Partial Public Class FRM__STW1_F
                 e.Handled = True
             End If
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -457,7 +455,7 @@ Partial Public Class FRM__STW1_F
             ' oCleStwo exists.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -482,7 +480,7 @@ Partial Public Class FRM__STW1_F
             End If
 
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -490,49 +488,49 @@ Partial Public Class FRM__STW1_F
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckSend_CheckedChanged(sender As Object, e As System.EventArgs) Handles ckSend.CheckedChanged
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckRaggruppa_CheckedChanged(sender As Object, e As System.EventArgs) Handles ckRaggruppa.CheckedChanged
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub opFamiglia_CheckedChanged(sender As Object, e As System.EventArgs) Handles opFamiglia.CheckedChanged
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub opFornitore_CheckedChanged(sender As Object, e As System.EventArgs) Handles opFornitore.CheckedChanged
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub opMarca_CheckedChanged(sender As Object, e As System.EventArgs)
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub opSottogruppo_CheckedChanged(sender As Object, e As System.EventArgs) Handles opSottogruppo.CheckedChanged
         Try
             SetStato()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -542,7 +540,7 @@ Partial Public Class FRM__STW1_F
         Try
             Me.Close()
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdProcedi_Click(sender As Object, e As System.EventArgs) Handles cmdProcedi.Click
@@ -586,15 +584,12 @@ Partial Public Class FRM__STW1_F
             End If
             ' PEC is reset to False on every run, before generation.
             oCleStwo.bUsaPec = False
-            ' The result is the negation of GeneraFileBnmglsar, so True means generation did not
-            ' succeed; the method then exits without the completion message and without showing
-            ' strError.
-            Dim result As Boolean = Not oCleStwo.GeneraFileBnmglsar(edModello.Text.Trim, edFileout.Text.Trim, ckModifWordAfter.Checked, _
+            ' When GeneraFileBnmglsar fails, the method exits without the completion message and
+            ' without showing strError.
+            If Not oCleStwo.GeneraFileBnmglsar(edModello.Text.Trim, edFileout.Text.Trim, ckModifWordAfter.Checked, _
                         edDtelab.Text, ckSend.Checked, cbSendTipo.SelectedValue, _
                         edOggettoInvio.Text, ckRicConferm.Checked, iOrdinam, _
-                        ckRaggruppa.Checked, iRaggruppa, ckSaltopagina.Checked, NTSCInt(edConto.Text), strError, ckConsentiMod.Checked, ckConvPdf.Checked)
-
-            If result Then
+                        ckRaggruppa.Checked, iRaggruppa, ckSaltopagina.Checked, NTSCInt(edConto.Text), strError, ckConsentiMod.Checked, ckConvPdf.Checked) Then
                 Exit Sub
             End If
 
@@ -611,7 +606,7 @@ Partial Public Class FRM__STW1_F
                 End If
             End If
         Catch Ex As Exception
-            Dim c_e As String = CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region

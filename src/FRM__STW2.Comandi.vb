@@ -7,7 +7,7 @@ Partial Public Class FRM__STW2
         Try
             Me.Close()
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -89,7 +89,7 @@ Partial Public Class FRM__STW2
             End If
 
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Partial Public Class FRM__STW2
                 ckPec.Enabled = False
             End If
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -117,7 +117,7 @@ Partial Public Class FRM__STW2
                 edTestoPost.SelectionFont = fdSelectFont.Font
             End If
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -131,7 +131,7 @@ Partial Public Class FRM__STW2
             ' still be edited.
             edTestoPost.Focus()
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -142,7 +142,7 @@ Partial Public Class FRM__STW2
             ckAltriRuoli.Enabled = ckPostSoloRuolo.Checked
             edPostRuolo.Enabled = ckPostSoloRuolo.Checked
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -155,7 +155,7 @@ Partial Public Class FRM__STW2
             edTestoPost.Enabled = ckPubblicaPost.Checked
             ckModificaPost.Enabled = ckPubblicaPost.Checked
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class FRM__STW2
                 lbPostRuolo.Text = szDes
             End If
         Catch ex As Exception
-            Dim msgErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

@@ -14,7 +14,6 @@ Partial Public Class FRM__STW2
   ''' </summary>
   Public Overridable Sub Zoom()
     Dim ctrl As Control = Nothing
-    Dim nomeprg As New CLE__PATB
 
     Try
 
@@ -84,8 +83,7 @@ Partial Public Class FRM__STW2
       ctrl.Focus()
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
     End Try
   End Sub
@@ -97,15 +95,12 @@ Partial Public Class FRM__STW2
   Public Overridable Sub AbilitaFunzioniInvioDocumentoSingolo()
 
     Dim tblBncrstam As New DataTable
-    Dim tipoQuery As String
 
     Try
 
       ' The table is filled only for BNCRSTAM; for any other parent it stays empty, with zero
       ' rows.
-      tipoQuery = oCleStwo.PrgParent
-
-      If tipoQuery = "BNCRSTAM" Then
+      If oCleStwo.PrgParent = "BNCRSTAM" Then
         tblBncrstam = oCleStwo.RitornaDatiDaElaborare_Bncrstam(False, ckRuoloDest.Checked, ckDestconruolo.Checked,
                                                                 edCodruolo.Text)
       End If
@@ -120,8 +115,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -288,8 +282,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
     End Try
 
@@ -309,8 +302,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -323,8 +315,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -339,8 +330,7 @@ Partial Public Class FRM__STW2
 
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -366,8 +356,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -379,8 +368,7 @@ Partial Public Class FRM__STW2
       SetStato()
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -403,14 +391,11 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
   Public Overridable Sub edOp_Opinc_Validated(sender As System.Object, e As System.EventArgs) Handles edOp_Opinc.Validated
-    Dim szDes As String = ""
-    Dim szMsg As String = ""
 
     Try
       If oCleStwo Is Nothing Then
@@ -429,8 +414,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -454,8 +438,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -478,8 +461,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -502,8 +484,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -526,14 +507,11 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
   Public Overridable Sub edCa_Opincpr_Validated(sender As System.Object, e As System.EventArgs) Handles edCa_Opincpr.Validated
-    Dim szDes As String = ""
-    Dim szMsg As String = ""
 
     Try
       If oCleStwo Is Nothing Then
@@ -551,8 +529,7 @@ Partial Public Class FRM__STW2
       End If
 
     Catch ex As Exception
-      Dim szMsg2 As String
-      szMsg2 = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -561,8 +538,7 @@ Partial Public Class FRM__STW2
       SetStato()
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -571,8 +547,7 @@ Partial Public Class FRM__STW2
       SetStato()
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -581,8 +556,7 @@ Partial Public Class FRM__STW2
       SetStato()
 
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -590,8 +564,7 @@ Partial Public Class FRM__STW2
     Try
       SetStato()
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -599,8 +572,7 @@ Partial Public Class FRM__STW2
     Try
       SetStato()
     Catch ex As Exception
-      Dim szMsg As String
-      szMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 

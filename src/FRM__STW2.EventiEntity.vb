@@ -77,9 +77,8 @@ Partial Public Class FRM__STW2
         End Select
       Next
     Catch ex As Exception
-      Dim strInfo As String
       ' Errors are logged and shown, not rethrown; tokens after the failing one are skipped.
-      strInfo = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub

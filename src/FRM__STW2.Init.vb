@@ -225,8 +225,6 @@ Partial Public Class FRM__STW2
     ''' </summary>
     Public Overridable Sub SetStato()
 
-        Dim TIPOCONF As String = ""
-        Dim NOMEMOD As String = ""
 
         Try
 

@@ -51,9 +51,8 @@ Partial Public Class FRM__STW2_F
             Next
 
         Catch ex As Exception
-            Dim strMsg As String
 
-            strMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -149,7 +148,6 @@ Partial Public Class FRM__STW2_F
     End Function
 
     Public Overridable Sub InitControls()
-        Dim strError As String
         Dim dt As DataTable, dtb As DataTable
         ' Paired with the call at the end of this method, which runs even when the Try fails.
         InitControlsBeginEndInit(Me, False)
@@ -208,7 +206,7 @@ Partial Public Class FRM__STW2_F
 
             Me.NTSScriptExec("InitControls", Me)
         Catch ex As Exception
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
 
         InitControlsBeginEndInit(Me, True)
@@ -216,8 +214,6 @@ Partial Public Class FRM__STW2_F
     End Sub
 
     Public Overridable Sub SetStato()
-        Dim strModello As String = ""
-        Dim strRuolo As String = ""
 
         Try
 
@@ -291,16 +287,13 @@ Partial Public Class FRM__STW2_F
             End If
 
         Catch ex As Exception
-            Dim strMsg As String
 
-            strMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
     Public Overridable Sub Zoom()
         Dim ctl As Control = Nothing
-        Dim oCleFileFind As New CLE__PATB
-        Dim strMsg As String
 
         Try
             ctl = NTSFindControlFocused(Me)
@@ -340,13 +333,12 @@ Partial Public Class FRM__STW2_F
             ctl.Focus()
         Catch ex As Exception
 
-            strMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
 
         End Try
     End Sub
 
     Public Overridable Sub FRM__STW2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strMsg As String
 
         Try
             ' The caller must supply, in this order, the parameters, a valid company code, the
@@ -469,7 +461,7 @@ Partial Public Class FRM__STW2_F
             End If
 
         Catch ex As Exception
-            strMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -481,8 +473,7 @@ Partial Public Class FRM__STW2_F
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     Public Overridable Sub FRM__STW2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -491,8 +482,7 @@ Partial Public Class FRM__STW2_F
             ' it back with the same key.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -500,8 +490,7 @@ Partial Public Class FRM__STW2_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -509,8 +498,7 @@ Partial Public Class FRM__STW2_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -518,8 +506,7 @@ Partial Public Class FRM__STW2_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -527,8 +514,7 @@ Partial Public Class FRM__STW2_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -536,16 +522,14 @@ Partial Public Class FRM__STW2_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     Public Overridable Sub ckGeneraCract_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -553,8 +537,7 @@ Partial Public Class FRM__STW2_F
         Try
             Me.Close()
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -649,8 +632,7 @@ Partial Public Class FRM__STW2_F
             End If
 
         Catch ex As Exception
-            Dim strError As String
-            strError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 End Class

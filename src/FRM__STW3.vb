@@ -118,7 +118,7 @@ Partial Public Class FRM__STW3
             Next
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     ''' <summary>
@@ -237,15 +237,13 @@ Partial Public Class FRM__STW3
 
             NTSScriptExec("InitControls", Me, Nothing)
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
     Public Overridable Sub SetStato()
         Dim dttWord As New DataTable()
         Try
-            Dim id As Int32
-
             ' When bSaltaNomeFile is set, only the send-option block below runs.
             If Not bSaltaNomeFile Then
                 ' BNPABOLL handles only the single-file case here. For any other file type
@@ -263,8 +261,7 @@ Partial Public Class FRM__STW3
                                 ' current date as yyyyMMdd, the database name, number, series and
                                 ' the account padded to nine digits.
                                 If CBool(oMenu.GetSettingBus("BSPABOLL", "OPZIONI", ".", "NomeDocWordNumero", "0", " ", "0")) Then
-                                    id = NTSCInt(dttWord.Rows(0).Item("tm_numdoc"))
-                                    Me.oCleStwo.strNomeFile = Me.oCleStwo.strNomeFile & id.ToString("000000000") & NTSCStr(dttWord.Rows(0).Item("tm_serie")).Trim
+                                    Me.oCleStwo.strNomeFile = Me.oCleStwo.strNomeFile & NTSCInt(dttWord.Rows(0).Item("tm_numdoc")).ToString("000000000") & NTSCStr(dttWord.Rows(0).Item("tm_serie")).Trim
                                 Else
                                     Me.oCleStwo.strNomeFile = Me.oCleStwo.strNomeFile & System.DateTime.Now.Year.ToString & System.DateTime.Now.Month.ToString("00") & System.DateTime.Now.Day.ToString("00") & oApp.Db.Nome & NTSCInt(dttWord.Rows(0).Item("tm_numdoc")).ToString & NTSCStr(dttWord.Rows(0).Item("tm_serie")) & NTSCInt(dttWord.Rows(0).Item("tm_conto")).ToString("000000000")
                                 End If
@@ -439,12 +436,11 @@ Partial Public Class FRM__STW3
                 edInviaA.Enabled = False
             End If
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub Zoom()
         Dim wFocused As Control = Nothing
-        Dim patSav As CLE__PATB = New CLE__PATB
 
         Try
             wFocused = Me.NTSFindControlFocused(Me)
@@ -483,7 +479,7 @@ Partial Public Class FRM__STW3
             End If
             wFocused.Focus()
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub AbilitaFunzioniInvioDocumentoSingolo()
@@ -516,7 +512,7 @@ Partial Public Class FRM__STW3
             End If
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRM__STW3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -700,7 +696,7 @@ Partial Public Class FRM__STW3
             End If
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRM__STW3_ActivatedFirst(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ActivatedFirst
@@ -718,7 +714,7 @@ Partial Public Class FRM__STW3
 
             End If
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRM__STW3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -729,7 +725,7 @@ Partial Public Class FRM__STW3
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRM__STW3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -745,21 +741,21 @@ Partial Public Class FRM__STW3
             End If
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cbTipofile_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTipofile.SelectedValueChanged
         Try
             Me.SetStato()
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub edModello_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edModello.Validated
         Try
             Me.SetStato()
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckSend_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckSend.CheckedChanged
@@ -773,7 +769,7 @@ Partial Public Class FRM__STW3
             Me.SetStato()
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' Reset in Finally so every later SetStato call rebuilds the file name again, even if
             ' this one failed.
@@ -785,7 +781,7 @@ Partial Public Class FRM__STW3
             Me.oCallParams.bPar5 = False
             Me.Close()
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdProcedi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcedi.Click
@@ -850,7 +846,7 @@ Partial Public Class FRM__STW3
 
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' Restores the cursor also when an exception is thrown.
             Me.Cursor = Cursors.Default
@@ -866,7 +862,7 @@ Partial Public Class FRM__STW3
             End If
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckOrgaOrd_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckDaReferente.CheckedChanged
@@ -875,7 +871,7 @@ Partial Public Class FRM__STW3
             Me.oCleStwo.bDaReferente = Me.ckDaReferente.Checked
 
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFont.Click
@@ -888,7 +884,7 @@ Partial Public Class FRM__STW3
 
             End If
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdColore_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdColore.Click
@@ -900,7 +896,7 @@ Partial Public Class FRM__STW3
 
             edTestoPost.Focus()
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckPostSoloRuolo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckPostSoloRuolo.CheckedChanged
@@ -910,7 +906,7 @@ Partial Public Class FRM__STW3
             Me.ckAltriRuoli.Enabled = Me.ckPostSoloRuolo.Checked
             Me.edPostRuolo.Enabled = Me.ckPostSoloRuolo.Checked
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub ckPubblicaPost_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckPubblicaPost.CheckedChanged
@@ -921,7 +917,7 @@ Partial Public Class FRM__STW3
             Me.edTestoPost.Enabled = Me.ckPubblicaPost.Checked
             Me.ckModificaPost.Enabled = Me.ckPubblicaPost.Checked
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub edPostRuolo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edPostRuolo.Validated
@@ -943,7 +939,7 @@ Partial Public Class FRM__STW3
                 End If
             End If
         Catch ex As Exception
-            Dim strNomeErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 End Class

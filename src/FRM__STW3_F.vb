@@ -49,7 +49,6 @@ Partial Class FRM__STW3_F
   Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
     Dim indice As Integer
     Dim strTipoEvento As String
-    Dim Msg As String
     Dim vRighe() As String
 
     ' Only events raised for this form are handled. Others are ignored before the base handler
@@ -88,7 +87,7 @@ Partial Class FRM__STW3_F
     Next
 
     Catch ex As Exception
-      Msg = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -190,7 +189,7 @@ Partial Class FRM__STW3_F
         NTSScriptExec("InitControls", Me, Nothing)
 
     Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
         Me.InitControlsBeginEndInit(Me, True)
     End Sub
@@ -400,7 +399,7 @@ Partial Class FRM__STW3_F
 
             End If
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -411,7 +410,6 @@ Partial Class FRM__STW3_F
     ''' </summary>
     Public Overridable Sub Zoom()
         Dim o As Control = Nothing
-        Dim oFiltro As New CLE__PATB
 
         Try
             o = NTSFindControlFocused(Me)
@@ -451,7 +449,7 @@ Partial Class FRM__STW3_F
             ' Focus returns to the control that opened the zoom.
             o.Focus()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -603,7 +601,7 @@ Partial Class FRM__STW3_F
       End If
 
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -615,7 +613,7 @@ Partial Class FRM__STW3_F
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -626,7 +624,7 @@ Partial Class FRM__STW3_F
             ' The template is remembered on every close, including Annulla.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
   End Sub
 
@@ -634,7 +632,7 @@ Partial Class FRM__STW3_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -642,7 +640,7 @@ Partial Class FRM__STW3_F
         Try
             Call SetStato()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -656,7 +654,7 @@ Partial Class FRM__STW3_F
             End If
             Call SetStato()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             bSaltaNomeFile = False
         End Try
@@ -668,7 +666,7 @@ Partial Class FRM__STW3_F
             oCallParams.bPar5 = False
             Me.Close()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdProcedi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdProcedi.Click
@@ -725,7 +723,7 @@ Partial Class FRM__STW3_F
 
             Me.Close()
         Catch ex As Exception
-            Dim Msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try

@@ -19,7 +19,6 @@ Partial Public Class FRM__STW4
 
         Dim iNumRif As Integer
         Dim iAnnoRif As Integer
-        Dim sErrore As String = ""
         Dim sSerieRif As String
         Dim sTipoprev As String = ""
 

@@ -129,7 +129,7 @@ Partial Public Class FRM__STW4
 
         Catch ex As Exception
             ' Errors are logged and not rethrown, and any events left in the string are skipped.
-            Dim NomeFileLog As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub

@@ -153,11 +153,6 @@ Partial Public Class FRM__STW4
     ''' </summary>
     Public Overridable Sub SetStato()
 
-        Dim oTable As DataTable
-
-
-        oTable = New DataTable
-
         Try
 
 
@@ -208,7 +203,6 @@ Partial Public Class FRM__STW4
     Public Overridable Sub Zoom()
         Dim oControl As Control = Nothing
 
-        Dim oPathB As New CLE__PATB
 
         Try
 

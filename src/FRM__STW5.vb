@@ -173,7 +173,7 @@ Partial Public Class FRM__STW5
             edSerie1.NTSSetParam(oMenu, oApp.Tr(Me, 129979700745392329, "Serie"), 10, False)
             NTSScriptExec("InitControls", Me, Nothing)
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
@@ -248,7 +248,7 @@ Partial Public Class FRM__STW5
                 Me.ckStampa.Visible = False
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -260,7 +260,7 @@ Partial Public Class FRM__STW5
                 e.Handled = True
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -273,7 +273,7 @@ Partial Public Class FRM__STW5
                 e.Cancel = True
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -309,13 +309,12 @@ Partial Public Class FRM__STW5
 
             lbStatus.Text = ""
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub Zoom()
         Dim oControl As Control = Nothing
-        Dim oPath As New CLE__PATB
         Try
             oControl = NTSFindControlFocused(Me)
             ' Zoom works on the focused control: the model field opens a file picker, the output
@@ -356,7 +355,7 @@ Partial Public Class FRM__STW5
             ' Focus goes back to the control that opened the zoom.
             oControl.Focus()
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -364,7 +363,7 @@ Partial Public Class FRM__STW5
         Try
             SetStato()
         Catch ex As Exception
-            Dim errmsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -372,12 +371,11 @@ Partial Public Class FRM__STW5
         Try
             SetStato()
         Catch ex As Exception
-            Dim errmsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub SetStato()
-        Dim dtTemp As New DataTable
         Try
             ' When bSaltaNomeFile is set, the output path and name already in edFileout are kept
             ' as they are.
@@ -412,7 +410,7 @@ Partial Public Class FRM__STW5
                 End If
             End If
         Catch ex As Exception
-            Dim errmsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -422,7 +420,7 @@ Partial Public Class FRM__STW5
             Else
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -443,7 +441,7 @@ Partial Public Class FRM__STW5
                 Me.edNumero.Text = "1"
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -464,7 +462,7 @@ Partial Public Class FRM__STW5
                 Me.edNumero1.Text = NTSCStr(oCleStwo.GetNumProt(Me.edSerie1.Text, NTSCInt(Me.edAnno1.Text)))
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -475,7 +473,7 @@ Partial Public Class FRM__STW5
                 edSerie.Text = " "
             End If
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -490,7 +488,7 @@ Partial Public Class FRM__STW5
             ' is applied.
             edNumero1.Text = NTSCStr(oCleStwo.GetNumProt(edSerie1.Text, NTSCInt(edAnno1.Text)))
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -500,7 +498,7 @@ Partial Public Class FRM__STW5
             ' Changing the year also re-reads the next number for the current series.
             edNumero1.Text = NTSCStr(oCleStwo.GetNumProt(edSerie1.Text, NTSCInt(edAnno1.Text)))
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -634,7 +632,7 @@ Partial Public Class FRM__STW5
                     Me.Close()
                 End If
             Catch Ex As Exception
-                Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+                GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             End Try
         Finally
             ' Runs on every exit path, including the early Exit Sub and handled exceptions, so the
@@ -651,7 +649,7 @@ Partial Public Class FRM__STW5
             bControlBox = False
             Me.Close()
         Catch Ex As Exception
-            Dim errmsg As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

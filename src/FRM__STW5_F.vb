@@ -127,7 +127,7 @@ Partial Public Class FRM__STW5_F
       NTSScriptExec("InitControls", Me, Nothing)
 
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
     InitControlsBeginEndInit(Me, True)
   End Sub
@@ -194,7 +194,7 @@ Partial Public Class FRM__STW5_F
       End If
 
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
   Public Overridable Sub FRM__STW5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -205,7 +205,7 @@ Partial Public Class FRM__STW5_F
         e.Handled = True
       End If
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
   Public Overridable Sub FRM__STW5_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -215,7 +215,7 @@ Partial Public Class FRM__STW5_F
       ' work because they run before bControlBox is set.
       If bControlBox Then e.Cancel = True
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -236,12 +236,11 @@ Partial Public Class FRM__STW5_F
       lbStatus.Text = ""
 
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
   Public Overridable Sub Zoom()
     Dim ctlCurr As Control = Nothing
-    Dim oGesTab As New CLE__PATB
     Try
 
       ctlCurr = NTSFindControlFocused(Me)
@@ -280,7 +279,7 @@ Partial Public Class FRM__STW5_F
       ' Focus goes back to the control that was active before any dialog opened.
       ctlCurr.Focus()
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 #End Region
@@ -290,18 +289,17 @@ Partial Public Class FRM__STW5_F
     Try
       SetStato()
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
   Public Overridable Sub edModello_ValidatedAndChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edModello.ValidatedAndChanged
     Try
       SetStato()
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
   Public Overridable Sub SetStato()
-    Dim Tabellino As DataTable = New DataTable
     Try
       ' When bSaltaNomeFile is True, template or file-type changes leave the file name, path and
       ' checkbox exactly as they are.
@@ -333,7 +331,7 @@ Partial Public Class FRM__STW5_F
         End If
       End If
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -391,7 +389,7 @@ Partial Public Class FRM__STW5_F
       Me.Close()
 
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       ' The cursor is restored here too, so an exception inside the generation does not leave the
       ' wait cursor on.
@@ -404,7 +402,7 @@ Partial Public Class FRM__STW5_F
       bControlBox = False
       Me.Close()
     Catch ex As Exception
-      Dim strGestError = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 #End Region

@@ -57,7 +57,6 @@ Public Class FRM__STW6
         Dim strRetValue As String
         Dim i As Integer = 0
         Dim ofrmMsad As FRM__MSAD
-        Dim oCallParamsFrmMsad As CLE__CLDP
         If (IsMyThrowRemoteEvent() = False) Then Exit Sub
         Call MyBase.GestisciEventiEntity(sender, e)
         Try
@@ -69,8 +68,6 @@ Public Class FRM__STW6
                 Select Case TabTipoEvento(i).PadRight(10).Substring(0, 10)
                     Case "MAILLIST_:"
                         If ckSegnala.Checked = True Then
-                            strRetValue = "S"
-                            oCallParamsFrmMsad = Nothing
                             ofrmMsad = CType(NTSNewFormModal("FRM__MSAD"), FRM__MSAD)
                             ofrmMsad.Init(oMenu, Nothing, DittaCorrente)
                             ofrmMsad.edMess.Text = TabTipoEvento(i).Substring(10)

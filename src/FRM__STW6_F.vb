@@ -66,7 +66,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 				If Messaggio = "MAILLIST_:" Then e.RetValue = "S"
 			Next I
 		Catch Errore As Exception
-			Dim Script As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 			Exit Sub
 		Finally
 		End Try
@@ -122,7 +122,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 			' The script hook runs after the standard control setup.
 			Call NTSScriptExec("InitControls", Me, Nothing)
 		Catch Errore As Exception
-			Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 		Call InitControlsBeginEndInit(Me, True)
 	End Sub
@@ -203,7 +203,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 			End If
 
 		Catch Errore As Exception
-			Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 
@@ -215,7 +215,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 				e.Cancel = True
 			End If
 		Catch Errore As Exception
-			Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 
 	End Sub
@@ -227,7 +227,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 			edDataelab.Text = Date.Now.ToShortDateString
 			lbStatus.Text = ""
 		Catch Errore As Exception
-			Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 
@@ -286,7 +286,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 				bControlBox = False
 				Me.Close()
 			Catch Errore As Exception
-				Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+				CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 			End Try
 		Finally
 			Cursor = Cursors.Default
@@ -301,7 +301,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 			bControlBox = False
 			Me.Close()
 		Catch Errore As Exception
-			Dim Scr As String = CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 

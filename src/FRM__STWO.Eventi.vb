@@ -129,7 +129,7 @@ Partial Public Class FRM__STWO
 
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -148,7 +148,7 @@ Partial Public Class FRM__STWO
                 Me.Height = Me.MinimumSize.Height
             End If
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -161,7 +161,7 @@ Partial Public Class FRM__STWO
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -174,7 +174,7 @@ Partial Public Class FRM__STWO
             ' hidden keeps the earlier stored choice.
             If ckPec.Visible Then oMenu.SaveSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "ckPec", NTSCStr(IIf(ckPec.Checked, "-1", "0")), " ", "NS.", "...", "...")
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -193,7 +193,7 @@ Partial Public Class FRM__STWO
             End If
             lbTipmodel.Text = strDesc
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -212,7 +212,7 @@ Partial Public Class FRM__STWO
             SetStato()
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -222,7 +222,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -232,7 +232,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -242,7 +242,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -252,7 +252,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -262,7 +262,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -272,7 +272,7 @@ Partial Public Class FRM__STWO
         Try
             SetStato()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -283,7 +283,7 @@ Partial Public Class FRM__STWO
         Try
             Me.Close()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -351,7 +351,7 @@ Partial Public Class FRM__STWO
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -369,7 +369,7 @@ Partial Public Class FRM__STWO
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -390,7 +390,7 @@ Partial Public Class FRM__STWO
             End If
             lbDesruolo.Text = strDesc
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -405,7 +405,7 @@ Partial Public Class FRM__STWO
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub cmdColore_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdColore.Click
@@ -416,7 +416,7 @@ Partial Public Class FRM__STWO
             End If
             edTestoPost.Focus()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -429,7 +429,7 @@ Partial Public Class FRM__STWO
             ckAltriRuoli.Enabled = ckPostSoloRuolo.Checked
             edPostRuolo.Enabled = ckPostSoloRuolo.Checked
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub

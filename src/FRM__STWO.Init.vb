@@ -133,7 +133,7 @@ Partial Public Class FRM__STWO
     Catch ex As Exception
       ' Errors are logged and shown but not rethrown, so InitControls returns normally with partly
       ' set controls.
-      Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
 
@@ -157,7 +157,7 @@ Partial Public Class FRM__STWO
         edInviaA.Enabled = False
       End If
     Catch ex As Exception
-      Dim msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -198,7 +198,7 @@ Partial Public Class FRM__STWO
         ckSend.Enabled = False
       End If
     Catch ex As Exception
-      Dim msg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -293,7 +293,7 @@ Partial Public Class FRM__STWO
       End If
 
     Catch ex As Exception
-      Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -337,7 +337,7 @@ Partial Public Class FRM__STWO
       ' Focus returns to the control that started the zoom.
       oControl.Focus()
     Catch ex As Exception
-      Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 

@@ -12,7 +12,7 @@ Partial Class FRM__STWO
             edTestoPost.Enabled = ckPubblicaPost.Checked
             ckModificaPost.Enabled = ckPubblicaPost.Checked
         Catch ex As System.Exception
-            Dim sMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -35,7 +35,7 @@ Partial Class FRM__STWO
                 lbPostRuolo.Text = strDesruolo
             End If
         Catch ex As System.Exception
-            Dim sMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub

@@ -100,8 +100,7 @@ Partial Public Class FRM__STWO
             Next
         Catch ex As Exception
             ' Errors go to GestError instead of propagating back to whoever raised the event.
-            Dim sTmp As String
-            sTmp = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

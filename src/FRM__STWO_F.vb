@@ -84,7 +84,7 @@ Partial Public Class FRM__STWO_F
             Next
 
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -185,7 +185,7 @@ Partial Public Class FRM__STWO_F
             ' Runs after every control is set up, so a script can override those settings.
             NTSScriptExec("InitControls", Me, Nothing)
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
@@ -229,7 +229,7 @@ Partial Public Class FRM__STWO_F
                 ckSend.Enabled = False
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class FRM__STWO_F
                 If cbTipofile.SelectedValue = "P" Then cbTipofile.SelectedValue = "M"
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -324,7 +324,7 @@ Partial Public Class FRM__STWO_F
             End If
             ctrlTmp.Focus()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -420,7 +420,7 @@ Partial Public Class FRM__STWO_F
                 ckModifWordAfter.Visible = False
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -432,7 +432,7 @@ Partial Public Class FRM__STWO_F
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class FRM__STWO_F
             ' Saved on every close, whether or not Procedi was used, even if the field is empty.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -462,7 +462,7 @@ Partial Public Class FRM__STWO_F
                 lbTipmodel.Text = strDesc
             End If
         Catch ex As Exception
-            Dim strErrGest As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -479,7 +479,7 @@ Partial Public Class FRM__STWO_F
             SetNomeFile()
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -487,7 +487,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -495,7 +495,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -503,7 +503,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -511,7 +511,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -519,7 +519,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -527,7 +527,7 @@ Partial Public Class FRM__STWO_F
         Try
             SetStato()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -535,7 +535,7 @@ Partial Public Class FRM__STWO_F
         Try
             Me.Close()
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -579,7 +579,7 @@ Partial Public Class FRM__STWO_F
                 End If
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 End Class
