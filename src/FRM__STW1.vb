@@ -108,7 +108,7 @@ Partial Public Class FRM__STW1
                                 oC.strPar3 = edTestoPost.SelectedRtf
                                 oC.ctlPar1 = oCleStwo.dttPubblica.Rows(nCont)
                                 ' True means the post is published without opening it for editing.
-                                oC.bPar1 = ckModificaPost.Checked = False
+                                oC.bPar1 = Not ckModificaPost.Checked
                                 ' The role filter is passed only when "Solo al ruolo" is checked.
                                 ' Otherwise strPar4 and bPar2 keep the defaults of a new
                                 ' CLE__CLDP.
@@ -239,8 +239,8 @@ Partial Public Class FRM__STW1
 
             ' Forcing the zoom button lets F5 open the file dialogs in Zoom for the template and
             ' the output file.
-            CType(edModello, NTSTextBox).NTSForzaVisZoom = True
-            CType(edFileout, NTSTextBox).NTSForzaVisZoom = True
+            edModello.NTSForzaVisZoom = True
+            edFileout.NTSForzaVisZoom = True
 
             ' The script hook runs after the standard setup and still inside the BeginEndInit
             ' bracket.
@@ -554,7 +554,7 @@ Partial Public Class FRM__STW1
         Try
             ' The template is saved on every close, including Annulla.
             oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
-            If ckPec.Visible Then oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", NTSCStr(IIf(ckPec.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
+            If ckPec.Visible Then oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", If(ckPec.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
@@ -664,15 +664,15 @@ Partial Public Class FRM__STW1
 
             ' These choices are saved before generation, so they are remembered even if generation
             ' fails.
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
 
             If fmPost.Visible Then
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", NTSCStr(IIf(ckPubblicaPost.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", NTSCStr(IIf(ckPostSoloRuolo.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", If(ckPubblicaPost.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", If(ckPostSoloRuolo.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
                 oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", edPostRuolo.Text, " ", "NS.", "...", "...") 'RECENT
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", NTSCStr(IIf(ckAltriRuoli.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", NTSCStr(IIf(ckModificaPost.Checked, "-1", "0")), " ", "NS.", "...", "...") 'RECENT
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", If(ckAltriRuoli.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", If(ckModificaPost.Checked, "-1", "0"), " ", "NS.", "...", "...") 'RECENT
             End If
 
             ' GetWordVersion is skipped for OpenOffice templates. The test is trimmed and

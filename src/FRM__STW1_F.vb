@@ -554,10 +554,10 @@ Partial Public Class FRM__STW1_F
             End If
             ' Both options are saved before generation, so they persist even when the run fails.
             oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", _
-                                         NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                                         If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
             oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", _
-                                         NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                                         If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
 #If Not Bis Then
             ' The Word version is probed only for non-.ott templates. The last four characters are

@@ -27,16 +27,16 @@ Partial Public Class FRM__STW2
             oCleStwo.strInviaA = edInviaA.Text
             ' These two options are stored per company and checkbox state is saved as "-1" or "0".
             ' The posting options below use SaveSettingBus, without the company argument.
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
             ' Posting options are saved only while their frame is shown. Otherwise the previously
             ' stored values are kept.
             If fmPost.Visible = True Then
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", NTSCStr(IIf(ckPubblicaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", NTSCStr(IIf(ckPostSoloRuolo.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", If(ckPubblicaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", If(ckPostSoloRuolo.Checked, "-1", "0"), " ", "NS.", "...", "...")
                 oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", edPostRuolo.Text, " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", NTSCStr(IIf(ckAltriRuoli.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", NTSCStr(IIf(ckModificaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", If(ckAltriRuoli.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", If(ckModificaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
             End If
             ' The extension test is trimmed and case-insensitive. For example "Lettera.OTT " skips
             ' GetWordVersion, while "Lettera.dotx" calls it.

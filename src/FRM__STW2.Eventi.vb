@@ -66,7 +66,7 @@ Partial Public Class FRM__STW2
             ' For type "U" the output is folder + file name + the template's extension, e.g.
             ' "C:\Doc\" & strNomeFile & ".dotx"; otherwise only the folder is kept.
             If cbTipofile.SelectedValue = "U" Then
-              edFileout.Text += oCleStwo.strNomeFile & CType(oCleStwo, CLE__WORD).RitornaExt(edModello.Text)
+              edFileout.Text += oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
             Else
               edFileout.Text = edFileout.Text
             End If
@@ -217,7 +217,7 @@ Partial Public Class FRM__STW2
       ckPubblicaPost.Checked = NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", "0", " ", "0"))
       'Post
       ckPostSoloRuolo.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", "0", ".", "0"))
-      edPostRuolo.Text = CStr(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", "", ".", ""))
+      edPostRuolo.Text = oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", "", ".", "")
       ckAltriRuoli.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", "0", ".", "0"))
       ckModificaPost.Checked = CBool(oMenu.GetSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", "0", ".", "0"))
       If bConsentiMod Then
@@ -325,7 +325,7 @@ Partial Public Class FRM__STW2
       oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
       ' Saved only when the box was made visible at load, i.e. a PEC user was resolved.
       If ckPec.Visible Then
-        oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", NTSCStr(IIf(ckPec.Checked, "-1", "0")), " ", "NS.", "...", "...")
+        oMenu.SaveSettingBusDitt(DittaCorrente, "BSMGLSAR", "RECENT", ".", "ckPec", If(ckPec.Checked, "-1", "0"), " ", "NS.", "...", "...")
       End If
 
 

@@ -246,7 +246,7 @@ Partial Public Class FRM__STW2_F
                 If (edFileout.Text.Trim = "" Or oCleStwo.GetNomeDaFile(edFileout.Text.Trim) <> oCleStwo.GetNomeDaFile(edModello.Text)) And (edModello.Text.Trim <> "") Then
                     oCleStwo.strPathFile = oCleStwo.GetPathDaGenerare(edModello.Text)
                     oCleStwo.strNomeFile = oCleStwo.GetNomeDaFile(edModello.Text)
-                    edFileout.Text = oCleStwo.strPathFile & oCleStwo.strNomeFile & oCleStwo.RitornaExt(CStr(edModello.Text))
+                    edFileout.Text = oCleStwo.strPathFile & oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
                 End If
 
                 GctlSetVisEnab(edFileout, False)
@@ -320,7 +320,7 @@ Partial Public Class FRM__STW2_F
                     End If
                     ' strNomeFile comes from the last SetStato run that had a model set.
                     If cbTipofile.SelectedValue = "U" Then
-                        edFileout.Text &= oCleStwo.strNomeFile & oCleStwo.RitornaExt(CStr(edModello.Text))
+                        edFileout.Text &= oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
                     Else
                         edFileout.Text = edFileout.Text
                     End If
@@ -375,8 +375,8 @@ Partial Public Class FRM__STW2_F
                 Exit Sub
             End If
 
-            oCleStwo.PrgParent = CType(oCallParams.strPar1, String)
-            oCleStwo.strQuery = CType(oCallParams.strPar2, String)
+            oCleStwo.PrgParent = oCallParams.strPar1
+            oCleStwo.strQuery = oCallParams.strPar2
             oCleStwo.LeggiPercorsi()
 
             Select Case oCleStwo.PrgParent
@@ -384,8 +384,8 @@ Partial Public Class FRM__STW2_F
                 Case "BN__LSEL"
 
                     oCleStwo.lElseCodorgaOperat = NTSCInt(oCallParams.strPar3)
-                    oCleStwo.strElseTipocl = CType(oCallParams.strPar4, String)
-                    oCleStwo.strCodLSel = CType(oCallParams.strPar5, String)
+                    oCleStwo.strElseTipocl = oCallParams.strPar4
+                    oCleStwo.strCodLSel = oCallParams.strPar5
 
 
                     oCleStwo.bGestAnaExtAnagra = oCallParams.bPar1
@@ -403,8 +403,8 @@ Partial Public Class FRM__STW2_F
                     ' strPar5 packs two subjects. Characters 1-255 are the operator subject and
                     ' characters 256 onward are the other one. A 300-character value splits into
                     ' 255 + 45, and each part is trimmed.
-                    oCleStwo.strOp_Oggetto = CType(Mid(CType(oCallParams.strPar5, String), 1, 255), String).Trim
-                    oCleStwo.strCa_Oggetto = CType(Mid(CType(oCallParams.strPar5, String), 256), String).Trim
+                    oCleStwo.strOp_Oggetto = Mid(oCallParams.strPar5, 1, 255).Trim
+                    oCleStwo.strCa_Oggetto = Mid(oCallParams.strPar5, 256).Trim
 
             End Select
 
@@ -558,8 +558,8 @@ Partial Public Class FRM__STW2_F
 
             ' These settings are saved before generation, so they persist even if generation
             ' fails.
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
 
             ' Only the last four characters are compared, case-insensitively. ".OTT" also skips

@@ -156,7 +156,7 @@ Partial Public Class FRM__STW3
         bRemoting = Menu.Remoting("BN__STW3", strRemoteServer, strRemotePort)
         ' The handler is attached before oCleStwo.Init, so events raised during Init reach the
         ' form too.
-        AddHandler DirectCast(oCleStwo, CLE__WORD).RemoteEvent, AddressOf GestisciEventiEntity
+        AddHandler oCleStwo.RemoteEvent, AddressOf GestisciEventiEntity
         If Not oCleStwo.Init(oApp, NTSScript, bRemoting, strRemoteServer, strRemotePort) Then
             Return False
         Else
@@ -252,7 +252,7 @@ Partial Public Class FRM__STW3
                     If cbTipofile.SelectedValue = "U" Then
                         If edModello.Text.Trim <> "" Then
                             Me.oCleStwo.strPathFile = Me.oCleStwo.GetPathDaGenerare(edModello.Text)
-                            Me.oCleStwo.strNomeFile = DirectCast(Me.oCleStwo, CLE__WORD).GetNomeDaFile(edModello.Text)
+                            Me.oCleStwo.strNomeFile = Me.oCleStwo.GetNomeDaFile(edModello.Text)
 
                             If Me.oCleStwo.GetDatiParc(dttWord) Then
                                 ' With NomeDocWordNumero on, the template name gets the document
@@ -287,7 +287,7 @@ Partial Public Class FRM__STW3
                         lbDescPerc.Text = oApp.Tr(Me, 130421138857272487, "Destinazione")
                         If edModello.Text.Trim <> "" Then
                             Me.oCleStwo.strPathFile = Me.oCleStwo.GetPathDaGenerare(edModello.Text)
-                            Me.oCleStwo.strNomeFile = DirectCast(Me.oCleStwo, CLE__WORD).GetNomeDaFile(edModello.Text)
+                            Me.oCleStwo.strNomeFile = Me.oCleStwo.GetNomeDaFile(edModello.Text)
 
                             If Me.oCleStwo.GetDatiOrd(dttWord) Then
                                 If CBool(oMenu.GetSettingBus("BSORGSOR", "OPZIONI", ".", "NomeDocWordNumero", "0", " ", "0")) Or CBool(oMenu.GetSettingBus("BSCRGSOF", "OPZIONI", ".", "NomeDocWordNumero", "0", " ", "0")) Then
@@ -337,7 +337,7 @@ Partial Public Class FRM__STW3
                         lbDescPerc.Text = "Nome del file"
                         If edModello.Text.Trim <> "" Then
                             Me.oCleStwo.strPathFile = Me.oCleStwo.GetPathDaGenerare(edModello.Text)
-                            Me.oCleStwo.strNomeFile = DirectCast(Me.oCleStwo, CLE__WORD).GetNomeDaFile(edModello.Text)
+                            Me.oCleStwo.strNomeFile = Me.oCleStwo.GetNomeDaFile(edModello.Text)
 
                             If Me.oCleStwo.GetDatiOrd(dttWord) Then
                                 If CBool(oMenu.GetSettingBus("BSORGSOR", "OPZIONI", ".", "NomeDocWordNumero", "0", " ", "0")) Or CBool(oMenu.GetSettingBus("BSCRGSOF", "OPZIONI", ".", "NomeDocWordNumero", "0", " ", "0")) Then
@@ -376,7 +376,7 @@ Partial Public Class FRM__STW3
                                 End If
                                 ' The extension comes from the template, so edFileout ends up as a
                                 ' complete file path.
-                                edFileout.Text = Me.oCleStwo.strPathFile + Me.oCleStwo.strNomeFile + DirectCast(Me.oCleStwo, CLE__WORD).RitornaExt(edModello.Text)
+                                edFileout.Text = Me.oCleStwo.strPathFile + Me.oCleStwo.strNomeFile + Me.oCleStwo.RitornaExt(edModello.Text)
                             Else
                                 edFileout.Text = " "
                             End If
@@ -469,7 +469,7 @@ Partial Public Class FRM__STW3
                     ' strNomeFile and the template's extension. Per-file mode keeps only the
                     ' folder.
                     If Me.cbTipofile.SelectedValue = "U" Then
-                        edFileout.Text = edFileout.Text + oCleStwo.strNomeFile & DirectCast(oCleStwo, CLE__WORD).RitornaExt(edModello.Text)
+                        edFileout.Text = edFileout.Text + oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
                     Else
                         edFileout.Text = edFileout.Text
                     End If
@@ -737,7 +737,7 @@ Partial Public Class FRM__STW3
             oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "UltimoModello" + Me.oCleStwo.strTipork, Me.edModello.Text, " ", "NS.", "...", "...")
             ' ckPec is saved only when it was offered.
             If Me.ckPec.Visible Then
-                oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "ckPec", NTSCStr(IIf(Me.ckPec.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBusDitt(DittaCorrente, "BS" & oCallParams.strPar1.Substring(2), "RECENT", ".", "ckPec", If(Me.ckPec.Checked, "-1", "0"), " ", "NS.", "...", "...")
             End If
 
         Catch ex As Exception
@@ -801,20 +801,20 @@ Partial Public Class FRM__STW3
             Me.oCleStwo.strInviaA = Me.edInviaA.Text
 
             ' Settings are saved before generation, so they persist even if generation fails.
-            oMenu.SaveSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", NTSCStr(IIf(Me.ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
-            oMenu.SaveSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", NTSCStr(IIf(Me.ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", If(Me.ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", If(Me.ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
             If Me.fmPost.Visible Then
-                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", NTSCStr(IIf(Me.ckPubblicaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", NTSCStr(IIf(Me.ckPostSoloRuolo.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", If(Me.ckPubblicaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", If(Me.ckPostSoloRuolo.Checked, "-1", "0"), " ", "NS.", "...", "...")
                 oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", Me.edPostRuolo.Text, " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", NTSCStr(IIf(Me.ckAltriRuoli.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", NTSCStr(IIf(Me.ckModificaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", If(Me.ckAltriRuoli.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(Me.oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", If(Me.ckModificaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
             End If
             ' The Word version is queried only for non-OpenOffice templates. The ".ott" test trims
             ' the path and ignores case.
             If Microsoft.VisualBasic.Right(Me.edModello.Text.Trim, 4).ToLower <> ".ott" Then
-                DirectCast(Me.oCleStwo, CLE__WORD).GetWordVersion()
+                Me.oCleStwo.GetWordVersion()
             End If
             lbStatus.Text = ""
             Me.Cursor = Cursors.WaitCursor

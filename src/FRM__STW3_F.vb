@@ -681,8 +681,8 @@ Partial Class FRM__STW3_F
             End If
 
       ' These are saved before generation, so the choices persist even if generation fails.
-      oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", CLN__STD.NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
-      oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", CLN__STD.NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+      oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConsentiMod", If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
+      oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr, "RECENT", ".", "ConvPdf", If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
             ' The Word version is read only for non-OpenOffice templates. An ".ott" file skips it.
             If Microsoft.VisualBasic.Right(edModello.Text.Trim(), 4).ToLower <> ".ott" Then

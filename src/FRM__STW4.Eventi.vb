@@ -28,11 +28,11 @@ Partial Public Class FRM__STW4
             ' even when generation fails or throws. They are only saved while the note panel is
             ' visible. Checked is written as "-1" and unchecked as "0".
             If fmPost.Visible Then
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "PubblicaPost", NTSCStr(IIf(ckPubblicaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "SoloRuoloPost", NTSCStr(IIf(ckPostSoloRuolo.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "PubblicaPost", If(ckPubblicaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "SoloRuoloPost", If(ckPostSoloRuolo.Checked, "-1", "0"), " ", "NS.", "...", "...")
                 oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "RuoloPost", edPostRuolo.Text, " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "PostAltriRuoli", NTSCStr(IIf(ckAltriRuoli.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "ModificaPost", NTSCStr(IIf(ckModificaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "PostAltriRuoli", If(ckAltriRuoli.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr, "RECENT", ".", "ModificaPost", If(ckModificaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
             End If
 
             ' The check trims the template path and ignores case, so a path ending in ".OTT" also

@@ -130,8 +130,8 @@ Partial Public Class FRM__STW4
             edCommDa.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693741794040, "Da commessa"), NTSTableNum.COMMESSE)
             edCommA.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129491693742105760, "A commessa"), NTSTableNum.COMMESSE)
 
-            CType(edModello, NTSTextBox).NTSForzaVisZoom = True
-            CType(edFileout, NTSTextBox).NTSForzaVisZoom = True
+            edModello.NTSForzaVisZoom = True
+            edFileout.NTSForzaVisZoom = True
 
             NTSScriptExec("InitControls", Me, Nothing)
 

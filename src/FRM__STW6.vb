@@ -72,7 +72,7 @@ Public Class FRM__STW6
                             ofrmMsad.Init(oMenu, Nothing, DittaCorrente)
                             ofrmMsad.edMess.Text = TabTipoEvento(i).Substring(10)
                             ofrmMsad.ShowDialog()
-                            strRetValue = IIf(ofrmMsad.bOk = True, "S", "N").ToString
+                            strRetValue = If(ofrmMsad.bOk, "S", "N")
                             ofrmMsad.Dispose()
                             ofrmMsad = Nothing
                             e.RetValue = strRetValue

@@ -172,7 +172,7 @@ Partial Public Class FRM__STWO
             oMenu.SaveSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "UltimoModello" & oCleStwo.strTipork, edModello.Text, " ", "NS.", "...", "...")
             ' The choice is saved only when the box is visible, so a session with the PEC box
             ' hidden keeps the earlier stored choice.
-            If ckPec.Visible Then oMenu.SaveSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "ckPec", NTSCStr(IIf(ckPec.Checked, "-1", "0")), " ", "NS.", "...", "...")
+            If ckPec.Visible Then oMenu.SaveSettingBusDitt(DittaCorrente, "BSCGSTSC", "RECENT", ".", "ckPec", If(ckPec.Checked, "-1", "0"), " ", "NS.", "...", "...")
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
@@ -304,15 +304,15 @@ Partial Public Class FRM__STWO
             oCleStwo.strTipoInviaA = cbInviaA.SelectedValue
             oCleStwo.strInviaA = edInviaA.Text
 
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", NTSCStr(IIf(ckConsentiMod.Checked, "-1", "0")), " ", "NS.", "...", "...")
-            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", NTSCStr(IIf(ckConvPdf.Checked, "-1", "0")), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConsentiMod", If(ckConsentiMod.Checked, "-1", "0"), " ", "NS.", "...", "...")
+            oMenu.SaveSettingBusDitt(DittaCorrente, oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ConvPdf", If(ckConvPdf.Checked, "-1", "0"), " ", "NS.", "...", "...")
 
             If fmPost.Visible Then
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", NTSCStr(IIf(ckPubblicaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", NTSCStr(IIf(ckPostSoloRuolo.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PubblicaPost", If(ckPubblicaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "SoloRuoloPost", If(ckPostSoloRuolo.Checked, "-1", "0"), " ", "NS.", "...", "...")
                 oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "RuoloPost", edPostRuolo.Text, " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", NTSCStr(IIf(ckAltriRuoli.Checked, "-1", "0")), " ", "NS.", "...", "...")
-                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", NTSCStr(IIf(ckModificaPost.Checked, "-1", "0")), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "PostAltriRuoli", If(ckAltriRuoli.Checked, "-1", "0"), " ", "NS.", "...", "...")
+                oMenu.SaveSettingBus(oCleStwo.LeggiNomeProgr(), "RECENT", ".", "ModificaPost", If(ckModificaPost.Checked, "-1", "0"), " ", "NS.", "...", "...")
             End If
 
             ' .ott is an OpenDocument text template, so the Word version is only queried for other

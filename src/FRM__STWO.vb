@@ -37,7 +37,7 @@ Partial Public Class FRM__STWO
         Try
             ' One notification can carry several events joined by "|". Each one is handled in
             ' order.
-            aEventi = CType(e.TipoEvento, String).Split("|"c)
+            aEventi = e.TipoEvento.Split("|"c)
             For i = 0 To aEventi.Length - 1
                 ' Each event starts with a 10-character code, and the text after it is the
                 ' payload. "SENDDOC__:X" gives code "SENDDOC__:" and payload "X". PadRight stops

@@ -106,7 +106,7 @@ Public Class CLE__MENU
         strDescr = ""
         'the end of a range of numeric codes ("up to the last one", nine nines) stands for no code
         If strTipo = "N" AndAlso strCodice.Trim = "999999999" Then Return True
-        Dim oCodice As Object = If(strTipo = "N", CObj(CLN__STD.NTSCInt(strCodice)), CObj(strCodice))
+        Dim oCodice As Object = If(strTipo = "N", CObj(CLN__STD.NTSCInt(strCodice)), strCodice)
         Dim strSql As String = "SELECT * FROM " & aTab(0) & " WHERE " & aTab(1) & " = @p0"
         Dim dtt As DataTable
         If aTab.Length > 3 Then

@@ -67,7 +67,7 @@ Public Class CLN__STD
     ''' </summary>
     Public Shared Function GestError(ByVal ex As Exception, ByVal oForm As Object, ByVal strAgg As String, ByVal strInfoError As String,
                                      ByVal strErrorLogFile As String, Optional ByVal bMostra As Boolean = True) As String
-        Dim strMsg As String = NTSCStr(If(TryCast(oForm, Form)?.Name, "")) & ": " & ex.Message & If(strAgg <> "", vbCrLf & strAgg, "")
+        Dim strMsg As String = If(TryCast(oForm, Form)?.Name, "") & ": " & ex.Message & If(strAgg <> "", vbCrLf & strAgg, "")
         If strErrorLogFile <> "" Then File.AppendAllText(strErrorLogFile, Date.Now.ToString("s") & " " & strMsg & vbCrLf & ex.StackTrace & vbCrLf)
         If bMostra Then
             If CLE__APP.bAutomatico Then
