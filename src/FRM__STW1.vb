@@ -726,7 +726,7 @@ Partial Public Class FRM__STW1
                 If IsBis() Then
                     oApp.MsgBoxInfo(oApp.Tr(Me, 130396338429835290, "Risultato invio automatico documenti") & vbCrLf & strError)
                 Else
-                    NTSBigBox(strError, oApp.Tr(Me, 130396337361122648, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strError, oApp.Tr(Me, 130396337361122648, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                 End If
             End If
 

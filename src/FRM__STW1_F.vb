@@ -177,7 +177,7 @@ Partial Public Class FRM__STW1_F
             opDescr.NTSSetParam(oMenu, oApp.Tr(Me, 128963533323119589, "Progressivo da"), "S")
             opCodart.NTSSetParam(oMenu, oApp.Tr(Me, 128963533459059699, "Costante"), "N")
             edDtelab.NTSSetParam(oMenu, oApp.Tr(Me, 128963533523592188, "Data elaborazione"), False)
-            edConto.NTSSetParamTabe(oMenu, oApp.Tr(Me, 128963533573436895, "Cliente/Fornitore"), 3)
+            edConto.NTSSetParamTabe(oMenu, oApp.Tr(Me, 128963533573436895, "Cliente/Fornitore"), enumTables.AngrafClieFor)
             opRiga.NTSSetParam(oMenu, oApp.Tr(Me, 128963533665469912, "Progressivo da"), "S")
 
             ckSaltopagina.NTSSetParam(oMenu, oApp.Tr(Me, 128963536759958242, "Salto pagina ad ogni cambio di Sottogruppo"), "S", "N")
@@ -602,7 +602,7 @@ Partial Public Class FRM__STW1_F
                 If IsBis() Then
                     oApp.MsgBoxInfo(oApp.Tr(Me, 130420321395939903, "Risultato invio automatico documenti") & vbCrLf & strError)
                 Else
-                    NTSBigBox(strError, oApp.Tr(Me, 130396338463632778, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strError, oApp.Tr(Me, 130396338463632778, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                 End If
             End If
         Catch Ex As Exception

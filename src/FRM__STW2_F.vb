@@ -627,7 +627,7 @@ Partial Public Class FRM__STW2_F
                 If IsBis() Then
                     oApp.MsgBoxInfo(oApp.Tr(Me, 130396338007899274, "Risultato invio automatico documenti") & vbCrLf & strListaErr)
                 Else
-                    NTSBigBox(strListaErr, oApp.Tr(Me, 130420321454690279, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strListaErr, oApp.Tr(Me, 130420321454690279, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                 End If
             End If
 

@@ -834,7 +834,7 @@ Partial Public Class FRM__STW3
                     If CLN__STD.IsBis Then
                         oApp.MsgBoxInfo(oApp.Tr(Me, 130396338095875313, "Risultato invio automatico documenti") & vbCrLf & strErr)
                     Else
-                        Me.NTSBigBox(strErr, oApp.Tr(Me, 130420321510940639, "Risultato invio automatico documenti"), 0, True, False, False)
+                        Me.NTSBigBox(strErr, oApp.Tr(Me, 130420321510940639, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                     End If
                 End If
                 Me.oCallParams.bPar5 = True

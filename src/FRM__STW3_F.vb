@@ -712,7 +712,7 @@ Partial Class FRM__STW3_F
                 If CLN__STD.IsBis Then
                     oApp.MsgBoxInfo(oApp.Tr(Me, 130396338156356923, "Risultato invio automatico documenti") + ControlChars.NewLine + strErr)
                 Else
-                    NTSBigBox(strErr, oApp.Tr(Me, 130420321552503405, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strErr, oApp.Tr(Me, 130420321552503405, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                 End If
             End If
 

@@ -42,7 +42,7 @@ Partial Public Class FRM__STW4
 
         ' On failure Init returns False and no entity exists; callers must not show the form then.
         If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BN__STW4", "BE__STWO", oCle, strErrore, False, "", "") Then
-            oApp.MsgBoxErr(oApp.Tr(Me, 128963546451199142, "ERRORE in fase di creazione Entity:" & ChrW(13) & ChrW(10) & "|" & strErrore & "|"))
+            oApp.MsgBoxErr(oApp.Tr(Me, 128963546451199142, "ERRORE in fase di creazione Entity:" & vbCrLf & "|" & strErrore & "|"))
             Return False
         End If
 

@@ -357,7 +357,7 @@ Public Class FRM__STW6
                         oApp.MsgBoxInfo(oApp.Tr(Me, 130396338543396741, "Risultato invio automatico documenti") & _
                                         vbCrLf & strMsgEndProcess)
                     Else
-                        Me.NTSBigBox(strMsgEndProcess, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), 0, True, False, False)
+                        Me.NTSBigBox(strMsgEndProcess, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                     End If
                 End If
             End If

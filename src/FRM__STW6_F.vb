@@ -269,7 +269,7 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 						If CLN__STD.IsBis Then
 							oApp.MsgBoxInfo(oApp.Tr(Me, 130396338579718159, "Risultato invio automatico documenti") & vbCrLf & strMsgEndProcess)
 						Else
-							Call NTSBigBox(strMsgEndProcess, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), 0, True, False, False)
+							Call NTSBigBox(strMsgEndProcess, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
 						End If
 					End If
 				End If

@@ -341,7 +341,7 @@ Partial Public Class FRM__STWO
                     If IsBis() Then
                         oApp.MsgBoxInfo(oApp.Tr(Me, 130396336837795665, "Risultato invio automatico documenti") + vbCrLf + strMsgMail)
                     Else
-                        Me.NTSBigBox(strMsgMail, oApp.Tr(Me, 130396336965029950, "Risultato invio automatico documenti"), 0, True, False, False)
+                        Me.NTSBigBox(strMsgMail, oApp.Tr(Me, 130396336965029950, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                     End If
                 End If
 

@@ -91,7 +91,7 @@ Partial Public Class FRM__STWO
                                 ' bPar5 is read back after the child window returns. When it is
                                 ' True, the account is added to strSaltati.
                                 If oParPost.bPar5 = True Then
-                                    strSaltati &= oApp.Tr(Me, 129876950888582107, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(r)("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & Chr(13) & Chr(10))
+                                    strSaltati &= oApp.Tr(Me, 129876950888582107, "Per il conto |" & NTSCStr(oCleStwo.dttPubblica.Rows(r)("conto")) & "| non sono state trovate relazioni. Post non pubblicato." & vbCrLf)
                                 End If
                             Next
                             If strSaltati <> "" Then oApp.MsgBoxExclamation(strSaltati)

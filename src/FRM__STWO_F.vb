@@ -575,7 +575,7 @@ Partial Public Class FRM__STWO_F
                 If CLN__STD.IsBis Then
                     oApp.MsgBoxInfo(oApp.Tr(Me, 130396338604110147, "Risultato invio automatico documenti") & vbCrLf & strRisultato)
                 Else
-                    NTSBigBox(strRisultato, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), 0, True, False, False)
+                    NTSBigBox(strRisultato, oApp.Tr(Me, 128963538867919132, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                 End If
             End If
         Catch ex As Exception
