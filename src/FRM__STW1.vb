@@ -285,8 +285,8 @@ Partial Public Class FRM__STW1
 
                 GctlSetVisEnab(ckConvPdf, False)
 
-                ' PEC is offered only for "as in account" and e-mail. The same test is at 1677,
-                ' and the two must agree.
+                ' PEC is offered only for "as in account" and e-mail. The same test is in
+                ' cbSendTipo_SelectedValueChanged, and the two must agree.
                 If cbSendTipo.SelectedValue = " " Or cbSendTipo.SelectedValue = "S" Then
                     GctlSetVisEnab(ckPec, False)
                 Else
@@ -447,7 +447,8 @@ Partial Public Class FRM__STW1
             lbStatus.Text = ""
             InitControls()
             ' Roles are applied after InitControls has configured the controls. Defaults come next
-            ' at 1444, and SetStato runs last so the enabled state reflects the loaded values.
+            ' (GctlApplicaDefaultValue), and SetStato runs last so the enabled state reflects the
+            ' loaded values.
             GctlSetRoules()
             edDtelab.Text = Date.Now.ToShortDateString
             ' The key includes strTipork, so each document type remembers its own template.

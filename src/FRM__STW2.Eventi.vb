@@ -63,8 +63,9 @@ Partial Public Class FRM__STW2
             If edFileout.Text.Substring(edFileout.Text.Length - 1) <> "\" Then
               edFileout.Text += "\"
             End If
-            ' For type "U" the output is folder + file name + the template's extension, e.g.
-            ' "C:\Doc\" & strNomeFile & ".dotx"; otherwise only the folder is kept.
+            ' For type "U" the output is folder + file name + the documents' extension, e.g.
+            ' "C:\Doc\" & strNomeFile & ".docx" for a .dotx template; otherwise only the folder
+            ' is kept.
             If cbTipofile.SelectedValue = "U" Then
               edFileout.Text += oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
             Else
@@ -84,13 +85,12 @@ Partial Public Class FRM__STW2
 
     Catch ex As Exception
       GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
-    Finally
     End Try
   End Sub
 
   ''' <summary>
-  ''' Hides the "send to" controls when the parent is BN__LSEL or all selected rows share one lead;
-  ''' otherwise they stay visible but disabled.
+  ''' Enables the "send to" controls when the parent is BN__LSEL or all selected rows share one lead;
+  ''' otherwise disables them.
   ''' </summary>
   Public Overridable Sub AbilitaFunzioniInvioDocumentoSingolo()
 
@@ -283,7 +283,6 @@ Partial Public Class FRM__STW2
 
     Catch ex As Exception
       GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
-    Finally
     End Try
 
   End Sub

@@ -320,7 +320,7 @@ Partial Public Class FRM__STW2
                 ckConvPdf.Enabled = False
                 ckPec.Enabled = False
 
-                ' cbInviaA and edInviaA are disabled here but are never enabled in this method.
+                ' cbInviaA and edInviaA are enabled only by AbilitaFunzioniInvioDocumentoSingolo.
                 cbInviaA.Enabled = False
                 edInviaA.Enabled = False
 

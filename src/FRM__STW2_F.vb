@@ -400,8 +400,8 @@ Partial Public Class FRM__STW2_F
 
                     oCleStwo.nTipoQuery = NTSCInt(oCallParams.dPar1)
 
-                    ' strPar5 packs two subjects. Characters 1-255 are the operator subject and
-                    ' characters 256 onward are the other one. A 300-character value splits into
+                    ' strPar5 packs two subjects. Characters 1-255 are the opportunity subject and
+                    ' characters 256 onward the CRM action subject. A 300-character value splits into
                     ' 255 + 45, and each part is trimmed.
                     oCleStwo.strOp_Oggetto = Mid(oCallParams.strPar5, 1, 255).Trim
                     oCleStwo.strCa_Oggetto = Mid(oCallParams.strPar5, 256).Trim

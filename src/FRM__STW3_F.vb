@@ -205,7 +205,7 @@ Partial Class FRM__STW3_F
 
         Try
             If bSaltaNomeFile = False Then
-                ' The payroll caller is handled apart and only in single-file mode. In per-record
+                ' The delivery-document caller is handled apart and only in single-file mode. In per-record
                 ' mode its fields are left unchanged.
                 If oCleStwo.strPrgParent = "BNPABOLL" Then
                     If cbTipofile.SelectedValue = "U" Then
@@ -528,8 +528,8 @@ Partial Class FRM__STW3_F
 
             Call InitControls()
 
-            ' These callers always produce one file that stays editable, and the user cannot
-            ' change either choice.
+            ' These callers always produce one file, and the file type is locked; editing in
+            ' Word starts checked.
             If oCleStwo.strPrgParent = "BNCRGSOF" Or oCleStwo.strPrgParent = "BNORGSOR" Then
                 cbTipofile.SelectedValue = "U"
                 cbTipofile.Enabled = False
@@ -537,7 +537,7 @@ Partial Class FRM__STW3_F
                 Me.ckModifWordAfter.Checked = True
             End If
 
-            ' The payroll caller forces single-file mode and passes its two amounts through dPar1
+            ' The delivery-document caller forces single-file mode and passes its two amounts through dPar1
             ' and dPar2.
             If oCleStwo.strPrgParent = "BNPABOLL" Then
                 cbTipofile.SelectedValue = "U"

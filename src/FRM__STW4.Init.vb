@@ -167,8 +167,8 @@ Partial Public Class FRM__STW4
                     If edModello.Text.Trim <> "" Then
                         oCleStwo.strPathFile = oCleStwo.GetPathDaGenerare(edModello.Text)
                         oCleStwo.strNomeFile = oCleStwo.GetNomeDaFile(edModello.Text)
-                        ' Folder, name and extension all come from the template; path "C:\Doc\",
-                        ' name "offer" and ".dotx" give "C:\Doc\offer.dotx".
+                        ' The folder is the one GetPathDaGenerare gives; name and extension follow the
+                        ' template: "offer.dotx" gives "offer.docx" in that folder.
                         edFileout.Text = oCleStwo.strPathFile & oCleStwo.strNomeFile & oCleStwo.RitornaExt(edModello.Text)
                     Else
                         edFileout.Text = " "

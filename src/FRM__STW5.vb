@@ -388,9 +388,8 @@ Partial Public Class FRM__STW5
                         lbDescPerc.Text = Me.oApp.Tr(Me, 130421140194954208, "Nome del file")
                         oCleStwo.strPathFile = oCleStwo.GetPathDaGenerare(Me.edModello.Text)
                         oCleStwo.strNomeFile = oCleStwo.GetNomeDaFile(Me.edModello.Text)
-                        ' Output is the template folder plus the name taken from the model plus
-                        ' its extension. For example, a model C:\Mod\Prev.dotx gives whatever
-                        ' GetPathDaGenerare, GetNomeDaFile and RitornaExt return for that path.
+                        ' Output is the folder GetPathDaGenerare gives plus the name taken from the model
+                        ' plus the extension of the documents made on it (RitornaExt).
                         Me.edFileout.Text = oCleStwo.strPathFile & oCleStwo.strNomeFile & oCleStwo.RitornaExt(Me.edModello.Text)
                         GctlSetVisEnab(Me.edFileout, False)
                         GctlSetVisEnab(Me.ckConsentiModifiche, False)
@@ -416,9 +415,6 @@ Partial Public Class FRM__STW5
 
     Public Overridable Sub opProt0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opProt0.CheckedChanged
         Try
-            If Me.opProt0.Checked = True Then
-            Else
-            End If
         Catch Ex As Exception
             GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try

@@ -133,7 +133,7 @@ Public Class FRM__STW6
             opProt1.NTSSetParam(oMenu, oApp.Tr(Me, 129979699045715959, "Forzato a"), "S")
             opProt2.NTSSetParam(oMenu, oApp.Tr(Me, 129979699060422049, "Automatico progressivo"), "S")
 
-            ' Years are limited to 1900–2099 with 4 digits. Numbers at 703 are limited to
+            ' Years are limited to 1900–2099 with 4 digits. Numbers are limited to
             ' 1–999999999 with 9 digits.
             edAnno.NTSSetParam(oMenu, oApp.Tr(Me, 129979699523283049, "Anno"), "0", 4, 1900, 2099)
             edAnno1.NTSSetParam(oMenu, oApp.Tr(Me, 129979700080610659, "Anno"), "0", 4, 1900, 2099)
@@ -222,11 +222,11 @@ Public Class FRM__STW6
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
-        Exit Sub
     End Sub
     ''' <summary>
-    ''' Defaults: forced protocol at the current year with number 1. The automatic protocol shows
-    ''' the next number for series strProtoca in the current year, as given by GetNumProt.
+    ''' Defaults: no protocol; the forced fields hold the current year and number 1. The
+    ''' automatic protocol shows the next number for series strProtoca in the current year, as
+    ''' given by GetNumProt.
     ''' </summary>
     Public Overridable Sub SetStato0()
         Try
@@ -250,9 +250,6 @@ Public Class FRM__STW6
     End Sub
     Public Overridable Sub opProt0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles opProt0.CheckedChanged
         Try
-            If opProt0.Checked = False Then
-            Else
-            End If
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
@@ -315,7 +312,6 @@ Public Class FRM__STW6
             If Strings.Right(edModello.Text.Trim(), 4).ToLower <> ".ott" Then
                 'controllo la versione
                 oCleStwo.GetWordVersion()
-            Else
             End If
             lbStatus.Text = ""
 

@@ -67,8 +67,6 @@ Public Class FRM__STW6_F : Inherits SytaVan.FRM__CHIL
 			Next I
 		Catch Errore As Exception
 			CLN__STD.GestError(Errore, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
-			Exit Sub
-		Finally
 		End Try
 
 	End Sub

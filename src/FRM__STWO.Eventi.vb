@@ -327,12 +327,11 @@ Partial Public Class FRM__STWO
             oCleStwo.bUsaPec = (ckPec.Checked And ckPec.Visible)
 
 
-            If Not oCleStwo.GeneraFileBncgstsc(cbTipofile.SelectedValue, edModello.Text.Trim, edFileout.Text.Trim, _
+            If oCleStwo.GeneraFileBncgstsc(cbTipofile.SelectedValue, edModello.Text.Trim, edFileout.Text.Trim, _
                                                NTSCInt(edTipmodel.Text), ckModifWordAfter.Checked, edDtelab.Text, ckCalcInt.Checked, edDataCalc.Text, ckSolosollecito.Checked, _
                                                NTSCInt(edSolosollec.Text), ckIncrSollec.Checked, ckCalcInt.Checked, NTSCDec(edPerc.Text), _
                                                opProtCostante.Checked, edProtCost.Text, NTSCInt(edProtProg.Text), edStrProt.Text, _
                                                ckSend.Checked, cbSendTipo.SelectedValue, edOggettoInvio.Text, ckRicConferm.Checked, ckAncheAgenti.Checked, strMsgMail, ckConsentiMod.Checked, ckConvPdf.Checked, edCodruolo.Text) Then
-            Else
                 oApp.MsgBoxInfo(oApp.Tr(Me, 128963553766093686, "Elaborazione completata"))
                 lbStatus.Text = ""
                 ' strMsgMail is read back after processing. An empty value means there is no
@@ -344,10 +343,6 @@ Partial Public Class FRM__STWO
                         Me.NTSBigBox(strMsgMail, oApp.Tr(Me, 130396336965029950, "Risultato invio automatico documenti"), msgBigBoxIcon.NTSNessuna, True, False, False)
                     End If
                 End If
-
-
-                ' The form stays open after a successful run.
-                Exit Sub
             End If
 
         Catch ex As Exception
